@@ -1,0 +1,59 @@
+Partial Class frmSetup3531
+    Inherits System.windows.Forms.Form
+
+    Friend WithEvents lblFwVer As System.windows.Forms.Label
+    Friend WithEvents chkVlossAlarm As System.windows.Forms.CheckBox
+    Friend WithEvents chkOsdDisplay As System.windows.Forms.CheckBox
+    Friend WithEvents cboPreSec As System.windows.Forms.ComboBox
+    Friend WithEvents cboPostSec As System.windows.Forms.ComboBox
+    Friend WithEvents lblMsg15 As System.windows.Forms.Label
+    Friend WithEvents tabCamInfo As System.windows.Forms.TabControl
+    Friend WithEvents pgCamColor As System.windows.Forms.TabPage
+    Friend WithEvents pgCamCtrl As System.windows.Forms.TabPage
+    Friend WithEvents pgCamOther As System.windows.Forms.TabPage
+    Friend WithEvents lblRecGop As System.windows.Forms.Label
+    Friend WithEvents cboRecGop As System.windows.Forms.ComboBox
+    Friend WithEvents cboRecBitrate As System.windows.Forms.ComboBox
+    Friend WithEvents chkCamShield As System.windows.Forms.CheckBox
+    Friend WithEvents cboChType As System.windows.Forms.ComboBox
+    Friend WithEvents chkChEnable As System.windows.Forms.CheckBox
+    Friend WithEvents pnlTypeIPCam As System.windows.Forms.Panel
+    Friend WithEvents pnlTypeRtsp As System.windows.Forms.Panel
+    Friend WithEvents lblRtspPwd As System.windows.Forms.Label
+    Friend WithEvents txtRtspPwd As System.windows.Forms.TextBox
+    Friend WithEvents lblRtspUid As System.windows.Forms.Label
+    Friend WithEvents txtRtspUid As System.windows.Forms.TextBox
+    Friend WithEvents lblRtspUrl As System.windows.Forms.Label
+    Friend WithEvents txtRtspUrl As System.windows.Forms.TextBox
+    Friend WithEvents lblIPCamIP As System.windows.Forms.Label
+    Friend WithEvents pnlTypeTw2968 As System.windows.Forms.Panel
+    Friend WithEvents lblTw2968ChNo As System.windows.Forms.Label
+    Friend WithEvents txtTw2968ChNo As System.windows.Forms.TextBox
+    Friend WithEvents lblChType As System.windows.Forms.Label
+    Friend WithEvents pnlCamMotionSet As System.windows.Forms.Panel
+    Friend WithEvents btnCamInfoSave As System.windows.Forms.Button
+    Friend WithEvents btnCamInfoCancel As System.windows.Forms.Button
+    Friend WithEvents picKeyboard As System.windows.Forms.PictureBox
+    Friend WithEvents btnDvrRecInfoCancel As System.windows.Forms.Button
+    Friend WithEvents btnDvrRecInfoSave As System.windows.Forms.Button
+    Friend WithEvents btnDvrAlmRecInfoCancel As System.windows.Forms.Button
+    Friend WithEvents btnDvrAlmRecInfoSave As System.windows.Forms.Button
+    Friend WithEvents btnDvrNetInfoCancel As System.windows.Forms.Button
+    Friend WithEvents btnDvrNetInfoSave As System.windows.Forms.Button
+    Friend WithEvents lblMsg16 As System.windows.Forms.Label
+    Friend WithEvents gbxNetInfo As System.windows.Forms.GroupBox
+    Friend WithEvents Panel1 As System.windows.Forms.Panel
+    Friend WithEvents rdoNetTypeStatic As System.windows.Forms.RadioButton
+    Friend WithEvents rdoNetTypeDHCP As System.windows.Forms.RadioButton
+    Friend WithEvents chkUpnpEnable As System.windows.Forms.CheckBox
+    Friend WithEvents pnlAutoDNS As System.windows.Forms.Panel
+    Friend WithEvents chkAutoDNS As System.windows.Forms.CheckBox
+    Friend WithEvents rdoNetTypePPPoE As System.windows.Forms.RadioButton
+    Friend WithEvents pnlNetTypePPPoE As System.windows.Forms.Panel
+    Friend WithEvents Label13 As System.windows.Forms.Label
+    Friend WithEvents Label15 As System.windows.Forms.Label
+    Friend WithEvents txtPPPoEPwd As System.windows.Forms.TextBox
+    Friend WithEvents txtPPPoEUid As System.windows.Forms.TextBox
+    Friend WithEvents Label12 As System.windows.Forms.Label
+
+End Class

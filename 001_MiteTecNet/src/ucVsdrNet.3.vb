@@ -1,0 +1,7 @@
+Imports System.Runtime.InteropServices.ComTypes
+
+Partial Public Class ucVsdrNet
+    Inherits UserControl
+    Implements IObjectSafety
+
+End Class
