@@ -3270,7 +3270,7 @@ namespace libDeviceSetupUI
 
 		/// <summary>
 		/// Scroll events that arrive while the form is hidden are ignored. Each bar writes its own
-		/// region field; the algorithm bars are accepted only for regions with name settings.
+		/// region field; the algorithm bars are accepted only for regions with algorithm parameters.
 		/// </summary>
 		private void hsbOccupiedParameters_Scroll(object sender, ScrollEventArgs e)
 		{
@@ -3305,7 +3305,7 @@ namespace libDeviceSetupUI
 			}
 			else if (sender.Equals(hsbOccupiedComplex))
 			{
-				if (!curRegion.hasNameSettings)
+				if (!curRegion.hasAlgorithmParameters)
 				{
 					return;
 				}
@@ -3317,7 +3317,7 @@ namespace libDeviceSetupUI
 			}
 			else if (sender.Equals(hsbOccupiedCarFront))
 			{
-				if (!curRegion.hasNameSettings)
+				if (!curRegion.hasAlgorithmParameters)
 				{
 					return;
 				}
@@ -3329,7 +3329,7 @@ namespace libDeviceSetupUI
 			}
 			else if (sender.Equals(hsbOccupiedLicensePlate))
 			{
-				if (!curRegion.hasNameSettings)
+				if (!curRegion.hasAlgorithmParameters)
 				{
 					return;
 				}
@@ -3341,7 +3341,7 @@ namespace libDeviceSetupUI
 			}
 			else if (sender.Equals(hsbOccupiedWheel))
 			{
-				if (!curRegion.hasNameSettings)
+				if (!curRegion.hasAlgorithmParameters)
 				{
 					return;
 				}
@@ -3353,7 +3353,7 @@ namespace libDeviceSetupUI
 			}
 			else if (sender.Equals(hsbOccupiedBackground))
 			{
-				if (!curRegion.hasNameSettings)
+				if (!curRegion.hasAlgorithmParameters)
 				{
 					return;
 				}
@@ -3519,7 +3519,7 @@ namespace libDeviceSetupUI
 			{
 				return;
 			}
-			_curIVSInfo.ivsSet.fightingAlarmInterval = (byte)nudAlarmInterval.Value;
+			_curIVSInfo.ivsSet.fightingAlarmInterval = (ushort)nudAlarmInterval.Value;
 			_curIVSInfo.changed = true;
 		}
 

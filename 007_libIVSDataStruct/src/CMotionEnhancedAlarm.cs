@@ -146,6 +146,12 @@ namespace libIVSDataStruct
         Loitering = 14,
         Occupied = 15,
 
+        // Second names that frmIVSSetup uses for the same types.
+        CameraTampering = Tampering,
+        AbandonedObject = Abandon,
+        RemovableObject = Removal,
+        OccupiedRoad = Occupied,
+
         Motion = 255,
     }
 

@@ -43,9 +43,9 @@ namespace libIVSDataStruct
                     ROI_AlarmStatus.Remove(alarm.ROI_index);
                 }
 
-                // Without an _isAlarm check, every clear with no regions left reports AlarmStop
-                // again, even if no alarm was on.
+                // The alarm stops once, after every region has cleared.
                 if (ROI_AlarmStatus.Count > 0) return AlarmCheckingResults.Normal;
+                if (!_isAlarm) return AlarmCheckingResults.Normal;
 
                 _isAlarm = false;
                 return AlarmCheckingResults.AlarmStop;

@@ -229,6 +229,7 @@ namespace libPolygon
         int _index = -1;
         private bool _masked;
         private bool _showIndex;
+        private bool _oval;
         /// <summary>
         /// The font size is the shorter client side minus 1, at least 1. A 40x30 client gives 29.
         /// When masked, no region is set and only the index text is shown.
@@ -255,11 +256,11 @@ namespace libPolygon
                 try
                 {
                     var rct = lbl.ClientRectangle;
-                    paths.AddRectangle(rct);
-                    // The two nested rectangles use the path's default alternate fill, leaving a
-                    // 1-pixel frame. The text glyphs add to it.
+                    if (_oval) paths.AddEllipse(rct); else paths.AddRectangle(rct);
+                    // The two nested rectangles (or ovals) use the path's default alternate fill,
+                    // leaving a 1-pixel frame. The text glyphs add to it.
                     rct.Inflate(-1, -1);
-                    paths.AddRectangle(rct);
+                    if (_oval) paths.AddEllipse(rct); else paths.AddRectangle(rct);
                     if (_index >= 0 && _showIndex)
                     {
                         var str = (_index + 1).ToString();
@@ -433,7 +434,7 @@ namespace libPolygon
         }
         #endregion
         #region  --------------------------------------------------------------------------构造函数
-        internal CRect(bool Masked, bool showIndex)
+        internal CRect(bool Masked, bool showIndex, bool oval)
         {
             _adjust = new CAdjustInfo();
             lbl = new System.Windows.Forms.Label();
@@ -449,6 +450,7 @@ namespace libPolygon
             lbl.Visible = true;
             _masked = Masked;
             _showIndex = showIndex;
+            _oval = oval;
         }
         private bool _disposed = false;
         /// <summary>

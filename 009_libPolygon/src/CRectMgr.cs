@@ -122,9 +122,9 @@ namespace libPolygon
             _rectMax = max;
             _masked = masked;
             _mode = mode;
-            // Array mode starts with max null slots so indexes stay fixed for the life of the
-            // manager.
-            if (Modes.Array == mode)
+            // Array and oval modes start with max null slots so indexes stay fixed for the life
+            // of the manager.
+            if (Modes.List != mode)
             {
                 for (int i = 0; i < _rectMax; i++)
                 {
@@ -175,6 +175,7 @@ namespace libPolygon
             if (rectangle.IsEmpty)
             {
                 Remove(_rects[index]);
+                return null;
             }
             else
             {
@@ -184,7 +185,7 @@ namespace libPolygon
                 }
                 else
                 {
-                    _rects[index] = new CRect(_masked, Modes.List == _mode);
+                    _rects[index] = new CRect(_masked, Modes.List == _mode, Modes.Oval == _mode);
                     _rects[index].SetControl(index, _container, rectangle);
                     // New rectangles follow the manager's visibility.
                     _rects[index].Visible = Activated;
@@ -231,7 +232,7 @@ namespace libPolygon
             {
                 return -1;
             }
-            CRect rect = new CRect(_masked, Modes.List == _mode);
+            CRect rect = new CRect(_masked, Modes.List == _mode, Modes.Oval == _mode);
             int index = _rects.Count;
             rect.SetControl(index, _container, rectangle);
             rect.Visible = Activated;
@@ -276,7 +277,7 @@ namespace libPolygon
                     _rects[i].Index = i;
                 }
             }
-            else if (Modes.Array == _mode)
+            else
             {
                 _rects[_rects.IndexOf(rect)] = null;
             }
@@ -415,6 +416,7 @@ namespace libPolygon
                         index = _rects.Count;
                         break;
                     case Modes.Array:
+                    case Modes.Oval:
                         // Array mode draws only into the selected slot, and only when it is empty.
                         if (_selectedIndex < 0)
                         {
@@ -430,12 +432,12 @@ namespace libPolygon
                         return;
                 }
                 _oldXY = e.Location;
-                _addingRect = new CRect(_masked, Modes.List == _mode);
+                _addingRect = new CRect(_masked, Modes.List == _mode, Modes.Oval == _mode);
                 _addingRect.Index = index;
                 _addingRect.Visible = true;
                 _addingRect.SetControl(index, _container, new Rectangle(_oldXY.X, _oldXY.Y, 0, 0));
                 _addingRect.Selected = true;
-                if (Modes.Array == _mode)
+                if (Modes.List != _mode)
                 {
                     // In array mode the slot is filled at once; list mode adds the rectangle only
                     // on release.
@@ -470,6 +472,7 @@ namespace libPolygon
                                 }
                                 break;
                             case Modes.Array:
+                            case Modes.Oval:
                                 if (_selectedIndex < 0)
                                 {
                                     return;
@@ -576,7 +579,7 @@ namespace libPolygon
             }
             else
             {
-                if (Modes.Array == _mode)
+                if (Modes.List != _mode)
                 {
                     int i = _rects.IndexOf(_addingRect);
                     _rects[i] = null;
@@ -590,7 +593,7 @@ namespace libPolygon
         #endregion
         #endregion
         #endregion
-        public enum Modes { List, Array }; //链表模式 列表模式
+        public enum Modes { List, Array, Oval }; //链表模式 列表模式 (Oval: array mode drawn as ovals)
         #region IDisposable 成员
         private bool _disposed;
         public void Dispose()
