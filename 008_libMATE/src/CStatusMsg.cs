@@ -158,8 +158,7 @@ namespace libMATE
         }
 
         /// <summary>
-        /// Only reached when two or more Feed tags exist; with one feed the List field gets no
-        /// parsing, so Feed stays empty.
+        /// Reached for every Feed tag list, including one with a single feed.
         /// </summary>
         void IMateParser.ParsingCollectionField(FieldInfo field, XmlNodeList nodeList)
         {

@@ -63,8 +63,7 @@ namespace libMATE
                 Message.jpegBuffer = new Byte[jpegBufferSize];
                 ms.Read(Message.jpegBuffer, 0, Message.jpegBuffer.Length);
             }
-            // A stream that ends before the layout size throws here, so a packet written without
-            // the trailing layout size cannot be read back.
+            // The layout size is always present; a stream that ends before it throws here.
             Int32 layoutBufferSize = ms.ReadInt32();
             if (layoutBufferSize > ms.Length - ms.Position)
             {
@@ -110,12 +109,15 @@ namespace libMATE
                 {
                     ms.WriteInt32(0);
                 }
-                // A null layout buffer writes no size field at all, unlike the JPEG buffer, which
-                // writes 0.
+                // Like the JPEG buffer, a null layout buffer writes a size of 0.
                 if (Message.layoutBuffer != null)
                 {
                     ms.WriteInt32(Message.layoutBuffer.Length);
                     ms.Write(Message.layoutBuffer, 0, Message.layoutBuffer.Length);
+                }
+                else
+                {
+                    ms.WriteInt32(0);
                 }
                 output = ms.ToArray();
             }

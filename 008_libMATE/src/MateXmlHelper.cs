@@ -110,9 +110,9 @@ namespace libMATE
                 {
                     continue;
                 }
-                // Two or more matching tags are handed to the object as a collection; a single
-                // match is treated as a scalar even when the field is a list.
-                if (nodeList.Count > 1)//表示此Field是Array
+                // Two or more matching tags are handed to the object as a collection, and so is a
+                // single match when the field is a list of parser objects.
+                if (nodeList.Count > 1 || IsParserList(fieldInfo.FieldType))//表示此Field是Array
                 {
                     obj.ParsingCollectionField(fieldInfo, nodeList);
                     continue;
@@ -182,6 +182,15 @@ namespace libMATE
             // Runs once after all fields are set, so post-processing such as hex-to-Unicode
             // decoding sees the raw values.
             obj.AfterParsing();
+        }
+
+        /// <summary>
+        /// A List of IMateParser items, such as the Feed list of a StatusMsg.
+        /// </summary>
+        private static bool IsParserList(Type fieldType)
+        {
+            return fieldType.IsGenericType && fieldType.GetGenericTypeDefinition() == typeof(List<>) &&
+                fieldType.GetGenericArguments()[0].GetInterface("IMateParser") != null;
         }
 
         /// <summary>
