@@ -56,12 +56,12 @@ Public Class frmMain
         If My.Computer.FileSystem.FileExists(fName) Then
             Try
                 Dim st As FileStream = File.Open(fName, FileMode.Open, FileAccess.Read)
-                ' bytes(4) holds indices 0 to 4, so exactly the last five bytes of the file are
-                ' read.
-                Dim bytes(4) As Byte
-                ' Files shorter than five bytes make this position negative, which throws; the
+                ' bytes(6) holds indices 0 to 6, so exactly the last seven bytes of the file are
+                ' read, the length of "WELRONO".
+                Dim bytes(6) As Byte
+                ' Files shorter than seven bytes make this position negative, which throws; the
                 ' empty Catch then leaves the result False.
-                st.Position = st.Length - 5
+                st.Position = st.Length - 7
                 st.Read(bytes, 0, bytes.Length)
                 st.Close()
 
