@@ -304,9 +304,9 @@ Public Class TimeScheduleControl
                 If Not IsNothing(ScBtn(i)) Then
                     Dim index As Integer = CInt(ActiveButton.Name.Substring(5)) '捉啟動的按鈕來比較
                     If index <> i Then '比較自己以外的按鈕
-                        ' Touching counts as overlap here, so a neighbour the edge reaches is
-                        ' removed, and it raises CancelSchedule.
-                        If ActiveButton.Left <= ScBtn(i).Right AndAlso ActiveButton.Right >= ScBtn(i).Left Then
+                        ' Only a real overlap removes a neighbour, raising CancelSchedule; a
+                        ' neighbour that only touches is merged on mouse up.
+                        If ActiveButton.Left < ScBtn(i).Right AndAlso ActiveButton.Right > ScBtn(i).Left Then
                             removeScBtn(ScBtn(i))
                         End If
                     End If
@@ -388,7 +388,7 @@ Public Class TimeScheduleControl
         ' Left 0, or any Left that is not in TimeLocation, gives IndexOf -1 and so "00:00". Left
         ' 133 with Ptick 7 gives index 18 + 1 = 19, which is "09:30".
         Dim iTime As Integer = Array.IndexOf(TimeLocation, InBtn.Left) + 1
-        re = (iTime \ 2).ToString.PadLeft(2, "0") & ":" & (iTime Mod 2 * 30).ToString.PadLeft(2, "0")
+        re = (iTime \ 2).ToString.PadLeft(2, "0") & ":" & ((iTime Mod 2) * 30).ToString.PadLeft(2, "0")
         Return re
     End Function
 
@@ -401,7 +401,7 @@ Public Class TimeScheduleControl
         Dim iTime As Integer = iLeft + (InBtn.Width \ Ptick)
 
 
-        re = (iTime \ 2).ToString.PadLeft(2, "0") & ":" & (iTime Mod 2 * 30).ToString.PadLeft(2, "0")
+        re = (iTime \ 2).ToString.PadLeft(2, "0") & ":" & ((iTime Mod 2) * 30).ToString.PadLeft(2, "0")
         Return re
     End Function
 
