@@ -73,6 +73,7 @@ namespace libMATE
                                 // attach handlers before any data arrives.
                                 Accepted(this, ss);
                             }
+                            ss.BeginReceive();
                             socketStreamList.Add(ss);
                         }
                         else

@@ -110,8 +110,15 @@ namespace libMATE
         syncNetworkStreamObject = new object();
 
         ac = new AsyncCallback(ReadHeaderCallbackProc);
-        networkStream.BeginRead(Buffer, 0, 32, ac, null );
 
+      }
+      /// <summary>
+      /// Starts reading the first header. CMate calls it after Accepted, so the handlers attached
+      /// there see every message.
+      /// </summary>
+      internal void BeginReceive()
+      {
+        networkStream.BeginRead(Buffer, 0, 32, ac, null );
       }
       public int ReadBytes
       {

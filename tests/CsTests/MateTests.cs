@@ -133,7 +133,12 @@ namespace CsTests
             CMate mate = new CMate();
             CMateEvent received = null;
             ManualResetEvent arrived = new ManualResetEvent(false);
-            mate.Accepted += (s, ss) => ss.DataArrival += (s2, ev) => { received = ev; arrived.Set(); };
+            // The client writes at once; a slow Accepted handler must still see the message.
+            mate.Accepted += (s, ss) =>
+            {
+                Thread.Sleep(300);
+                ss.DataArrival += (s2, ev) => { received = ev; arrived.Set(); };
+            };
             int port = FreePort();
             mate.Start(port);
             try
