@@ -10,7 +10,7 @@ Partial Public Class frmSetup3531
         ' Nothing is deleted unless a device object exists and a channel is selected (-1 means
         ' none).
         If IsNothing(my3531) OrElse _LastCamChNo = -1 Then Exit Sub
-        Dim tmpObj As timeSchedule.ucl = CType(sender, timeSchedule.ucl)
+        Dim tmpObj As timeSchedule.TimeScheduleControl = CType(sender, timeSchedule.TimeScheduleControl)
         ' The "Sc" prefix is stripped from the control name and the remaining number n becomes the
         ' bit 2^n, so "Sc0" gives 1 and "Sc6" gives 64. A name whose remainder is not a number
         ' makes CInt throw.
@@ -33,7 +33,7 @@ Partial Public Class frmSetup3531
         ' Nothing is deleted unless a device object exists and a channel is selected (-1 means
         ' none).
         If IsNothing(my3531) OrElse _LastCamChNo = -1 Then Exit Sub
-        Dim tmpObj As timeSchedule.ucl = CType(sender, timeSchedule.ucl)
+        Dim tmpObj As timeSchedule.TimeScheduleControl = CType(sender, timeSchedule.TimeScheduleControl)
         ' Same day-bit rule as the normal schedule, with the "ScAlm" prefix stripped: "ScAlm3"
         ' gives 8.
         Dim tmpWeek As Integer = Math.Pow(2, CInt(tmpObj.Name.Replace("ScAlm", "")))
@@ -77,7 +77,7 @@ Partial Public Class frmSetup3531
             my3531.Motion(_LastCamChNo).ClearMotions()
             If _MotionMgr.Count > 0 Then
                 For lpX As Integer = 0 To _MotionMgr.Count - 1
-                    Item = _MotionMgr.Item(lpX)
+                    Item = _MotionMgr.MotionControl(lpX)
                     my3531.Motion(_LastCamChNo).Rect(Item.Index) = Item.Rect
                 Next lpX
             End If

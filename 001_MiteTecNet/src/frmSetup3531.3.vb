@@ -464,7 +464,7 @@ Partial Public Class frmSetup3531
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
             Dim SH As Byte = 0, SM As Byte = 0, EH As Byte = 24, EM As Byte = 0
             Dim tmpInt As Integer
-            Dim tmpScControl As timeSchedule.ucl
+            Dim tmpScControl As timeSchedule.TimeScheduleControl
             Dim tmpBs As Integer
             ' The list is cleared first, so all day replaces the channel's schedule instead of
             ' adding to it.
@@ -473,9 +473,9 @@ Partial Public Class frmSetup3531
             ' control.
             SH = 0 : SM = 0 : EH = 24 : EM = 0
             For tmpInt = 0 To 6
-                ' pgRecSc must hold controls named Sc0 to Sc6 of type ucl, one per weekday,
+                ' pgRecSc must hold controls named Sc0 to Sc6 of type TimeScheduleControl, one per weekday,
                 ' matching the bit used below.
-                tmpScControl = CType(pgRecSc.Controls("Sc" & tmpInt.ToString.Trim), timeSchedule.ucl)
+                tmpScControl = CType(pgRecSc.Controls("Sc" & tmpInt.ToString.Trim), timeSchedule.TimeScheduleControl)
                 tmpScControl.Clear()
                 tmpScControl.AddSchedule("00:00", "24:00")
                 ' Each weekday gets its own bit: day 0 → 1, day 3 → 8, day 6 → 64. Every value
@@ -496,7 +496,7 @@ Partial Public Class frmSetup3531
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
             Dim SH As Byte = 0, SM As Byte = 0, EH As Byte = 24, EM As Byte = 0
             Dim tmpInt As Integer
-            Dim tmpScControl As timeSchedule.ucl
+            Dim tmpScControl As timeSchedule.TimeScheduleControl
             Dim tmpBs As Integer
             ._lstAlarmSC.Clear()
             SH = 0 : SM = 0 : EH = 24 : EM = 0
@@ -504,7 +504,7 @@ Partial Public Class frmSetup3531
                 ' pgAlarmSc must hold controls named ScAlm0 to ScAlm6, one per weekday. The bit
                 ' for each day follows the same 2^n pattern as the recording schedule, e.g. day 2
                 ' → 4.
-                tmpScControl = CType(pgAlarmSc.Controls("ScAlm" & tmpInt.ToString.Trim), timeSchedule.ucl)
+                tmpScControl = CType(pgAlarmSc.Controls("ScAlm" & tmpInt.ToString.Trim), timeSchedule.TimeScheduleControl)
                 tmpScControl.Clear()
                 tmpScControl.AddSchedule("00:00", "24:00")
                 tmpBs = CInt(System.Math.Pow(2, tmpInt))

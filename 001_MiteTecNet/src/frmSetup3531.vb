@@ -94,10 +94,10 @@ Partial Public Class frmSetup3531
     ''' The type is fully qualified even though timeSchedule is imported. Both forms name the same
     ''' type.
     ''' </summary>
-    Friend WithEvents Sc2 As timeSchedule.ucl
-    Friend WithEvents Sc1 As timeSchedule.ucl
-    Friend WithEvents Sc0 As timeSchedule.ucl
-    Friend WithEvents Sc6 As timeSchedule.ucl
+    Friend WithEvents Sc2 As timeSchedule.TimeScheduleControl
+    Friend WithEvents Sc1 As timeSchedule.TimeScheduleControl
+    Friend WithEvents Sc0 As timeSchedule.TimeScheduleControl
+    Friend WithEvents Sc6 As timeSchedule.TimeScheduleControl
     Friend WithEvents lblSat As System.Windows.Forms.Label
     Friend WithEvents lblFri As System.Windows.Forms.Label
     Friend WithEvents lblThu As System.Windows.Forms.Label
@@ -105,9 +105,9 @@ Partial Public Class frmSetup3531
     Friend WithEvents lblTue As System.Windows.Forms.Label
     Friend WithEvents lblMon As System.Windows.Forms.Label
     Friend WithEvents lblSun As System.Windows.Forms.Label
-    Friend WithEvents Sc5 As timeSchedule.ucl
-    Friend WithEvents Sc4 As timeSchedule.ucl
-    Friend WithEvents Sc3 As timeSchedule.ucl
+    Friend WithEvents Sc5 As timeSchedule.TimeScheduleControl
+    Friend WithEvents Sc4 As timeSchedule.TimeScheduleControl
+    Friend WithEvents Sc3 As timeSchedule.TimeScheduleControl
     Friend WithEvents lblMsg5 As System.Windows.Forms.Label
     Friend WithEvents lblMsg10 As System.Windows.Forms.Label
     Friend WithEvents lblMsg9 As System.Windows.Forms.Label
@@ -141,24 +141,24 @@ Partial Public Class frmSetup3531
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lstScCam As System.Windows.Forms.ListBox
     Friend WithEvents pgAlarmSc As System.Windows.Forms.TabPage
-    Friend WithEvents ScAlm5 As timeSchedule.ucl
+    Friend WithEvents ScAlm5 As timeSchedule.TimeScheduleControl
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents ScAlm6 As timeSchedule.ucl
+    Friend WithEvents ScAlm6 As timeSchedule.TimeScheduleControl
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents btnScAlmApply As System.Windows.Forms.Button
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents ScAlm0 As timeSchedule.ucl
+    Friend WithEvents ScAlm0 As timeSchedule.TimeScheduleControl
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents btnScAlmClear As System.Windows.Forms.Button
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents ScAlm1 As timeSchedule.ucl
+    Friend WithEvents ScAlm1 As timeSchedule.TimeScheduleControl
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents btnScAlmAllDay As System.Windows.Forms.Button
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents ScAlm2 As timeSchedule.ucl
-    Friend WithEvents ScAlm4 As timeSchedule.ucl
-    Friend WithEvents ScAlm3 As timeSchedule.ucl
+    Friend WithEvents ScAlm2 As timeSchedule.TimeScheduleControl
+    Friend WithEvents ScAlm4 As timeSchedule.TimeScheduleControl
+    Friend WithEvents ScAlm3 As timeSchedule.TimeScheduleControl
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents lstScAlmCam As System.Windows.Forms.ListBox
     Friend WithEvents chkScAlmAll As System.Windows.Forms.CheckBox

@@ -41,7 +41,7 @@ Partial Class frmMain
         Me.myUcVsdrNet.IPAddres = ""
         Me.myUcVsdrNet.IPPort = 0
         Me.myUcVsdrNet.Location = New System.Drawing.Point(0, 0)
-        Me.myUcVsdrNet.LogoType = MiteTec.Net.ucVsdrNet.enumLogoType.NONE
+        Me.myUcVsdrNet.LogoType = MiteTec.Net.ucVsdrNet.enumLogoType.NoLogo
         Me.myUcVsdrNet.Margin = New System.Windows.Forms.Padding(0)
         Me.myUcVsdrNet.Name = "myUcVsdrNet"
         Me.myUcVsdrNet.Size = New System.Drawing.Size(1024, 768)

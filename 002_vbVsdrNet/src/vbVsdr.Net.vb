@@ -34,13 +34,13 @@ Public Class frmMain
     Private Sub SetLogoType()
         Dim s As String
         s = _LogoType.Trim.ToUpper
-        ' Any other value leaves the logo type set in the designer, NONE.
+        ' Any other value leaves the logo type set in the designer, NoLogo.
         If s = "TXLOGO" Then
             Me.myUcVsdrNet.LogoType = ucVsdrNet.enumLogoType.TXLOGO
         ElseIf s = "VSLOGO" Then
             Me.myUcVsdrNet.LogoType = ucVsdrNet.enumLogoType.VSLOGO
         ElseIf s = "EYESEE" Then
-            Me.myUcVsdrNet.LogoType = ucVsdrNet.enumLogoType.EYESEE
+            Me.myUcVsdrNet.LogoType = ucVsdrNet.enumLogoType.CalneLia
         End If
     End Sub
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
