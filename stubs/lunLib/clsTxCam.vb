@@ -63,7 +63,13 @@ Partial Public Class clsTxCam
     End Sub
 
     Private Sub ConnectThread()
-        Dim st As clsTxCamState = clsTxCamState.Load(StateFile)
+        Dim st As clsTxCamState
+        Try
+            st = clsTxCamState.Load(StateFile)
+        Catch ex As Exception
+            RaiseEvent SOCK_CLOSE(Me, "", ex.Message)
+            Exit Sub
+        End Try
         If _Port = st.Port AndAlso SameHost(_IP, st.Host) Then
             _State = st
             _IsConnected = True

@@ -57,7 +57,13 @@ Partial Public Class clsVsdr
 
     Private Sub ConnectThread(ByVal Pwd As Object)
         RaiseEvent SckTryConnect(Me, _IP, _PORT)
-        Dim st As clsVsdrState = clsVsdrState.Load(StateFile)
+        Dim st As clsVsdrState
+        Try
+            st = clsVsdrState.Load(StateFile)
+        Catch ex As Exception
+            RaiseEvent SckError(Me, ex.Message)
+            Exit Sub
+        End Try
         If _PORT <> st.Port OrElse Not clsTxCam.SameHost(_IP, st.Host) Then
             RaiseEvent SckError(Me, String.Format("No connection could be made to {0}:{1}", _IP, _PORT))
             Exit Sub

@@ -106,6 +106,8 @@ Public Class ViewerTests
         Assert.Equal("62.50%", uc.lblRecRange.Text)
         Assert.Equal(Color.Red, uc.btnAlarm2.BackColor)
         Assert.Equal(Color.Silver, uc.btnAlarm3.BackColor)
+        Assert.True(uc.picSensor2.Visible)
+        Assert.False(uc.picSensor3.Visible)
         Assert.True(WaitFor(Function() uc.btnLight0.BackColor = Color.Lime))
         Assert.NotEqual(Color.Lime, uc.btnLight1.BackColor)
 
