@@ -110,6 +110,7 @@ Public Class ViewerTests
         Assert.False(uc.picSensor3.Visible)
         Assert.True(WaitFor(Function() uc.btnLight0.BackColor = Color.Lime))
         Assert.NotEqual(Color.Lime, uc.btnLight1.BackColor)
+        Assert.Equal("30", uc.btnLight0.Text)
 
         Assert.False(pb.Visible)
         ShowBook(uc).btnDisConnect.PerformClick()
@@ -117,6 +118,7 @@ Public Class ViewerTests
         Assert.Contains("Disconnect, DVR-3531", uc.lblVsdrInfo.Text)
         Assert.Equal("", clsAppIni.VsdrLastIPAddr)
         Assert.False(uc.pnlHdd.Visible)
+        Assert.Equal("1", uc.btnLight0.Text)
         uc.Dispose()
     End Sub
 
