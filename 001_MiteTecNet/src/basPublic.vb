@@ -55,6 +55,9 @@ Module basPublic
             Try
                 Dim pTable As Process = Process.GetProcessById(_APP_PID)
                 Dim hWnd As IntPtr = pTable.MainWindowHandle
+                ' Mono gives every process a zero main window handle: there the copy-data channel
+                ' (stubs/lunLib clsAPI) is keyed by the host's process id.
+                If hWnd = IntPtr.Zero AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then hWnd = New IntPtr(_APP_PID)
                 ' A process without a main window has a zero handle and is sent nothing.
                 If (hWnd <> IntPtr.Zero) Then
                     Dim _info As New clsCopyDataInfo.stUserActionInfo

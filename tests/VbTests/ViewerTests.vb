@@ -204,8 +204,42 @@ Public Class ViewerTests
         frm.Show()
         Assert.True(WaitFor(Function() Not IsNothing(basPublic.my3531) AndAlso basPublic.my3531.IsConnected))
 
+        ' The host named by /PID is this process: the Exit action arrives in its copy-data folder.
+        basPublic._APP_PID = Process.GetCurrentProcess().Id
+        Dim inbox As String = IO.Path.Combine(clsAPI.CopyDataFolder, basPublic._APP_PID.ToString)
+        If IO.Directory.Exists(inbox) Then IO.Directory.Delete(inbox, True)
         frm.myUcVsdrNet.btn_MouseUp(frm.myUcVsdrNet.btnExit, Nothing)
+        basPublic._APP_PID = 0
         Assert.True(WaitFor(Function() frm.IsDisposed OrElse Not frm.Visible))
         Assert.Null(basPublic.my3531)
+        Dim msgs() As String = IO.Directory.GetFiles(inbox, "*.cds")
+        Dim info As clsCopyDataInfo.stUserActionInfo
+        Using fs As IO.FileStream = IO.File.OpenRead(msgs.Last())
+            info = CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), clsCopyDataInfo.stUserActionInfo)
+        End Using
+        Assert.Equal(clsCopyDataInfo.enumUserActionType.Exit, info.LogType)
+    End Sub
+
+    ''' <summary>The language box applies the chosen language to the main screen and phone book and remembers it.</summary>
+    <Fact>
+    Public Sub LanguageChoice_AppliesAndIsRemembered()
+        Dim langDir As String = IO.Path.Combine(_Dir, "Lang")
+        IO.Directory.CreateDirectory(langDir)
+        IO.File.WriteAllText(IO.Path.Combine(langDir, "LangMenu.ini"), "CurrentLang=0" & vbCrLf & "English=English.lng" & vbCrLf & "Deutsch=De.lng" & vbCrLf)
+        IO.File.WriteAllText(IO.Path.Combine(langDir, "De.lng"), "[frmPhoneBook]" & vbCrLf & "btnDisConnect=Auflegen" & vbCrLf)
+        IO.File.Delete(IO.Path.Combine(langDir, "English.lng"))
+        basPublic.MultiLang = New clsMultiLang(langDir)
+        Dim uc As ucVsdrNet = NewMain()
+        Dim pb As frmPhoneBook = ShowBook(uc)
+
+        uc.cboLang.SelectedIndex = 1
+        Assert.Equal("Auflegen", pb.btnDisConnect.Text)
+        Dim again As New clsMultiLang(langDir)
+        again.LoadLangMenu()
+        Assert.Equal(1, again.CurrentLang)
+
+        uc.cboLang.SelectedIndex = 0
+        Assert.Equal("Hang Up", pb.btnDisConnect.Text)
+        basPublic.MultiLang = New clsMultiLang
     End Sub
 End Class
