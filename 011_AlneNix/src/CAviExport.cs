@@ -285,7 +285,7 @@ namespace AlneNix
             CAvi.AVIErrCodes rt = CAvi.AVIErrCodes.AVIERR_OK;
 
             // 创建 avi 文件
-            rt = CAvi.AVIFileOpen(ref _pAviFile, _FileName, CAvi.OpenModes.OpenCreate | CAvi.OpenModes.OFCreate | CAvi.OpenModes.OpenWrite, 0);
+            rt = CAvi.AVIFileOpen(ref _pAviFile, _FileName, CAvi.OpenModes.OF_CREATE | CAvi.OpenModes.OF_WRITE, 0);
             if (rt == CAvi.AVIErrCodes.AVIERR_OK)
             {
                 // 创建视频流(未设置格式)
@@ -407,6 +407,7 @@ namespace AlneNix
                     if (rt == CAvi.AVIErrCodes.AVIERR_OK)
                     {
                         _FrameIndex++;
+                        _EndTime = frame.Time;
                     }
                 }
                 else if (frame.type == TxEnum.PackageType.Audio)    // 音频帧

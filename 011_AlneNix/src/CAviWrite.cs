@@ -68,7 +68,7 @@ namespace AlneNix
                     {
                         // Opening for append takes the first video stream; its current length
                         // becomes the index of the next frame.
-                        err = CAvi.AVIFileGetStream(_pAviFile, ref _pVideoStream, CAvi.StreamTypes.streamtypeVIDEO, 0);
+                        err = CAvi.AVIFileGetStream(_pAviFile, ref _pVideoStream, (int)CAvi.StreamTypes.streamtypeVIDEO, 0);
                         if (err == CAvi.AVIErrCodes.AVIERR_OK)
                         {
                             _VideoStreamLength = CAvi.AVIStreamLength(_pVideoStream);

@@ -133,7 +133,6 @@ namespace AlneNix
         private byte[] GetResponseAliveExCMD(CBroadCastUDP udp)
         {
             byte[] cmd = null;
-            Guid NICGUID = new Guid(udp.NIC.ni.Id);
 
             System.Net.IPEndPoint epTCPServer = new System.Net.IPEndPoint(udp.NIC.bindEP.Address, CGlobal.Config.Basic.TCPListenPort);
             byte DHCP = 0;

@@ -340,7 +340,7 @@ namespace AlneNix
 
             if (bSave)
             {
-                this.Save();
+                config.Save();
             }
         }
         private bool Deserialize(ref CConfig config)

@@ -9,7 +9,7 @@ using libTools;
 
 using libRTSPClient;
 using TxStruct;
-using TxEnum;
+using static TxEnum;
 
 namespace AlneNix
 {

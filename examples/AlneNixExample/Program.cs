@@ -1,0 +1,108 @@
+// A caller of the AlneNix library: each step does one of its jobs on this machine (loopback only).
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Net;
+using System.Net.Sockets;
+using System.Runtime.InteropServices;
+using System.Threading;
+using AlneNix;
+
+class Program
+{
+    static readonly byte[] SPS = { 0, 0, 0, 1, 0x67, 0x42, 0xC0, 0x28, 0xDA, 0x01, 0xE0, 0x08, 0x9F, 0x95, 0, 0, 0, 1, 0x68, 0xCE, 0x3C, 0x80 };
+
+    static byte[] Frame(bool key)
+    {
+        byte[] slice = key ? new byte[] { 0, 0, 0, 1, 0x65, 0x88, 0x84, 0x21 } : new byte[] { 0, 0, 0, 1, 0x41, 0x9A, 0x02, 0x13 };
+        byte[] b = new byte[(key ? SPS.Length : 0) + slice.Length];
+        if (key) SPS.CopyTo(b, 0);
+        slice.CopyTo(b, b.Length - slice.Length);
+        return b;
+    }
+
+    static void Main(string[] args)
+    {
+        string dir = AppDomain.CurrentDomain.BaseDirectory;
+
+        // Configuration: config.xml beside the program.
+        CGlobal.Config.Load(ref CGlobal.Config);
+        CGlobal.Config.Basic.DeviceName = "Example NVR";
+        CGlobal.Config.nic.Name = "lo";
+        CGlobal.Config.Save();
+        Console.WriteLine("config: {0} ({1} channels) in {2}", CGlobal.Config.Basic.DeviceName, CGlobal.Config.WorkMacList.Count, Path.Combine(dir, "config.xml"));
+
+        // Recording: frames of channel 1 to an AVI file on the drive "records", with its row in NVRDB.db.
+        CGlobal.HDDs.Add(new TxStruct.HDDInfo { SerialNumber = 1, Driver = Path.Combine(dir, "records"), Online = true });
+        CAviWriteMgr.Init();
+        CAviWriteMgr.DataPackage dp = new CAviWriteMgr.DataPackage { mac = "001122AABBCC", RecNo = 1, CameraName = "Gate", FrameQueue = new Queue<CNVRRecChannel.FramePackage>() };
+        int now = (int)CNVRTime.DateTimeToTimeStamp(DateTime.UtcNow);
+        for (int i = 0; i < 50; i++)
+        {
+            dp.FrameQueue.Enqueue(new CNVRRecChannel.FramePackage { Data = Frame(i % 25 == 0), IsKeyFrame = i % 25 == 0, UTCTime = now + i / 25, FrameType = CNVRRecChannel.enumFrameType.MasterStrm });
+        }
+        CAviWriteMgr.Add(dp);
+        while (CAviWriteMgr.WriteQueueCount > 0) Thread.Sleep(50);
+        CAviWriteMgr.Release();
+        CAviWriteMgr.ThreadWrite.Join();
+        foreach (string f in Directory.GetFiles(Path.Combine(dir, "records", CGlobal.Config.NVRHDLabel), "*.avi"))
+            Console.WriteLine("recorded: {0} ({1} bytes)", f, new FileInfo(f).Length);
+
+        // Export: H.264 video, audio from ADPCM, PCMA and PCMU, one caption per frame.
+        string clip = Path.Combine(dir, "clip.avi");
+        CAviExport export = new CAviExport(clip);
+        Console.WriteLine("export open: {0}", export.Open("001122AABBCC", 25, 1920, 1080));
+        for (int i = 0; i < 25; i++)
+        {
+            TxStruct.FramePackage v = new TxStruct.FramePackage { type = TxEnum.PackageType.Video, IsKeyFrame = i == 0, data = Frame(i == 0), Time = now + i / 5 };
+            "Gate".CopyTo(0, v.Tail.CameraName, 0, 4);
+            export.Write(v);
+            TxEnum.RecAudioCodec codec = (TxEnum.RecAudioCodec)(i % 3);
+            byte[] audio = new byte[codec == TxEnum.RecAudioCodec.ADPCM ? 178 : 160];
+            TxStruct.FramePackage a = new TxStruct.FramePackage { type = TxEnum.PackageType.Audio, data = audio, Time = v.Time };
+            a.Tail.FormatMap = (byte)codec;
+            export.Write(a);
+        }
+        export.isSpot = args.Length > 0 && args[0] == "spot";
+        export.Close();
+        Console.WriteLine("exported: {0} ({1} bytes), end time {2}", clip, new FileInfo(clip).Length, CNVRTime.TimeStampToFormat(export.EndTime, "yyyy-MM-dd HH:mm:ss"));
+
+        // Discovery: a device at 127.0.0.2 asks who is there; the recorder on lo answers it.
+        CBroadCastMgr bc = new CBroadCastMgr(CTxUDPDefine.TypeIDs.NVR);
+        bc.IsResponseAlive = true;
+        bc.OnDeviceResponse += (nic, info) => Console.WriteLine("device: {0} {1}:{2}", info.mac, info.ip, info.port);
+        using (UdpClient device = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.2"), 6750)))
+        {
+            device.Client.ReceiveTimeout = 3000;
+            byte[] query = CTxUDPCmd.QueryDevice(CTxUDPDefine.TypeIDs.VideoServer, new IPEndPoint(IPAddress.Parse("127.0.0.2"), 6750), new byte[] { 0, 0x11, 0x22, 0xAA, 0xBB, 0xCC });
+            device.Send(query, query.Length, new IPEndPoint(IPAddress.Loopback, 6750));
+            for (int i = 0; i < 2; i++)
+            {
+                IPEndPoint from = null;
+                byte[] reply = device.Receive(ref from);
+                CTxUDPParser.ResponseInfo info = CTxUDPParser.Parse(reply, reply.Length);
+                Console.WriteLine("reply from {0}: {1} TCP {2}:{3}", from, info.ResponseCMD, info.ip, info.port);
+            }
+        }
+        bc.Dispose();
+
+        // Time.
+        TimeZoneInformation tzi = CNVRTime.GetTimeZone();
+        Console.WriteLine("time zone: {0} bias {1} min; {2} = {3}", tzi.standardName, tzi.bias, now, CNVRTime.TimeStampToFormat(now, "yyyy-MM-dd HH:mm:ss"));
+
+        // Salted hash.
+        string hash = CSimpleHash.ComputeHash("admin", "SHA256", null);
+        Console.WriteLine("hash: {0} verify {1} / wrong {2}", hash, CSimpleHash.VerifyHash("admin", "SHA256", hash), CSimpleHash.VerifyHash("admim", "SHA256", hash));
+
+        // H.264 decode: the picture size of a key frame.
+        CH264 h264 = new CH264();
+        h264.Open();
+        byte[] key = Frame(true);
+        IntPtr data = Marshal.AllocHGlobal(key.Length), bih = Marshal.AllocHGlobal(40), bits = Marshal.AllocHGlobal(1920 * 1080 * 3);
+        Marshal.Copy(key, 0, data, key.Length);
+        int n = h264.Decode(data, key.Length, bih, bits, 1920 * 1080 * 3, 0, false);
+        Console.WriteLine("decoded: {0}x{1}, {2} bytes", Marshal.ReadInt32(bih, 4), Marshal.ReadInt32(bih, 8), n);
+        h264.Close();
+        Marshal.FreeHGlobal(data); Marshal.FreeHGlobal(bih); Marshal.FreeHGlobal(bits);
+    }
+}
