@@ -4,8 +4,9 @@
  * (RIFF) files with only the calls AlneNix makes: open/create a file, get/create streams, set a
  * stream's format, write samples, read samples, stream length and info, release.
  * An opened file's samples stay in the file until they are read; new samples are kept in memory.
- * On the last release of a file opened for writing with changes, the whole file is written out
- * again (hdrl, movi, idx1), samples in the order they were written.
+ * On the last release of a file opened for writing with changes, new samples that were only
+ * appended to a file laid out as this one writes them (movi, then idx1 last) go on at its end;
+ * otherwise the whole file is written out again (hdrl, movi, idx1), samples in the order written.
  */
 #include <stdint.h>
 #include <stdio.h>
@@ -56,6 +57,7 @@ struct AviFile;
 typedef struct {
     struct AviFile *file;
     int index;
+    long strh;        /* offset of the opened file's strh data */
     AVISTREAMINFOW info;
     uint8_t *format;
     int formatSize;
@@ -71,6 +73,11 @@ typedef struct AviFile {
     uint64_t nextSeq;
     AviStream *streams[MAX_STREAMS];
     int nstreams;
+    /* the opened file's layout, and whether new samples can go on at its end */
+    int appendOnly;
+    long avih, moviSize, movi, idx1, riffEnd;
+    uint32_t idx1Size;
+    int opened[MAX_STREAMS];
 } AviFile;
 
 static uint32_t fcc(const char *s) { return (uint32_t)s[0] | (uint32_t)s[1] << 8 | (uint32_t)s[2] << 16 | (uint32_t)s[3] << 24; }
@@ -133,7 +140,8 @@ static int parse(AviFile *af)
     long riffEnd = (long)rd32(f) + 8;
     if (rd32(f) != fcc("AVI ")) return 0;
     AviStream *cur = NULL;
-    long pos = 12, idx1 = -1, idx1Size = 0;
+    long pos = 12, idx1 = -1, idx1Size = 0, moviEnd = -1;
+    int relative = -1;
     long listEnds[8];
     int depth = 0;
     while (pos + 8 <= riffEnd) {
@@ -143,11 +151,14 @@ static int parse(AviFile *af)
         if (id == fcc("LIST")) {
             uint32_t type = rd32(f);
             if (type == fcc("strl")) cur = new_stream(af);
+            if (type == fcc("movi")) { af->moviSize = pos + 4; af->movi = pos + 8; moviEnd = pos + 8 + size; }
             if (depth < 8) listEnds[depth++] = pos + 8 + size + (size & 1);
             pos += 12;
         } else {
             long data = pos + 8;
+            if (id == fcc("avih")) af->avih = data;
             if (id == fcc("strh") && cur) {
+                cur->strh = data;
                 uint8_t b[56] = {0};
                 fread(b, 1, size < 56 ? size : 56, f);
                 uint32_t *u = (uint32_t *)b;
@@ -169,6 +180,8 @@ static int parse(AviFile *af)
             } else if (id == fcc("idx1")) {
                 idx1 = data;
                 idx1Size = size;
+                af->idx1 = pos;
+                af->idx1Size = size;
             } else {
                 char c0 = (char)(id & 0xff), c1 = (char)(id >> 8 & 0xff);
                 if (c0 >= '0' && c0 <= '9' && c1 >= '0' && c1 <= '9' && (id >> 16 & 0xffff) != ('i' | 'x' << 8)) {
@@ -184,13 +197,16 @@ static int parse(AviFile *af)
         int next[MAX_STREAMS] = {0};
         fseek(f, idx1, SEEK_SET);
         for (long i = 0; i < idx1Size / 16; i++) {
-            uint32_t id = rd32(f), flags = rd32(f);
-            rd32(f);
+            uint32_t id = rd32(f), flags = rd32(f), off = rd32(f);
             rd32(f);
             char c0 = (char)(id & 0xff), c1 = (char)(id >> 8 & 0xff);
             if ((flags & AVIIF_LIST) || c0 < '0' || c0 > '9' || c1 < '0' || c1 > '9') continue;
             int n = (c0 - '0') * 10 + (c1 - '0');
-            if (n < af->nstreams && next[n] < af->streams[n]->count) af->streams[n]->samples[next[n]++].flags = flags;
+            if (n < af->nstreams && next[n] < af->streams[n]->count) {
+                Sample *p = &af->streams[n]->samples[next[n]++];
+                p->flags = flags;
+                if (relative < 0) relative = (long)off + af->movi + 8 == p->offset;
+            }
         }
     } else {
         for (int i = 0; i < af->nstreams; i++)
@@ -200,6 +216,11 @@ static int parse(AviFile *af)
     for (int i = 0; i < af->nstreams; i++)
         for (int j = 0; j < af->streams[i]->count; j++) af->streams[i]->samples[j].seq = (uint64_t)af->streams[i]->samples[j].offset;
     af->nextSeq = (uint64_t)riffEnd;
+    fseek(f, 0, SEEK_END);
+    af->riffEnd = riffEnd;
+    af->appendOnly = relative != 0 && idx1 >= 0 && af->movi > 0 && moviEnd == af->idx1
+        && af->idx1 + 8 + (long)af->idx1Size == riffEnd && ftell(f) == riffEnd && !(af->idx1Size & 1);
+    for (int i = 0; i < af->nstreams; i++) af->opened[i] = af->streams[i]->count;
     return 1;
 }
 
@@ -221,6 +242,56 @@ static void chunk_id(AviStream *s, char *id)
     if (s->info.fccType == fcc("vids")) memcpy(id + 2, "dc", 2);
     else if (s->info.fccType == fcc("auds")) memcpy(id + 2, "wb", 2);
     else memcpy(id + 2, "tx", 2);
+}
+
+/* Writes the new samples over the old idx1, then idx1 with them, and sets the sizes and lengths. */
+static int append(AviFile *af)
+{
+    FILE *f = fopen(af->path, "r+b");
+    if (!f) return 0;
+    uint8_t *idx = malloc(af->idx1Size ? af->idx1Size : 1);
+    int ok = fseek(f, af->idx1 + 8, SEEK_SET) == 0 && fread(idx, 1, af->idx1Size, f) == af->idx1Size;
+    int total = 0;
+    for (int i = 0; i < af->nstreams; i++) total += af->streams[i]->count - af->opened[i];
+    Sample **order = malloc((total ? total : 1) * sizeof(Sample *));
+    AviStream **owner = malloc((total ? total : 1) * sizeof(AviStream *));
+    uint32_t *offsets = malloc((total ? total : 1) * sizeof(uint32_t));
+    int k = 0;
+    for (int i = 0; i < af->nstreams; i++)
+        for (int j = af->opened[i]; j < af->streams[i]->count; j++) order[k++] = &af->streams[i]->samples[j];
+    qsort(order, total, sizeof(Sample *), cmp_seq);
+    for (k = 0; k < total; k++)
+        for (int i = 0; i < af->nstreams; i++)
+            if (order[k] >= af->streams[i]->samples && order[k] < af->streams[i]->samples + af->streams[i]->count) owner[k] = af->streams[i];
+    fseek(f, af->idx1, SEEK_SET);
+    for (k = 0; k < total && ok; k++) {
+        char id[4];
+        chunk_id(owner[k], id);
+        offsets[k] = (uint32_t)(ftell(f) - af->movi);
+        fwrite(id, 1, 4, f); wr32(f, order[k]->size); fwrite(order[k]->data, 1, order[k]->size, f);
+        if (order[k]->size & 1) fputc(0, f);
+    }
+    long idx1 = ftell(f);
+    fwrite("idx1", 1, 4, f); wr32(f, af->idx1Size + (uint32_t)total * 16); fwrite(idx, 1, af->idx1Size, f);
+    for (k = 0; k < total; k++) {
+        char id[4];
+        chunk_id(owner[k], id);
+        fwrite(id, 1, 4, f); wr32(f, order[k]->flags); wr32(f, offsets[k]); wr32(f, order[k]->size);
+    }
+    patch32(f, 4, (uint32_t)(ftell(f) - 8));
+    patch32(f, af->moviSize, (uint32_t)(idx1 - af->moviSize - 4));
+    int video = 0;
+    for (int i = 0; i < af->nstreams; i++) {
+        AviStream *s = af->streams[i];
+        if (s->strh) patch32(f, s->strh + 32, stream_length(s));
+        if (af->avih && s->info.fccType == fcc("vids") && !video++) patch32(f, af->avih + 16, (uint32_t)s->count);
+    }
+    free(idx);
+    free(order);
+    free(owner);
+    free(offsets);
+    ok = ok && !ferror(f);
+    return (fclose(f) == 0) && ok;
 }
 
 static int save(AviFile *af)
@@ -357,7 +428,7 @@ uint32_t AVIFileRelease(AviFile *af)
 {
     if (!af || --af->refs > 0) return af ? (uint32_t)af->refs : 0;
     uint32_t rt = AVIERR_OK;
-    if (af->writable && af->dirty && !save(af)) rt = AVIERR_FILEWRITE;
+    if (af->writable && af->dirty && !(af->appendOnly ? append(af) : save(af))) rt = AVIERR_FILEWRITE;
     free_file(af);
     return rt;
 }
@@ -386,6 +457,7 @@ uint32_t AVIFileCreateStream(AviFile *af, AviStream **pps, AVISTREAMINFOW *psi)
     s->info = *psi;
     s->info.dwLength = 0;
     af->dirty = 1;
+    af->appendOnly = 0;
     af->refs++;
     *pps = s;
     return AVIERR_OK;
@@ -406,6 +478,7 @@ uint32_t AVIStreamSetFormat(AviStream *s, int lPos, const void *fmt, int cbForma
     memcpy(s->format, fmt, cbFormat);
     s->formatSize = cbFormat;
     s->file->dirty = 1;
+    s->file->appendOnly = 0;
     return AVIERR_OK;
 }
 
@@ -419,6 +492,7 @@ uint32_t AVIStreamWrite(AviStream *s, int lStart, int lSamples, const void *buf,
     memcpy(data, buf, cb);
     if (s->info.dwSampleSize == 0 && lStart >= 0 && lStart < s->count) {
         Sample *p = &s->samples[lStart];
+        if (lStart < s->file->opened[s->index]) s->file->appendOnly = 0;
         s->bytes += (uint64_t)cb - p->size;
         free(p->data);
         p->data = data;
