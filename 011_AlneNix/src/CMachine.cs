@@ -15,7 +15,6 @@ namespace AlneNix
             TxStruct.NICInfo info = new TxStruct.NICInfo();
             info.Name = name;
             info.IP = "0.0.0.0";
-            info.Mask = "0.0.0.0";
             info.Gateway = "0.0.0.0";
             foreach (NetworkInterface ni in NetworkInterface.GetAllNetworkInterfaces())
             {
@@ -29,10 +28,6 @@ namespace AlneNix
                     if (ua.Address.AddressFamily == AddressFamily.InterNetwork)
                     {
                         info.IP = ua.Address.ToString();
-                        if (ua.IPv4Mask != null)
-                        {
-                            info.Mask = ua.IPv4Mask.ToString();
-                        }
                         break;
                     }
                 }

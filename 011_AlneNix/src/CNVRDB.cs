@@ -165,7 +165,6 @@ namespace AlneNix
         private static DBErrCode MarkOpen(SqliteConnection conn, TxStruct.DBFileInfo fi, int RecNo, string mac, string CameraName)
         {
             fi.RecNo = RecNo;
-            fi.MAC = mac;
             fi.OpenFlag = true;
             using (SqliteCommand cmd = Command(conn, "update T_file set Open=1, RecNo=@RecNo, MAC=@MAC, CameraName=@CameraName where SN=@SN and FileName=@FileName",
                 "@RecNo", RecNo, "@MAC", mac, "@CameraName", CameraName, "@SN", (long)fi.SerialNumber, "@FileName", fi.FileName))

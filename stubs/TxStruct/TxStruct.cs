@@ -47,7 +47,6 @@ namespace TxStruct
         public int SlaveTime;
         public bool OpenFlag;
         public int RecNo;
-        public string MAC;
         public int AviFrameIndex;
     }
 
@@ -83,7 +82,6 @@ namespace TxStruct
     {
         public string Name = "";
         public string IP = "";
-        public string Mask = "";
         public string Gateway = "";
         public bool DHCPEnabled;
     }

@@ -136,6 +136,7 @@ namespace CsTests
             }
             CGlobal.HDDs.Clear();
             CGlobal.Config.NVRDB = "";
+            Directory.Delete(dir, true);
         }
 
         static CAviExport ExportClip(string file, int t0)
