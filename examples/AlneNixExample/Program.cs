@@ -21,6 +21,39 @@ class Program
         return b;
     }
 
+    /// <summary>
+    /// The frames of an H.264 Annex B file: each slice with the NAL units before it.
+    /// </summary>
+    static List<byte[]> ReadFrames(string file)
+    {
+        List<byte[]> frames = new List<byte[]>();
+        byte[] b = File.ReadAllBytes(file);
+        int start = 0;
+        for (int i = 0; i + 4 < b.Length; i++)
+        {
+            if (b[i] != 0 || b[i + 1] != 0 || b[i + 2] != 1) continue;
+            int type = b[i + 3] & 0x1f, next = i + 3;
+            while (next + 3 < b.Length && !(b[next] == 0 && b[next + 1] == 0 && b[next + 2] == 1)) next++;
+            if (next + 3 >= b.Length) next = b.Length;
+            else if (b[next - 1] == 0) next--;
+            if (type == 1 || type == 5)
+            {
+                frames.Add(new byte[next - start]);
+                Array.Copy(b, start, frames[frames.Count - 1], 0, next - start);
+                start = next;
+            }
+            i = next - 1;
+        }
+        return frames;
+    }
+
+    static bool IsKey(byte[] f)
+    {
+        for (int i = 0; i + 3 < f.Length; i++)
+            if (f[i] == 0 && f[i + 1] == 0 && f[i + 2] == 1 && (f[i + 3] & 0x1f) == 5) return true;
+        return false;
+    }
+
     static void Main(string[] args)
     {
         string dir = AppDomain.CurrentDomain.BaseDirectory;
@@ -48,13 +81,16 @@ class Program
         foreach (string f in Directory.GetFiles(Path.Combine(dir, "records", CGlobal.Config.NVRHDLabel), "*.avi"))
             Console.WriteLine("recorded: {0} ({1} bytes)", f, new FileInfo(f).Length);
 
-        // Export: H.264 video, audio from ADPCM, PCMA and PCMU, one caption per frame.
+        // Export: H.264 video, audio from ADPCM, PCMA and PCMU, one caption per frame; a spot
+        // export (args: spot FILE.h264) takes its frames from an H.264 file and is re-encoded.
         string clip = Path.Combine(dir, "clip.avi");
+        List<byte[]> frames = args.Length > 1 ? ReadFrames(args[1]) : new List<byte[]>();
+        for (int i = frames.Count; i < 25; i++) frames.Add(Frame(i == 0));
         CAviExport export = new CAviExport(clip);
         Console.WriteLine("export open: {0}", export.Open("001122AABBCC", 25, 1920, 1080));
-        for (int i = 0; i < 25; i++)
+        for (int i = 0; i < frames.Count; i++)
         {
-            TxStruct.FramePackage v = new TxStruct.FramePackage { type = TxEnum.PackageType.Video, IsKeyFrame = i == 0, data = Frame(i == 0), Time = now + i / 5 };
+            TxStruct.FramePackage v = new TxStruct.FramePackage { type = TxEnum.PackageType.Video, IsKeyFrame = IsKey(frames[i]), data = frames[i], Time = now + i / 25 };
             "Gate".CopyTo(0, v.Tail.CameraName, 0, 4);
             export.Write(v);
             TxEnum.RecAudioCodec codec = (TxEnum.RecAudioCodec)(i % 3);
@@ -63,7 +99,7 @@ class Program
             a.Tail.FormatMap = (byte)codec;
             export.Write(a);
         }
-        export.isSpot = args.Length > 0 && args[0] == "spot";
+        export.isSpot = args.Length > 1 && args[0] == "spot";
         export.Close();
         Console.WriteLine("exported: {0} ({1} bytes), end time {2}", clip, new FileInfo(clip).Length, CNVRTime.TimeStampToFormat(export.EndTime, "yyyy-MM-dd HH:mm:ss"));
 
