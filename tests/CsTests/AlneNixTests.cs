@@ -139,6 +139,56 @@ namespace CsTests
             Directory.Delete(dir, true);
         }
 
+        static void Record(int recNo, int t0, int count)
+        {
+            CAviWriteMgr.DataPackage dp = new CAviWriteMgr.DataPackage { mac = "001122AABBCC", RecNo = recNo, CameraName = "Gate", FrameQueue = new Queue<CNVRRecChannel.FramePackage>() };
+            for (int i = 0; i < count; i++)
+            {
+                dp.FrameQueue.Enqueue(new CNVRRecChannel.FramePackage { Data = new byte[100], IsKeyFrame = true, UTCTime = t0 + i, FrameType = CNVRRecChannel.enumFrameType.MasterStrm });
+            }
+            CAviWriteMgr.Add(dp);
+            for (int w = 0; w < 200 && CAviWriteMgr.WriteQueueCount > 0; w++) System.Threading.Thread.Sleep(25);
+        }
+
+        [Fact]
+        public void FullFileMovesOnAndFullDriveRecyclesTheOldestFile()
+        {
+            string dir = TempDir();
+            CGlobal.Config.NVRDB = Path.Combine(dir, "NVRDB.db");
+            CGlobal.Config.BaseFileSize = 5 * (100 + 24);
+            CGlobal.HDDs.Clear();
+            CGlobal.HDDs.Add(new TxStruct.HDDInfo { SerialNumber = 1, Driver = dir, Online = true });
+            CAviWriteMgr.Init();
+            try
+            {
+                Record(2, 1000, 12);
+                CGlobal.SetHDStatus(dir, TxEnum.HDStatus.Full);
+                Record(2, 2000, 4);
+            }
+            finally
+            {
+                CAviWriteMgr.Release();
+                CAviWriteMgr.ThreadWrite.Join();
+                CGlobal.Config.BaseFileSize = new CConfig().BaseFileSize;
+            }
+            List<string> rows = new List<string>();
+            using (SqliteConnection conn = new SqliteConnection("Data Source=" + CGlobal.Config.NVRDB))
+            {
+                conn.Open();
+                SqliteDataReader r = new SqliteCommand("select FileName, Status, StartTime, EndTime from T_file order by FileName", conn).ExecuteReader();
+                while (r.Read())
+                {
+                    rows.Add(string.Format("{0} {1}-{2}", (TxEnum.FileStatus)r.GetInt32(1), r.GetInt32(2), r.GetInt32(3)));
+                    if (rows.Count == 1)
+                        Assert.Single(ReadStream(Path.Combine(dir, CGlobal.Config.NVRHDLabel, r.GetString(0)), CAvi.StreamTypes.streamtypeVIDEO));
+                }
+            }
+            Assert.Equal(new List<string> { "Used 2003-0", "Full 1005-1009", "Full 1010-2002" }, rows);
+            CGlobal.HDDs.Clear();
+            CGlobal.Config.NVRDB = "";
+            Directory.Delete(dir, true);
+        }
+
         static CAviExport ExportClip(string file, int t0)
         {
             CAviExport export = new CAviExport(file);
