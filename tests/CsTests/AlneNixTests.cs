@@ -25,11 +25,20 @@ namespace CsTests
             return b;
         }
 
+        /// <summary>
+        /// A new folder in alnenix-tests under the temp folder; RemoveTempDirs removes them all
+        /// with whatever the code put beside them.
+        /// </summary>
         static string TempDir()
         {
-            string dir = Path.Combine(Path.GetTempPath(), "alnenix-" + Guid.NewGuid().ToString("N"));
+            string dir = Path.Combine(Path.GetTempPath(), "alnenix-tests", Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
             return dir;
+        }
+
+        static void RemoveTempDirs()
+        {
+            Directory.Delete(Path.Combine(Path.GetTempPath(), "alnenix-tests"), true);
         }
 
         /// <summary>
@@ -136,7 +145,7 @@ namespace CsTests
             }
             CGlobal.HDDs.Clear();
             CGlobal.Config.NVRDB = "";
-            Directory.Delete(dir, true);
+            RemoveTempDirs();
         }
 
         static void Record(int recNo, int t0, int count)
@@ -186,7 +195,7 @@ namespace CsTests
             Assert.Equal(new List<string> { "Used 2003-0", "Full 1005-1009", "Full 1010-2002" }, rows);
             CGlobal.HDDs.Clear();
             CGlobal.Config.NVRDB = "";
-            Directory.Delete(dir, true);
+            RemoveTempDirs();
         }
 
         static CAviExport ExportClip(string file, int t0)
@@ -230,7 +239,7 @@ namespace CsTests
             string caption = "[" + new DateTime(2024, 5, 6, 7, 8, 10, DateTimeKind.Utc).ToLocalTime().ToString("yyyy-MM-dd HH:mm:ss") + " Gate]";
             Assert.Equal(129, text[1].Length);
             Assert.Equal(caption, Encoding.Default.GetString(text[1]).TrimEnd('\0'));
-            Directory.Delete(dir, true);
+            RemoveTempDirs();
         }
 
         [Fact]
@@ -239,7 +248,7 @@ namespace CsTests
             string dir = TempDir();
             CAviExport export = ExportClip(Path.Combine(dir, "clip.avi"), 1700000000);
             Assert.Equal(1700000002, export.EndTime);
-            Directory.Delete(dir, true);
+            RemoveTempDirs();
         }
 
         [Fact]
