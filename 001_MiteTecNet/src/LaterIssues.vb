@@ -8,23 +8,6 @@ Partial Public Class frmLog3531
     End Sub
 End Class
 
-Partial Public Class frmSetup3531
-    Private Sub AddDvr3531Handler()
-    End Sub
-    Private Sub DelDvr3531Handler()
-    End Sub
-    Private Sub ShowDvrRecordingAlarmType(ByVal chNo As Byte)
-    End Sub
-    Private Function ChkDvrPrePostSecDiff(ByVal chNo As Byte) As Boolean
-        Return False
-    End Function
-    Private Function ChkDvrScAlarmTypeDiff(ByVal chNo As Byte) As Boolean
-        Return False
-    End Function
-    Private Sub ScheduleClear(ByVal Prefix As String, ByVal Page As TabPage)
-    End Sub
-End Class
-
 Partial Public Class frmQryNcrLog
     Private Sub ShowTimeRange()
     End Sub

@@ -464,7 +464,7 @@ Public Class MotionLabel
                 Dim gfx As Graphics = lbl.CreateGraphics
                 Dim mSize As SizeF = gfx.MeasureString(Str, fnt, lbl.ClientSize, StringFormat.GenericDefault)
                 Dim rC As New Rectangle(CInt((lbl.Width - mSize.Width) / 2), CInt((lbl.Height - mSize.Height) / 2), CInt(mSize.Width), CInt(mSize.Height))
-                gp.AddString(Str, lblFnt.FontFamily, CInt(lblFnt.Style), fs, rC, StringFormat.GenericDefault)
+                gp.AddString(Str, fnt.FontFamily, CInt(fnt.Style), fs, rC, StringFormat.GenericDefault)
             End If
             lbl.Region = New Region(gp)
             gp.Dispose()

@@ -6,7 +6,7 @@ Imports MiteTec.Net.basPublic
 Partial Public Class frmSetup3531
     Inherits System.Windows.Forms.Form
 
-    Private Sub Sc_CancelSchedule(ByVal sender As Object, ByVal StTime As String, ByVal EndTime As String)
+    Private Sub Sc_CancelSchedule(ByVal sender As Object, ByVal StTime As String, ByVal EndTime As String) Handles Sc0.CancelSchedule, Sc1.CancelSchedule, Sc2.CancelSchedule, Sc3.CancelSchedule, Sc4.CancelSchedule, Sc5.CancelSchedule, Sc6.CancelSchedule
         ' Nothing is deleted unless a device object exists and a channel is selected (-1 means
         ' none).
         If IsNothing(my3531) OrElse _LastCamChNo = -1 Then Exit Sub
@@ -29,7 +29,7 @@ Partial Public Class frmSetup3531
         my3531.DvrInfo.DelSchedule(clsTxCam.enumScType.Normal, _LastCamChNo, tmpWeek, StTimeHour, StTimeMin, EndTimeHour, EndTimeMin)
     End Sub
 
-    Private Sub ScAlm_CancelSchedule(ByVal sender As Object, ByVal StTime As String, ByVal EndTime As String)
+    Private Sub ScAlm_CancelSchedule(ByVal sender As Object, ByVal StTime As String, ByVal EndTime As String) Handles ScAlm0.CancelSchedule, ScAlm1.CancelSchedule, ScAlm2.CancelSchedule, ScAlm3.CancelSchedule, ScAlm4.CancelSchedule, ScAlm5.CancelSchedule, ScAlm6.CancelSchedule
         ' Nothing is deleted unless a device object exists and a channel is selected (-1 means
         ' none).
         If IsNothing(my3531) OrElse _LastCamChNo = -1 Then Exit Sub
@@ -62,7 +62,7 @@ Partial Public Class frmSetup3531
         End If
     End Sub
 
-    Private Sub btnMotionDel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnMotionDel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMotionDel.Click
         If IsNothing(_MotionMgr) Then Exit Sub
         Dim Item As MotionLabel = _MotionMgr.SelectedItem
         If IsNothing(Item) Then Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class frmSetup3531
 
     End Sub
 
-    Private Sub chkMotionAdd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkMotionAdd_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMotionAdd.CheckedChanged
         If IsNothing(_MotionMgr) Then Exit Sub
         _MotionMgr.AddMode = chkMotionAdd.Checked
         If Not IsNothing(my3531) AndAlso _
@@ -96,7 +96,7 @@ Partial Public Class frmSetup3531
         End If
     End Sub
 
-    Private Sub numSensitivity_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub numSensitivity_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles numSensitivity.ValueChanged
         Dim obj As NumericUpDown = CType(sender, NumericUpDown)
         ' TrackBar.Value throws if the number falls outside its Minimum..Maximum, so both controls
         ' need the same range.
@@ -117,7 +117,7 @@ Partial Public Class frmSetup3531
         Me.pnlTypeTw2968.Location() = Me.pnlTypeRtsp.Location()
     End Sub
 
-    Private Sub frmSetup3531_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmSetup3531_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not IsNothing(_MotionMgr) Then
             _MotionMgr.Clear()
             _MotionMgr = Nothing
@@ -175,12 +175,13 @@ Partial Public Class frmSetup3531
         lstNetInfo.Items.AddRange(New String() {gbxNetInfo.Text, gbxDdnsInfo.Text, gbxMailInfo.Text})
     End Sub
 
-    Private Sub frmSetup3531_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmSetup3531_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         IsShow = True
         ' Languages must load before InitItemsLang, because the list texts are copied from labels,
         ' tab pages and group boxes.
         MultiLang.LoadLang(Me)
         initChTypePanel()
+        _pgNightHide = pgNight
         ' Shrinks the tab headers so the pages show without visible tabs.
         tabNetInfo.ItemSize = New Size(0, 1)
         tabAdmin.ItemSize = New Size(0, 1)

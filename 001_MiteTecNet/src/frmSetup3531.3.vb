@@ -317,7 +317,7 @@ Partial Public Class frmSetup3531
 
 #Region "[3531] CH Basic Begin"
 
-    Private Sub lstCam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstCam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstCam.SelectedIndexChanged
         If _DontQry = False Then
             If _LastCamChNo <> -1 Then
                 If ChkDvrCamInfoDiff(CType(_LastCamChNo, Byte)) = True Then
@@ -394,7 +394,7 @@ Partial Public Class frmSetup3531
         End If
     End Sub
 
-    Private Sub lstScCam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstScCam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstScCam.SelectedIndexChanged
         ' Unlike the camera list, this prompt runs without a connection check, and only when a
         ' previous channel is known.
         If _DontQry = False AndAlso _LastCamChNo <> -1 Then
@@ -424,7 +424,7 @@ Partial Public Class frmSetup3531
         End If
     End Sub
 
-    Private Sub lstScAlmCam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstScAlmCam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstScAlmCam.SelectedIndexChanged
         If _DontQry = False AndAlso _LastCamChNo <> -1 Then
 
             ' The alarm list asks before switching if the alarm schedule, the pre/post seconds, or
@@ -458,7 +458,7 @@ Partial Public Class frmSetup3531
         End If
     End Sub
 
-    Private Sub btnScAllDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScAllDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScAllDay.Click
         If IsNothing(my3531) Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
@@ -490,7 +490,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub btnScAlmAllDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScAlmAllDay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScAlmAllDay.Click
         If IsNothing(my3531) Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
@@ -516,7 +516,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub btnScClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScClear.Click
         If IsNothing(my3531) Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
@@ -526,7 +526,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub btnScAlmClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScAlmClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScAlmClear.Click
         If IsNothing(my3531) Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
@@ -536,7 +536,7 @@ Partial Public Class frmSetup3531
     End Sub
 
     
-    Private Sub btnScApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScApply.Click
         If IsNothing(my3531) Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
         Dim tmpInt As Integer
@@ -556,7 +556,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub btnScAlmApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScAlmApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScAlmApply.Click
         If IsNothing(my3531) Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
         Dim tmpInt As Integer

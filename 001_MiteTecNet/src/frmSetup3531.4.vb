@@ -6,7 +6,7 @@ Imports lunLibCs
 Partial Public Class frmSetup3531
     Inherits System.Windows.Forms.Form
 
-    Private Sub tabSetup_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs)
+    Private Sub tabSetup_Selected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles tabSetup.Selected
         Select Case e.TabPage.Name
             Case pgCamera.Name
                 ' Each camera tab selects the last used channel in its own list. With _LastCamChNo
@@ -326,7 +326,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub txtCamName_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCamName_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCamName.Validated
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
@@ -360,7 +360,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub cboNtscPal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboNtscPal_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboNtscPal.SelectedIndexChanged
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
@@ -422,7 +422,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub cboRecFPS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboRecFPS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRecFPS.SelectedIndexChanged
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
@@ -432,7 +432,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub cboRecMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboRecMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRecMode.SelectedIndexChanged
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
@@ -512,7 +512,7 @@ Partial Public Class frmSetup3531
         End With
     End Sub
 
-    Private Sub chkCamRecordD1Format_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkCamRecordD1Format_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCamRecordD1Format.CheckedChanged
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
@@ -545,14 +545,16 @@ Partial Public Class frmSetup3531
             .vloss_alarm_en = _dvrInfoClone._ChInfo(chNo).vloss_alarm_en
             .osd_en = _dvrInfoClone._ChInfo(chNo).osd_en
             .Tampering_en = _dvrInfoClone._ChInfo(chNo).Tampering_en
+            .Recordd1format_en = _dvrInfoClone._ChInfo(chNo).Recordd1format_en
 
             chkVlossAlarm.Checked = .vloss_alarm_en
             chkOsdDisplay.Checked = .osd_en
             chkCamShield.Checked = .Tampering_en
+            chkCamRecordD1Format.Checked = .Recordd1format_en
         End With
     End Sub
 
-    Private Sub cboFlip_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboFlip_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFlip.SelectedIndexChanged
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
         If _JustShow Then Exit Sub

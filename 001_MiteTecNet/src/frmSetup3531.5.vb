@@ -66,7 +66,7 @@ Partial Public Class frmSetup3531
 #End Region
 
 #Region "== COLOR Related Sub and Functions"
-    Private Sub tbrSat_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tbrSat_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles tbrSat.MouseUp, tbrBri.MouseUp, tbrCon.MouseUp, tbrHue.MouseUp, tbrSensitivity.MouseUp
         '== 處理開機時的設定影像參數 1.Color
         Dim tbrItem As TrackBar = DirectCast(sender, TrackBar)
         Select Case tbrItem.Name
@@ -87,7 +87,7 @@ Partial Public Class frmSetup3531
                 If numSensitivity.Value <> tbrItem.Value Then numSensitivity.Value = tbrItem.Value
         End Select
     End Sub
-    Private Sub numSat_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub numSat_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numSat.ValueChanged, numBri.ValueChanged, numCon.ValueChanged, numHue.ValueChanged
         '== 連動 Tracke bar
         Dim numItem As NumericUpDown = DirectCast(sender, NumericUpDown)
         Select Case numItem.Name
@@ -123,7 +123,7 @@ Partial Public Class frmSetup3531
         my3531.SetDvrVideoColor()
     End Sub
     ''' <summary> 色彩 - 使用預設值按鈕事件 </summary>
-    Private Sub btnDefColor_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnDefColor_Click(sender As System.Object, e As System.EventArgs) Handles btnDefColor.Click
         If IsNothing(my3531) OrElse Not my3531.IsConnected OrElse _LastCamChNo = -1 Then Exit Sub
         ' Setting _JustShow stops the four value changes below from each sending a colour command.
         ' The values are written directly and sent once.
@@ -303,7 +303,8 @@ Partial Public Class frmSetup3531
         End Select
     End Sub
     Private Sub numDayNight_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numDaySha.ValueChanged, numDayGam.ValueChanged, numDaySat.ValueChanged, _
-        numDayBri.ValueChanged, numDayCon.ValueChanged, numDayHue.ValueChanged, numNightSha.ValueChanged, numNightGam.ValueChanged, numNightSat.ValueChanged
+        numDayBri.ValueChanged, numDayCon.ValueChanged, numDayHue.ValueChanged, numNightSha.ValueChanged, numNightGam.ValueChanged, numNightSat.ValueChanged, _
+        numNightBri.ValueChanged, numNightCon.ValueChanged, numNightHue.ValueChanged
         '== 連動 Tracke bar
         Dim numItem As NumericUpDown = DirectCast(sender, NumericUpDown)
         Select Case numItem.Name

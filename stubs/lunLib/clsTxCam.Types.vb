@@ -179,7 +179,7 @@ Partial Public Class clsTxCam
     End Class
 
     ''' <summary>The settings of one channel; _FPS is the rate the channel now sends.</summary>
-    Public Class clsDvrChInfo
+    Partial Public Class clsDvrChInfo
         Public _Name As String = ""
         Public _Enable As Boolean = True
         Public _VinType As enumDvrVinType = enumDvrVinType.TW2968
@@ -194,10 +194,10 @@ Partial Public Class clsTxCam
         Public _FPS As Integer
         Public _RcMode As enumDvrRcMode = enumDvrRcMode.CBR
         Public _MirrorFlip As Integer
-        Public _Brightness As Integer = 128
-        Public _Contrast As Integer = 128
-        Public _Saturation As Integer = 128
-        Public _Hue As Integer = 128
+        Public _Brightness As Integer = 50
+        Public _Contrast As Integer = 50
+        Public _Saturation As Integer = 50
+        Public _Hue As Integer = 50
         Public _day_brightness As Integer = 50
         Public _day_contrast As Integer = 50
         Public _day_saturation As Integer = 50
@@ -264,7 +264,7 @@ Partial Public Class clsTxCam
     End Class
 
     ''' <summary>The recorder's channels and their settings.</summary>
-    Public Class clsDvrInfo
+    Partial Public Class clsDvrInfo
         Public _TotCh As Byte
         Public _ChInfo() As clsDvrChInfo = {}
 

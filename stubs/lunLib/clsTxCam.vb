@@ -188,9 +188,6 @@ Partial Public Class clsTxCam
         End Get
     End Property
 
-    Public Sub GetDvrSetupInfo(ByVal Info As enumDvrSetupInfo)
-    End Sub
-
     ''' <summary>Checks a page password; evnDvrResponsePagePwd answers.</summary>
     Public Sub GetDvrUserAccount(ByVal Page As enumDvrPageInfo, ByVal Pwd As String)
         If Not _IsLogin Then Exit Sub
@@ -281,10 +278,6 @@ Partial Public Class clsTxCam
     End Sub
     Public Sub SetDvrRecSchedule(ByVal ScType As enumScType)
         SaveState()
-    End Sub
-    Public Sub GetMotionCH(ByVal ChNo As Byte)
-    End Sub
-    Public Sub GetDvrDayNightDefColor(ByVal DayOrNight As enumDayOrNight, ByVal ChNo As Integer)
     End Sub
 
     Private Sub SaveState()
