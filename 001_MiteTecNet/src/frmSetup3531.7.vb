@@ -20,7 +20,7 @@ Partial Public Class frmSetup3531
                 lst.Items.Add(my3531.DvrInfo._ChInfo(i)._Name)
             Next
         Next
-        lstCam.SelectedIndex = _LastCamChNo
+        If my3531.MaxCH > 0 Then lstCam.SelectedIndex = 0
     End Sub
 
     Private Sub DelDvr3531Handler()

@@ -23,11 +23,11 @@ Partial Public Class frmSetup3531
     ''' </summary>
     Friend WithEvents _MotionMgr As MotionManager
     ''' <summary>
-    ''' The Boolean flags below start False and the Integer fields start at 0. Code that reads them
-    ''' before its first assignment sees those defaults.
+    ''' The Boolean flags below start False and the Integer fields start at 0, but _LastCamChNo at -1
+    ''' (no channel). Code that reads them before its first assignment sees those defaults.
     ''' </summary>
     Dim _JustShow As Boolean
-    Dim _LastCamChNo As Integer
+    Dim _LastCamChNo As Integer = -1
     Dim _DontQry As Boolean
     Dim _DontCheckAlmAll As Boolean
     Dim _LastAdminPgIndex As Integer

@@ -243,7 +243,7 @@ Partial Public Class clsTxCam
         Public ir_cut_delay_max As Integer = 60
         Public ir_cut_on As Integer = 30
         Public ir_cut_off As Integer = 70
-        Public ir_cut_duty_cycle As Integer = 50
+        Public ir_cut_duty_cycle As Integer = 4
         Public ir_cut_delay As Integer = 5
         Public ir_schedule_start_time As Integer = 18 * 3600
         Public ir_schedule_end_time As Integer = 6 * 3600

@@ -248,6 +248,7 @@ Partial Public Class clsTxCam
         End Get
         Set(ByVal value As clsMotion)
             _State.Motions(ChNo) = value
+            SaveState()
         End Set
     End Property
 
