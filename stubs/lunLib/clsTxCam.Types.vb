@@ -137,8 +137,8 @@ Partial Public Class clsTxCam
         [NEXT]
     End Enum
     Public Enum enumDvrRcMode As Byte
-        CBR
-        VBR
+        CBR = 1
+        VBR = 2
     End Enum
     Public Enum enumVideoSource As Byte
         NTSC

@@ -162,6 +162,7 @@ Public Class Setup3531Tests
         Assert.Equal("CH01", frm.txtCamName.Text)
         Assert.Equal("NTSC", frm.cboNtscPal.SelectedItem)
         Assert.Equal(2048, frm.cboRecBitrate.SelectedItem)
+        Assert.Equal("CBR", frm.cboRecMode.SelectedItem)
     End Sub
 
     <Fact>
