@@ -225,6 +225,16 @@ Public Class Setup3531Tests
     End Sub
 
     <Fact>
+    Public Sub NightPage_HiddenForAChannelWithoutDayNight_AndPutBack()
+        Dim frm As frmSetup3531 = OpenSetup(Sub(st) st.DvrInfo._ChInfo(1).UI_DayNightSetting = False)
+        Assert.True(frm.tabDayNight.TabPages.Contains(frm.pgNight))
+        frm.lstCam.SelectedIndex = 1
+        Assert.False(frm.tabDayNight.TabPages.Contains(frm.pgNight))
+        frm.lstCam.SelectedIndex = 0
+        Assert.Same(frm.pgNight, frm.tabDayNight.TabPages(1))
+    End Sub
+
+    <Fact>
     Public Sub MotionZones_ShowAndSaveWithSensitivity()
         Dim frm As frmSetup3531 = OpenSetup(Sub(st)
                                                 st.Motions(0).Enable = True
