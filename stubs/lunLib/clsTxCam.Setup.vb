@@ -109,14 +109,6 @@ Partial Public Class clsTxCam
         Return (Range.Min + Range.Max) \ 2
     End Function
 
-    ''' <summary>The recorder's MAC address.</summary>
-    Public ReadOnly Property Mac() As String
-        Get
-            If IsNothing(_State) Then Return ""
-            Return _State.Mac
-        End Get
-    End Property
-
     ''' <summary>The recorder's clock now.</summary>
     Public ReadOnly Property DvrTime() As Date
         Get

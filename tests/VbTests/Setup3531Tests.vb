@@ -281,6 +281,9 @@ Public Class Setup3531Tests
         Assert.Equal(1, Saved().DvrInfo._ChInfo(1)._lstRecSC.Count)
         Assert.False(CBool(Calls(frm, "ChkDvrRecScDiff", CByte(1), clsTxCam.enumScType.BaseSc)))
 
+        ' Removing the drawn period takes it out of the channel's schedule.
+        frm.Sc2.delSchedule(String.Format("{0:00}:{1:00}", lst(0)._StHour, lst(0)._StMinute), String.Format("{0:00}:{1:00}", lst(0)._EndHour, lst(0)._EndMinute))
+        Assert.Equal(0, lst.Count)
         frm.btnScAllDay.PerformClick()
         Assert.Equal(7, basPublic.my3531.DvrInfo._ChInfo(1)._lstRecSC.Count)
         frm.btnDvrRecInfoCancel.PerformClick()
