@@ -137,8 +137,8 @@ Partial Public Class clsTxCam
         [NEXT]
     End Enum
     Public Enum enumDvrRcMode As Byte
-        CBR
-        VBR
+        CBR = 1
+        VBR = 2
     End Enum
     Public Enum enumVideoSource As Byte
         NTSC
@@ -179,7 +179,7 @@ Partial Public Class clsTxCam
     End Class
 
     ''' <summary>The settings of one channel; _FPS is the rate the channel now sends.</summary>
-    Public Class clsDvrChInfo
+    Partial Public Class clsDvrChInfo
         Public _Name As String = ""
         Public _Enable As Boolean = True
         Public _VinType As enumDvrVinType = enumDvrVinType.TW2968
@@ -194,10 +194,10 @@ Partial Public Class clsTxCam
         Public _FPS As Integer
         Public _RcMode As enumDvrRcMode = enumDvrRcMode.CBR
         Public _MirrorFlip As Integer
-        Public _Brightness As Integer = 128
-        Public _Contrast As Integer = 128
-        Public _Saturation As Integer = 128
-        Public _Hue As Integer = 128
+        Public _Brightness As Integer = 50
+        Public _Contrast As Integer = 50
+        Public _Saturation As Integer = 50
+        Public _Hue As Integer = 50
         Public _day_brightness As Integer = 50
         Public _day_contrast As Integer = 50
         Public _day_saturation As Integer = 50
@@ -243,7 +243,7 @@ Partial Public Class clsTxCam
         Public ir_cut_delay_max As Integer = 60
         Public ir_cut_on As Integer = 30
         Public ir_cut_off As Integer = 70
-        Public ir_cut_duty_cycle As Integer = 50
+        Public ir_cut_duty_cycle As Integer = 4
         Public ir_cut_delay As Integer = 5
         Public ir_schedule_start_time As Integer = 18 * 3600
         Public ir_schedule_end_time As Integer = 6 * 3600
@@ -264,7 +264,7 @@ Partial Public Class clsTxCam
     End Class
 
     ''' <summary>The recorder's channels and their settings.</summary>
-    Public Class clsDvrInfo
+    Partial Public Class clsDvrInfo
         Public _TotCh As Byte
         Public _ChInfo() As clsDvrChInfo = {}
 

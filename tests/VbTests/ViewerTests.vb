@@ -104,7 +104,7 @@ Public Class ViewerTests
         Assert.Equal("38 (℃)", uc.lblTemper.Text)
         Assert.Equal("2400 (RPM)", uc.lblFan0.Text)
         Assert.Equal("62.50%", uc.lblRecRange.Text)
-        Assert.Equal(Color.Red, uc.btnAlarm2.BackColor)
+        Assert.True(WaitFor(Function() uc.btnAlarm2.BackColor = Color.Red), "alarm")
         Assert.Equal(Color.Silver, uc.btnAlarm3.BackColor)
         Assert.True(uc.picSensor2.Visible)
         Assert.False(uc.picSensor3.Visible)
