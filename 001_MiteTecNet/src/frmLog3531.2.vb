@@ -276,4 +276,217 @@ Partial Public Class frmLog3531
 
         End Try
     End Sub
+    Private Sub LoadLang()
+        ' The grid headers and tab names take the texts of the hidden lblMsg labels.
+        MultiLang.LoadLang(Me)
+        colSysLogNo.HeaderText = lblMsg8.Text
+        colSysLogTime.HeaderText = lblMsg9.Text
+        colSysLogUid.HeaderText = lblMsg10.Text
+        colSysLogEventId.HeaderText = lblMsg11.Text
+        colSysLogActionId.HeaderText = lblMsg12.Text
+        colSysLogStateId.HeaderText = lblMsg13.Text
+        colAlarmLogNo.HeaderText = lblMsg8.Text
+        colAlarmStTime.HeaderText = lblMsg14.Text
+        colAlarmType.HeaderText = lblMsg19.Text
+        colAlarmCh.HeaderText = lblMsg20.Text
+        colAlarmText.HeaderText = lblMsg21.Text
+        colAlarmEndTime.HeaderText = lblMsg15.Text
+        colAlarmConfirmTime.HeaderText = lblMsg22.Text
+        colEjLogNo.HeaderText = lblMsg8.Text
+        colEjStTime.HeaderText = lblMsg14.Text
+        colEjEndTime.HeaderText = lblMsg15.Text
+        colEjCardNumber.HeaderText = lblMsg23.Text
+        colEjLocation.HeaderText = lblMsg24.Text
+        pgSysLog.Text = lblMsg16.Text
+        pgAlarmLog.Text = lblMsg17.Text
+        pgEjLog.Text = lblMsg18.Text
+    End Sub
+
+    Private Sub AddDvrLogEvents()
+        AddHandler my3531.EvnDvrTotalLogRange, AddressOf my3531_EvnDvrTotalLogRange
+        AddHandler my3531.EvnDvrLogCount, AddressOf my3531_EvnDvrLogCount
+        AddHandler my3531.EvnDvrSysLog, AddressOf my3531_EvnDvrSysLog
+        AddHandler my3531.EvnDvrAlarmLog, AddressOf my3531_EvnDvrAlarmLog
+        AddHandler my3531.EvnDvrEjLog, AddressOf my3531_EvnDvrEjLog
+        AddHandler my3531.EvnDvrMeetingLog, AddressOf my3531_EvnDvrMeetingLog
+    End Sub
+
+    Private Sub DelDvrLogEvents()
+        RemoveHandler my3531.EvnDvrTotalLogRange, AddressOf my3531_EvnDvrTotalLogRange
+        RemoveHandler my3531.EvnDvrLogCount, AddressOf my3531_EvnDvrLogCount
+        RemoveHandler my3531.EvnDvrSysLog, AddressOf my3531_EvnDvrSysLog
+        RemoveHandler my3531.EvnDvrAlarmLog, AddressOf my3531_EvnDvrAlarmLog
+        RemoveHandler my3531.EvnDvrEjLog, AddressOf my3531_EvnDvrEjLog
+        RemoveHandler my3531.EvnDvrMeetingLog, AddressOf my3531_EvnDvrMeetingLog
+    End Sub
+
+    Private Sub frmLog3531_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        SendUserAction(lunLib.clsCopyDataInfo.enumUserActionType.osCloseDvrLog)
+        If IsNothing(my3531) = False AndAlso my3531.IsConnected = True Then
+            ' Mirrors AddDvrLogEvents in Load.
+            DelDvrLogEvents()
+            my3531.SelectDvrPage(lunLib.clsTxCam.enumDvrPageInfo.Menu)
+        End If
+        IsShow = False
+    End Sub
+
+    ''' <summary>
+    ''' The paging fields are shared by the tabs, so a newly shown tab asks for the log range
+    ''' again; the range event sets that tab's times and starts its query.
+    ''' </summary>
+    Private Sub tabLog_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles tabLog.Selected
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) Then
+            Exit Sub
+        End If
+        _LogCount = New lunLib.clsTxCam.stDvrLogCount
+        ChangePageCount()
+        my3531.SelectDvrPage(lunLib.clsTxCam.enumDvrPageInfo.enumLogPage)
+    End Sub
+
+    Private Sub btnAlarmQry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAlarmQry.Click
+        dgvAlarmLog.Rows.Clear()
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) OrElse IsNothing(_LogCount) Then
+            Exit Sub
+        End If
+        _CurLogPage = 0
+        lblAlarmLogCurPage.Text = String.Format("{0}/{1}", _CurLogPage + 1, _TotDispLogPage)
+        ' Channel and type pass as their list index: 0 is ALL.
+        my3531.GetDvrLogCount(lunLib.clsTxCam.enumDvrLogType.AlarmLog, dtpAlarmStTime.Value, dtpAlarmEndTime.Value, cboAlarmCh.SelectedIndex, cboAlarmType.SelectedIndex)
+    End Sub
+
+    Private Sub btnAlarmNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAlarmNext.Click, btnAlarmPre.Click
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) OrElse IsNothing(_LogCount) Then
+            Exit Sub
+        End If
+        NextPage(sender Is btnAlarmNext)
+        lblAlarmLogCurPage.Text = String.Format("{0}/{1}", _CurLogPage + 1, _TotDispLogPage.ToString())
+        my3531.GetDvrLogByTimeRange(lunLib.clsTxCam.enumDvrLogType.AlarmLog, dtpAlarmStTime.Value, dtpAlarmEndTime.Value, _CurLogPage * _DisplayedRowCount + 1, _DisplayedRowCount, lunLib.clsTxCam.enumDvrLogDir.Desc, cboAlarmCh.SelectedIndex, cboAlarmType.SelectedIndex)
+    End Sub
+
+    Private Sub btnEjLogQry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEjLogQry.Click
+        dgvEjLog.Rows.Clear()
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) OrElse IsNothing(_LogCount) Then
+            Exit Sub
+        End If
+        _CurLogPage = 0
+        lblEjLogCurPage.Text = String.Format("{0}/{1}", _CurLogPage + 1, _TotDispLogPage)
+        my3531.GetDvrLogCount(lunLib.clsTxCam.enumDvrLogType.EjLog, dtpEjLogStTime.Value, dtpEjLogEndTime.Value, Keyword:=txtKeyword.Text.Trim)
+    End Sub
+
+    Private Sub btnEjLogNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEjLogNext.Click, btnEjLogPre.Click
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) OrElse IsNothing(_LogCount) Then
+            Exit Sub
+        End If
+        NextPage(sender Is btnEjLogNext)
+        lblEjLogCurPage.Text = String.Format("{0}/{1}", _CurLogPage + 1, _TotDispLogPage.ToString())
+        my3531.GetDvrLogByTimeRange(lunLib.clsTxCam.enumDvrLogType.EjLog, dtpEjLogStTime.Value, dtpEjLogEndTime.Value, _CurLogPage * _DisplayedRowCount + 1, _DisplayedRowCount, lunLib.clsTxCam.enumDvrLogDir.Desc, Keyword:=txtKeyword.Text.Trim)
+    End Sub
+
+    Private Sub btnMeetingLogQry_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMeetingLogQry.Click
+        dgvMeetingLog.Rows.Clear()
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) OrElse IsNothing(_LogCount) Then
+            Exit Sub
+        End If
+        _CurLogPage = 0
+        lblMeetingLogCurPage.Text = String.Format("{0}/{1}", _CurLogPage + 1, _TotDispLogPage)
+        my3531.GetDvrLogCount(lunLib.clsTxCam.enumDvrLogType.MeetingLog, dtpMeetingLogStTime.Value, dtpMeetingLogEndTime.Value)
+    End Sub
+
+    Private Sub btnMeetingLogNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMeetingLogNext.Click, btnMeetingLogPre.Click
+        If IsNothing(my3531) OrElse (Not my3531.IsConnected) OrElse IsNothing(_LogCount) Then
+            Exit Sub
+        End If
+        NextPage(sender Is btnMeetingLogNext)
+        lblMeetingLogCurPage.Text = String.Format("{0}/{1}", _CurLogPage + 1, _TotDispLogPage.ToString())
+        my3531.GetDvrLogByTimeRange(lunLib.clsTxCam.enumDvrLogType.MeetingLog, dtpMeetingLogStTime.Value, dtpMeetingLogEndTime.Value, _CurLogPage * _DisplayedRowCount + 1, _DisplayedRowCount, lunLib.clsTxCam.enumDvrLogDir.Desc)
+    End Sub
+
+    ''' <summary>
+    ''' Steps the shared page index as btnSysLogNext_Click does: Pre stops at the first page, Next
+    ''' steps back when the page would start at or past the total.
+    ''' </summary>
+    Private Sub NextPage(ByVal IsNext As Boolean)
+        If IsNext Then
+            _CurLogPage += 1
+            If _CurLogPage * _DisplayedRowCount >= _LogCount.TotalLogCount Then
+                _CurLogPage -= 1
+            End If
+        Else
+            _CurLogPage -= 1
+            If _CurLogPage < 0 Then
+                _CurLogPage = 0
+            End If
+        End If
+    End Sub
+
+    Private Sub my3531_EvnDvrAlarmLog(ByRef sender As lunLib.clsTxCam, ByRef lstLog As System.Collections.Generic.List(Of lunLib.clsTxCam.stDvrAlarmLog))
+        Try
+            If Me.InvokeRequired Then
+                Me.Invoke(New ivk_my3531_EvnDvrAlarmLog(AddressOf my3531_EvnDvrAlarmLog), New Object() {sender, lstLog})
+                Return
+            End If
+            dgvAlarmLog.Rows.Clear()
+            For i As Integer = 0 To lstLog.Count - 1
+                Dim DgRow As DataGridViewRow = dgvAlarmLog.Rows(dgvAlarmLog.Rows.Add())
+                With lstLog.Item(i)
+                    DgRow.Cells(colAlarmLogNo.Index).Value = .LogNo
+                    DgRow.Cells(colAlarmStTime.Index).Value = .UtcTime.ToString("yyyy/MM/dd HH:mm:ss")
+                    ' The type code is its place in the type list (1 SENSOR .. 4 TAMPERING).
+                    DgRow.Cells(colAlarmType.Index).Value = cboAlarmType.Items(.AlarmType).ToString
+                    DgRow.Cells(colAlarmCh.Index).Value = .ChNo.ToString
+                    DgRow.Cells(colAlarmText.Index).Value = .AlarmText
+                    DgRow.Cells(colAlarmEndTime.Index).Value = .EndTime.ToString("yyyy/MM/dd HH:mm:ss")
+                    DgRow.Cells(colAlarmConfirmTime.Index).Value = .ConfirmTime.ToString("yyyy/MM/dd HH:mm:ss")
+                End With
+            Next
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub my3531_EvnDvrEjLog(ByRef sender As lunLib.clsTxCam, ByRef lstLog As System.Collections.Generic.List(Of lunLib.clsTxCam.stDvrEjLog))
+        Try
+            If Me.InvokeRequired Then
+                Me.Invoke(New ivk_my3531_EvnDvrEjLog(AddressOf my3531_EvnDvrEjLog), New Object() {sender, lstLog})
+                Return
+            End If
+            dgvEjLog.Rows.Clear()
+            For i As Integer = 0 To lstLog.Count - 1
+                Dim DgRow As DataGridViewRow = dgvEjLog.Rows(dgvEjLog.Rows.Add())
+                With lstLog.Item(i)
+                    DgRow.Cells(colEjLogNo.Index).Value = .LogNo
+                    DgRow.Cells(colEjStTime.Index).Value = .UtcTime.ToString("yyyy/MM/dd HH:mm:ss")
+                    DgRow.Cells(colEjEndTime.Index).Value = .EndTime.ToString("yyyy/MM/dd HH:mm:ss")
+                    DgRow.Cells(colEjCardNumber.Index).Value = .CardNumber
+                    DgRow.Cells(colEjLocation.Index).Value = .Location
+                End With
+            Next
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub my3531_EvnDvrMeetingLog(ByRef sender As lunLib.clsTxCam, ByRef lstLog As System.Collections.Generic.List(Of lunLib.clsTxCam.stDvrMeetingLog))
+        Try
+            If Me.InvokeRequired Then
+                Me.Invoke(New ivk_my3531_EvnDvrMeetingLog(AddressOf my3531_EvnDvrMeetingLog), New Object() {sender, lstLog})
+                Return
+            End If
+            dgvMeetingLog.Rows.Clear()
+            For i As Integer = 0 To lstLog.Count - 1
+                Dim DgRow As DataGridViewRow = dgvMeetingLog.Rows(dgvMeetingLog.Rows.Add())
+                With lstLog.Item(i)
+                    DgRow.Cells(colMeetingLogNo.Index).Value = .LogNo
+                    DgRow.Cells(colMeetingLogConferenceName.Index).Value = .ConferenceName
+                    DgRow.Cells(colMeetingLogChairman.Index).Value = .Chairman
+                    DgRow.Cells(colMeetingLogStTime.Index).Value = .UtcTime.ToString("yyyy/MM/dd HH:mm:ss")
+                    DgRow.Cells(colMeetingLogEndTime.Index).Value = .EndTime.ToString("yyyy/MM/dd HH:mm:ss")
+                    DgRow.Cells(colMeetingLogTotalTime.Index).Value = .EndTime.Subtract(.UtcTime).ToString
+                    DgRow.Cells(colMeetingLogParticipants.Index).Value = .Participants
+                End With
+            Next
+        Catch ex As Exception
+
+        End Try
+    End Sub
 End Class

@@ -14,6 +14,7 @@ Public Class clsCopyDataInfo
         LiveViewClose
         PlayBackOpen
         PlayBackClose
+        osCloseDvrLog
     End Enum
 
     <Serializable()> _

@@ -335,16 +335,30 @@ Partial Public Class clsTxCam
         Public ActionId As Integer
         Public StateId As Integer
     End Structure
+    ''' <summary>An alarm record: AlarmType 1 sensor, 2 motion, 3 video loss, 4 tampering; ChNo from 1.</summary>
     Public Structure stDvrAlarmLog
         Public LogNo As UInteger
         Public UtcTime As Date
+        Public AlarmType As Byte
+        Public ChNo As Byte
+        Public AlarmText As String
+        Public EndTime As Date
+        Public ConfirmTime As Date
     End Structure
+    ''' <summary>A card access record.</summary>
     Public Structure stDvrEjLog
         Public LogNo As UInteger
         Public UtcTime As Date
+        Public EndTime As Date
+        Public CardNumber As String
+        Public Location As String
     End Structure
     Public Structure stDvrMeetingLog
         Public LogNo As UInteger
         Public UtcTime As Date
+        Public EndTime As Date
+        Public ConferenceName As String
+        Public Chairman As String
+        Public Participants As String
     End Structure
 End Class

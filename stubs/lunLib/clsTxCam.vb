@@ -47,7 +47,6 @@ Partial Public Class clsTxCam
     Private _SetUpCh As Integer = 0
 
     Public AviOutPath As String = Application.StartupPath
-    Public AviRec As enumAviRecState = enumAviRecState.AviStop
     Public EncodeType As enumEncodeType = enumEncodeType.H264
 
     Public Sub New(ByVal TypeID As clsBkInfo.enumTypeID)
@@ -214,6 +213,7 @@ Partial Public Class clsTxCam
     Public Sub SelectDvrPage(ByVal Page As enumDvrPageInfo)
         If Not _IsLogin Then Exit Sub
         _Page = Page
+        PageSelected(Page)
         If Page = enumDvrPageInfo.PlayBack Then
             RaiseEvent evnDvrRecTimeInfo(Me, New clsDvrRecTimeInfo With {.RecStTime = _State.RecStart, .RecEndTime = _State.RecEnd})
         End If
@@ -294,34 +294,18 @@ Partial Public Class clsTxCam
         End SyncLock
     End Sub
 
-    ' Logs and playback.
-    Public Sub GetDvrLogCount(ByVal LogType As enumDvrLogType, ByVal StTime As Date, ByVal EndTime As Date)
-    End Sub
-    Public Sub GetDvrLogByTimeRange(ByVal LogType As enumDvrLogType, ByVal StTime As Date, ByVal EndTime As Date, ByVal StartNo As Integer, ByVal Count As Integer, ByVal Dir As enumDvrLogDir)
-    End Sub
-    Public Sub SetDvrPlayAction(ByVal Action As enumDvrPlayAction, ByVal Speed As Integer)
-    End Sub
-    Public Sub SetDvrTimeSearch(ByVal SearchTime As Date, ByVal MinTime As Date, ByVal MaxTime As Date)
-    End Sub
-    Public Sub StepPlay(ByVal Direction As enumStepDirection)
-    End Sub
-    Public WriteOnly Property HsbPlayTime(ByVal lblTime As Label) As HScrollBar
-        Set(ByVal value As HScrollBar)
-        End Set
-    End Property
-    Public WriteOnly Property SetAviStatusLbls() As Label()
-        Set(ByVal value As Label())
-        End Set
-    End Property
+    ' Logs: clsTxCam.Logs.vb; playback and AVI export: clsTxCam.Play.vb.
 
     ''' <summary>Once a second while logged in: channel rates and live frames.</summary>
     Private Sub Tick(ByVal state As Object)
         If Not _IsLogin Then Exit Sub
         Try
             RaiseFPS()
+            PlayTick()
             For Ch As Integer = 0 To _State.DvrInfo._TotCh - 1
-                If Not IsNothing(_PicBox(Ch)) AndAlso _VideoSelect(Ch) <> enumVS.Hide Then DrawFrame(_PicBox(Ch), Ch, Now)
+                If Not IsNothing(_PicBox(Ch)) AndAlso _VideoSelect(Ch) <> enumVS.Hide Then DrawFrame(_PicBox(Ch), Ch, ShownTime)
             Next
+            AviTick()
             If Not IsNothing(_SetUpPicBox) Then DrawFrame(_SetUpPicBox, _SetUpCh, Now)
         Catch ex As Exception
         End Try

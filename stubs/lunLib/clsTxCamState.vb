@@ -30,6 +30,9 @@ Public Class clsTxCamState
     ''' <summary>Alarms standing now; AlarmType Tampering is sent as an IVS alarm.</summary>
     Public Alarms As New List(Of clsTxCam.stNotifyAlarmState)
     Public SysLogs As New List(Of clsTxCam.stDvrSysLog)
+    Public AlarmLogs As New List(Of clsTxCam.stDvrAlarmLog)
+    Public EjLogs As New List(Of clsTxCam.stDvrEjLog)
+    Public MeetingLogs As New List(Of clsTxCam.stDvrMeetingLog)
 
     Public Shared Function Load(ByVal FileName As String) As clsTxCamState
         Dim xs As New XmlSerializer(GetType(clsTxCamState))
@@ -46,6 +49,13 @@ Public Class clsTxCamState
         For i As Integer = 0 To 15
             st.DvrInfo._ChInfo(i) = New clsTxCam.clsDvrChInfo With {._Name = String.Format("CH{0:00}", i + 1)}
             st.Motions.Add(New clsTxCam.clsMotion)
+        Next
+        For i As Integer = 1 To 30
+            Dim t As Date = st.RecEnd.AddHours(-5 * i)
+            st.SysLogs.Add(New clsTxCam.stDvrSysLog With {.LogNo = i, .UtcTime = t, .UserId = "admin", .EventId = i Mod 4, .ActionId = 1, .StateId = 0})
+            st.AlarmLogs.Add(New clsTxCam.stDvrAlarmLog With {.LogNo = i, .UtcTime = t, .AlarmType = 1 + i Mod 4, .ChNo = 1 + i Mod 16, .AlarmText = "Alarm " & i, .EndTime = t.AddMinutes(1), .ConfirmTime = t.AddMinutes(2)})
+            st.EjLogs.Add(New clsTxCam.stDvrEjLog With {.LogNo = i, .UtcTime = t, .EndTime = t.AddMinutes(3), .CardNumber = (4000123400000000 + i).ToString, .Location = "Lobby"})
+            st.MeetingLogs.Add(New clsTxCam.stDvrMeetingLog With {.LogNo = i, .UtcTime = t, .EndTime = t.AddHours(1), .ConferenceName = "Meeting " & i, .Chairman = "Chair", .Participants = "A, B"})
         Next
         st.Save(FileName)
         Return st
