@@ -18,7 +18,8 @@ Partial Public Class clsTxCam
                     Range.LogUtcStTime = Times.Min
                     Range.LogUtcEndTime = Times.Max
                 End If
-                RaiseEvent EvnDvrTotalLogRange(Me, Range)
+                ' Answered a moment later, as over the network: the page that asked is shown by then.
+                Threading.ThreadPool.QueueUserWorkItem(Sub() RaiseEvent EvnDvrTotalLogRange(Me, Range))
             Case enumDvrPageInfo.PlayBack
                 PlayStart()
         End Select
