@@ -109,7 +109,7 @@ Public Class Recorder3531Tests
     End Function
 
     <Fact>
-    Public Sub PagePassword_GoodOpensLive_WrongShowsMessageSendsLoginFailed_ThenLocks()
+    Public Sub PagePassword_GoodOpensLiveAndLog_WrongShowsMessageSendsLoginFailed_ThenLocks()
         Connect()
         Dim frames As Boolean = False, wasShown As Boolean = False
         Assert.True(Drive(Sub() PressWithPwd(_Uc.btnLive, "1111"),
@@ -127,6 +127,13 @@ Public Class Recorder3531Tests
         Assert.True(frames, "live frames")
         Assert.False(frmLive3531.IsShow)
         Assert.Null(basPublic.my3531.PicBox(0))
+        Assert.True(Drive(Sub() PressWithPwd(_Uc.btnNcrLog, "8888"),
+                          Function()
+                              Dim frm As frmLog3531 = Open(Of frmLog3531)()
+                              If IsNothing(frm) OrElse frm.dgvSysLog.Rows.Count = 0 Then Return False
+                              frm.Close()
+                              Return True
+                          End Function), "log window")
 
         basPublic._APP_PID = Process.GetCurrentProcess().Id
         Dim inbox As String = IO.Path.Combine(clsAPI.CopyDataFolder, basPublic._APP_PID.ToString)
