@@ -9,12 +9,11 @@ Imports lunLib
 Public Class Recorder3531Tests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdr3531Tests")
+    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdr3531Tests" & Process.GetCurrentProcess.Id)
     Private ReadOnly _Forms As New List(Of Form)
     Private _Uc As ucVsdrNet
 
     Public Sub New()
-        If IO.Directory.Exists(_Dir) Then IO.Directory.Delete(_Dir, True)
         IO.Directory.CreateDirectory(_Dir)
         clsAppIni.FileName = IO.Path.Combine(_Dir, "vsdrNet.ini")
         clsTxCam.StateFile = IO.Path.Combine(_Dir, "TxCam.xml")
@@ -27,6 +26,7 @@ Public Class Recorder3531Tests
         For Each frm As Form In _Forms
             frm.Dispose()
         Next
+        IO.Directory.Delete(_Dir, True)
     End Sub
 
     Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal Sec As Integer = 10) As Boolean
