@@ -9,7 +9,7 @@ Imports lunLib
 Public Class Setup3531Tests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrSetup3531Tests")
+    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrSetup3531Tests" & Process.GetCurrentProcess().Id)
     Private ReadOnly _Forms As New List(Of Form)
     Private _Uc As ucVsdrNet
 

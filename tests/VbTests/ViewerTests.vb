@@ -8,7 +8,7 @@ Imports lunLib
 Public Class ViewerTests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrViewerTests")
+    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrViewerTests" & Process.GetCurrentProcess().Id)
     Private ReadOnly _Forms As New List(Of Form)
 
     Public Sub New()
