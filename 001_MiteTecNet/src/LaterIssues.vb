@@ -24,8 +24,3 @@ Partial Public Class frmSetup3531
     Private Sub ScheduleClear(ByVal Prefix As String, ByVal Page As TabPage)
     End Sub
 End Class
-
-Partial Public Class frmQryNcrLog
-    Private Sub ShowTimeRange()
-    End Sub
-End Class

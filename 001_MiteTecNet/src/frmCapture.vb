@@ -97,7 +97,9 @@ Public Class frmCapture
                         Dim Capture As stCapture = CType(arLsv(ii).Tag, stCapture)
 
                         With Capture
-                            Dim sFile As String = sOutPath & "\" & .FileName
+                            ' A slot of a channel the recorder lacks has no picture to save.
+                            If IsNothing(.Pic) Then Continue For
+                            Dim sFile As String = IO.Path.Combine(sOutPath, .FileName)
                             ' An existing file of the same name is overwritten.
                             If My.Computer.FileSystem.FileExists(sFile) Then My.Computer.FileSystem.DeleteFile(sFile)
 

@@ -1,7 +1,7 @@
 Public Class frmQryNcrLog
 
-    Dim _StTime As DateTime = Now
-    Dim _EndTime As DateTime = Now
+    Friend _StTime As DateTime = Now
+    Friend _EndTime As DateTime = Now
 
     Private Sub frmQryNcrLog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting the index raises SelectedIndexChanged before the picker is set to Today.
@@ -22,6 +22,32 @@ Public Class frmQryNcrLog
         ShowTimeRange()
 
         dtpStTime.Value = _StTime
+    End Sub
+
+    ''' <summary>
+    ''' The report's days from the picked date: that day, its week (from Sunday), month, quarter or
+    ''' year; _StTime is the first day and _EndTime the last.
+    ''' </summary>
+    Private Sub ShowTimeRange()
+        Dim d As DateTime = dtpStTime.Value.Date
+        Select Case cboQryLogType.SelectedIndex
+            Case 1
+                _StTime = d.AddDays(-d.DayOfWeek)
+                _EndTime = _StTime.AddDays(6)
+            Case 2
+                _StTime = New DateTime(d.Year, d.Month, 1)
+                _EndTime = _StTime.AddMonths(1).AddDays(-1)
+            Case 3
+                _StTime = New DateTime(d.Year, ((d.Month - 1) \ 3) * 3 + 1, 1)
+                _EndTime = _StTime.AddMonths(3).AddDays(-1)
+            Case 4
+                _StTime = New DateTime(d.Year, 1, 1)
+                _EndTime = _StTime.AddYears(1).AddDays(-1)
+            Case Else
+                _StTime = d
+                _EndTime = d
+        End Select
+        lblTimeRange.Text = String.Format("{0:yyyy/MM/dd} - {1:yyyy/MM/dd}", _StTime, _EndTime)
     End Sub
 
 End Class

@@ -372,6 +372,8 @@ Partial Public Class ucVsdrNet
 
     Private Sub ucVsdrNet_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         ucClose()
+        ' The timer is not disposed with the control: stopped, it opens no window on a disposed owner.
+        tmrSystem.Enabled = False
     End Sub
 
     Private Sub ucVsdrNet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -42,9 +42,7 @@ Partial Public Class clsVsdr
     Public WaitShowDlg As Boolean = False
     Public IsFullMode As Boolean = False
     Public PTZFn As Boolean = True
-    Public PlaySpeed As Integer = 1
     Public AviOutPath As String = Application.StartupPath
-    Public AviRec As enumAviRecState = enumAviRecState.AviStop
 
     ''' <summary>Dials the recorder; SckConnect, NeedLogin or SckError tells the result.</summary>
     Public Sub Connect(ByVal IP As String, ByVal PORT As Integer, ByVal Pwd As String)
@@ -139,6 +137,7 @@ Partial Public Class clsVsdr
     ''' <summary>Asks the recorder for a mode; it answers ShowVdoWindow with the window to open.</summary>
     Public Property PlayMode() As enumPlayMode
         Get
+            If _PlayMode = enumPlayMode.Scan AndAlso IsPtzView() Then Return enumPlayMode.PTZ
             Return _PlayMode
         End Get
         Set(ByVal value As enumPlayMode)
@@ -150,6 +149,7 @@ Partial Public Class clsVsdr
                         Exit Property
                     End If
                     _PlayMode = enumPlayMode.RE_VIDEO
+                    StartPlayback()
                 Case enumPlayMode.DispOff
                     _PlayMode = enumPlayMode.LogMode
                 Case enumPlayMode.VdoSeting
@@ -230,17 +230,6 @@ Partial Public Class clsVsdr
         Return MakeFrame(Ch, 352, 240)
     End Function
 
-    Public Sub cmdPlayCtrl(ByVal Ctrl As enumPlayCtrl, ByVal SearchTime As Date)
-    End Sub
-    Public Sub cmdPtzCtl(ByVal Ctl As enumPtzCtrl, ByVal Speed As Integer, ByVal IsPress As Boolean)
-    End Sub
-    Public Sub cmdPtzChSelect(ByVal Ch As Byte)
-    End Sub
-    Public WriteOnly Property SetAviStatusLbls() As Label()
-        Set(ByVal value As Label())
-        End Set
-    End Property
-
     ''' <summary>Once a second: the next channel of the scan with the recorded range, and the frames.</summary>
     Private Sub Tick(ByVal o As Object)
         If Not _IsLogin Then Exit Sub
@@ -253,17 +242,18 @@ Partial Public Class clsVsdr
                     If Not IsNothing(pics(Ch)) Then ShowFrame(pics(Ch), MakeFrame(Ch, Math.Max(pics(Ch).Width, 16), Math.Max(pics(Ch).Height, 16)))
                 Next
             End If
+            TickMore()
         Catch ex As Exception
         End Try
     End Sub
 
     ''' <summary>A plain frame: the channel name and the recorder's time.</summary>
     Private Function MakeFrame(ByVal Ch As Integer, ByVal w As Integer, ByVal h As Integer) As Bitmap
-        Dim t As Date = Now.AddSeconds(_State.ClockOffsetSec)
+        Dim t As Date = FrameTime()
         Dim bmp As New Bitmap(w, h)
         Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.FromArgb(255, 40, 40, 40))
-            g.DrawString(_State.CamPage.Setting(Ch).Info.txtCamName & vbCrLf & t.ToString("yyyy/MM/dd HH:mm:ss"), SystemFonts.DefaultFont, Brushes.White, 4, 4)
+            g.DrawString(_State.CamPage.Setting(Ch).Info.txtCamName & vbCrLf & t.ToString("yyyy/MM/dd HH:mm:ss") & PtzText(Ch), SystemFonts.DefaultFont, Brushes.White, 4, 4)
         End Using
         bmp.Tag = t
         Return bmp
@@ -281,6 +271,7 @@ Partial Public Class clsVsdr
         _IsLogin = False
         _Connected = False
         _Pics = Nothing
+        AviRec = enumAviRecState.AviStop
         If Not IsNothing(_Timer) Then
             _Timer.Dispose()
             _Timer = Nothing

@@ -22,6 +22,10 @@ Public Class clsVsdrState
     Public Alarms As New List(Of clsVsdr.stAlarmState)
     Public CamPage As New clsVsdr.stCAMPAGE
     Public AdminPage As New clsVsdr.clsADMINSETTING_PAGE
+    ''' <summary>The NCR (cash machine) log records.</summary>
+    Public NcrLogs As New List(Of clsVsdr.stNcrLog)
+    ''' <summary>Each camera's PTZ position, by channel.</summary>
+    Public PtzPos As New List(Of clsVsdr.stPtzPos)
     ''' <summary>Offset of the recorder's clock from this machine's.</summary>
     Public ClockOffsetSec As Double = 0
 
