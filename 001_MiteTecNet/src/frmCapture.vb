@@ -149,6 +149,7 @@ Public Class frmCapture
                         .Brightness = hscBrightness.Value
                 End Select
 
+                If IsNothing(.Pic) Then Exit Sub
                 picShow.BackgroundImage = CType(.Pic.Clone, Bitmap)
                 clsColorAdj.AdjImage(picShow.BackgroundImage, .Brightness, .Contrast, .Saturation)
 
@@ -162,6 +163,7 @@ Public Class frmCapture
         If lsvRecFile.SelectedItems.Count > 0 Then
             With CType(lsvRecFile.SelectedItems(0).Tag, stCapture)
                 ' No adjustment is run because all values are now 0.
+                If IsNothing(.Pic) Then Exit Sub
                 picShow.BackgroundImage = CType(.Pic.Clone, Bitmap)
                 .Brightness = 0
                 .Contrast = 0

@@ -237,6 +237,11 @@ Public Class VsdrTests
                                               Assert.Matches("^ch1_\d{14}\.JPG$", name)
                                               Assert.InRange(Date.ParseExact(name.Substring(4, 14), "yyyyMMddHHmmss", Nothing), Now.AddSeconds(-5), Now)
                                               Assert.Equal("", cap.lsvRecFile.Items(4).Text & "")
+                                              ' A slot without a picture takes the adjust and default buttons without harm.
+                                              cap.lsvRecFile.Items(4).Selected = True
+                                              Invoke(cap, "hscSaturation_Scroll", cap.hscBrightness, New ScrollEventArgs(ScrollEventType.EndScroll, 0))
+                                              cap.btnDefault.PerformClick()
+                                              cap.lsvRecFile.Items(4).Selected = False
                                               ' The first channel's picture is made brighter.
                                               cap.lsvRecFile.Items(0).Selected = True
                                               cap.hscBrightness.Value = 100
