@@ -247,7 +247,7 @@ Partial Public Class clsVsdr
         End Try
     End Sub
 
-    ''' <summary>A plain frame: the channel name and the recorder's time.</summary>
+    ''' <summary>A plain frame: the channel name, the frame's time (FrameTime) and the camera's PTZ position.</summary>
     Private Function MakeFrame(ByVal Ch As Integer, ByVal w As Integer, ByVal h As Integer) As Bitmap
         Dim t As Date = FrameTime()
         Dim bmp As New Bitmap(w, h)
