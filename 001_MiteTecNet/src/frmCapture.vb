@@ -97,7 +97,9 @@ Public Class frmCapture
                         Dim Capture As stCapture = CType(arLsv(ii).Tag, stCapture)
 
                         With Capture
-                            Dim sFile As String = sOutPath & "\" & .FileName
+                            ' A slot of a channel the recorder lacks has no picture to save.
+                            If IsNothing(.Pic) Then Continue For
+                            Dim sFile As String = IO.Path.Combine(sOutPath, .FileName)
                             ' An existing file of the same name is overwritten.
                             If My.Computer.FileSystem.FileExists(sFile) Then My.Computer.FileSystem.DeleteFile(sFile)
 
@@ -147,6 +149,7 @@ Public Class frmCapture
                         .Brightness = hscBrightness.Value
                 End Select
 
+                If IsNothing(.Pic) Then Exit Sub
                 picShow.BackgroundImage = CType(.Pic.Clone, Bitmap)
                 clsColorAdj.AdjImage(picShow.BackgroundImage, .Brightness, .Contrast, .Saturation)
 
@@ -160,6 +163,7 @@ Public Class frmCapture
         If lsvRecFile.SelectedItems.Count > 0 Then
             With CType(lsvRecFile.SelectedItems(0).Tag, stCapture)
                 ' No adjustment is run because all values are now 0.
+                If IsNothing(.Pic) Then Exit Sub
                 picShow.BackgroundImage = CType(.Pic.Clone, Bitmap)
                 .Brightness = 0
                 .Contrast = 0

@@ -1,4 +1,4 @@
-' Part of the "3531" recorder stand-in (clsTxCam's AVI export): writes a plain AVI file (RIFF
+' Part of the recorder stand-ins (AVI export of clsTxCam and clsVsdr): writes a plain AVI file (RIFF
 ' 'AVI ', one video stream of Motion-JPEG frames, 'idx1' index) that common players open.
 ' Header counts are written when the file is closed.
 
