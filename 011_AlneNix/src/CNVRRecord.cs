@@ -113,8 +113,8 @@ namespace AlneNix
 		/// <returns>若創建失敗會傳回空字串</returns>
 		public static string GetOrCreateSymlinkDir(string driveLetter)
 		{
-			// Example: driveLetter "D" gives D:\records.
-			string dir = string.Format(@"{0}:\{1}", driveLetter, SYMLINK_DIR_NAME);
+			// Example: driveLetter "D" gives D:\records; a drive given as a folder gets records in it.
+			string dir = driveLetter.Length == 1 ? string.Format(@"{0}:\{1}", driveLetter, SYMLINK_DIR_NAME) : Path.Combine(driveLetter, SYMLINK_DIR_NAME);
 			if(Directory.Exists(dir))
 			{
 				return dir;
@@ -227,13 +227,13 @@ namespace AlneNix
 
 					if(!string.IsNullOrEmpty(fullPath))
 					{
-						if(db.ContainsKey(fullPath))
+						if(db.ContainsKey(Path.GetFileName(fullPath)))
 						{
 							// 符號連結以檔名為準，所以經常會碰到目標檔不同，但檔名相同（路徑不同）的連結。
 							// 目前的處理方式是保留最後找到的那個。
 							// 所以，目錄底下有重複的符號連結，是正常情形。
 							// 這個行為和以往使用「連結檔案」的概念未相同。
-							db.Remove(fullPath);
+							db.Remove(Path.GetFileName(fullPath));
 							try
 							{
 								file.Delete();
@@ -1420,11 +1420,11 @@ namespace AlneNix
 		private void ProcSensorAlarm(CNVRRecChannel ch)
 		{
 			CNVRRecChannel.Alarm alarm = ch.SensorAlarm;
-			ProcAlarm(ch, ref alarm, "Sensor");
+			ProcAlarm(ch, ref alarm, "Sensor", TxEnum.AlarmLogType.Sensor);
 			ch.SensorAlarm = alarm;
 		}
 
-		private void ProcAlarm(CNVRRecChannel ch, ref CNVRRecChannel.Alarm alarm, string eventTypeName)
+		private void ProcAlarm(CNVRRecChannel ch, ref CNVRRecChannel.Alarm alarm, string eventTypeName, TxEnum.AlarmLogType logType)
 		{
 			TimeSpan ts = DateTime.UtcNow - alarm.StartTime;
 			if (alarm.On)
@@ -1470,7 +1470,7 @@ namespace AlneNix
 				if (!alarm.On)
 				{
 					alarm.EndTime = DateTime.UtcNow;
-					UpdateAlarmLog(ch, alarm, TxEnum.AlarmLogType.Sensor);
+					UpdateAlarmLog(ch, alarm, logType);
 					alarm.IsWriteToDB = false;
 					CLog.WriteLine(CLog.LogType.Info, "{0} Alarm Event Off [{1}] [{2}]", eventTypeName, ch.MAC, ch.CameraName);
 				}
@@ -1480,7 +1480,7 @@ namespace AlneNix
 		private void ProcRtspMotionAlarm(CNVRRecChannel ch)
 		{
 			CNVRRecChannel.Alarm alarm = ch.MotionAlarm;
-			ProcAlarm(ch, ref alarm, "Motion");
+			ProcAlarm(ch, ref alarm, "Motion", TxEnum.AlarmLogType.Motion);
 			ch.MotionAlarm = alarm;
 		}
 
@@ -1727,7 +1727,7 @@ namespace AlneNix
 										// Resets the video-loss state for the new client so that a
 										// ForceDisconnect left over from an earlier one does not
 										// make WorkProc drop it on the next tick.
-										alarm.StartTime = DateTime.Now;
+										alarm.StartTime = DateTime.UtcNow;
 										alarm.ForceDisconnect = false;
 										chan.VLossAlarm = alarm;
 									}

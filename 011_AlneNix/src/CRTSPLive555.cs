@@ -158,9 +158,8 @@ namespace AlneNix
         public delegate void EH_RtspDisconnected(CRTSPLive555 sender);
         public delegate void EH_RtspLogin(CRTSPLive555 sender,bool LoginOK);
         /// <summary>
-        /// A result code of 0 or 200 counts as success. _Connected becomes true after every event,
-        /// so only the first event can report a login result. A later failure is reported as a
-        /// disconnect.
+        /// A result code of 0 or 200 counts as success and makes _Connected true, so a login result
+        /// is reported until a login succeeds. A failure after that is reported as a disconnect.
         /// </summary>
         private void _rtsp_RTSPEvent(CRTSPClient sender, RTSPEventArgs e)
         {
@@ -168,6 +167,7 @@ namespace AlneNix
             {
                 if (_Connected == false && OnRtspLogin != null)
                     OnRtspLogin(this, true);
+                _Connected = true;
             }
             else
             {
@@ -175,7 +175,6 @@ namespace AlneNix
                     OnRtspDisconnected(this);
                 else if (OnRtspLogin != null) OnRtspLogin(this, false);
             }
-            _Connected = true;
         }
 
         /// <summary>

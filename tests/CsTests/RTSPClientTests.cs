@@ -28,7 +28,7 @@ namespace CsTests
         /// on PLAY sends the IDR as three FU-A fragments, the P slice as a single NAL and a PCMU
         /// packet on the channels SETUP gave, each with an RTP header. Drop closes after that.
         /// </summary>
-        class Server : IDisposable
+        internal class Server : IDisposable
         {
             readonly TcpListener _listener = new TcpListener(IPAddress.Loopback, 0);
             readonly string _scheme;
