@@ -7,6 +7,7 @@ using System.Net.Sockets;
 using System.Runtime.InteropServices;
 using System.Threading;
 using AlneNix;
+using Mono.Data.Sqlite;
 
 class Program
 {
@@ -84,7 +85,7 @@ class Program
         // Export: H.264 video, audio from ADPCM, PCMA and PCMU, one caption per frame; a spot
         // export (args: spot FILE.h264) takes its frames from an H.264 file and is re-encoded.
         string clip = Path.Combine(dir, "clip.avi");
-        List<byte[]> frames = args.Length > 1 ? ReadFrames(args[1]) : new List<byte[]>();
+        List<byte[]> frames = args.Length > 1 && args[0] == "spot" ? ReadFrames(args[1]) : new List<byte[]>();
         for (int i = frames.Count; i < 25; i++) frames.Add(Frame(i == 0));
         CAviExport export = new CAviExport(clip);
         Console.WriteLine("export open: {0}", export.Open("001122AABBCC", 25, 1920, 1080));
@@ -140,5 +141,49 @@ class Program
         Console.WriteLine("decoded: {0}x{1}, {2} bytes", Marshal.ReadInt32(bih, 4), Marshal.ReadInt32(bih, 8), n);
         h264.Close();
         Marshal.FreeHGlobal(data); Marshal.FreeHGlobal(bih); Marshal.FreeHGlobal(bits);
+
+        // Recording core: camera 1 of the work list is the stand-in camera at 127.0.0.1:34000
+        // (Camera.Device), recorded all week; args "rtsp URL" make camera 2 that RTSP camera.
+        CConfig.WorkMacSettings cam = CGlobal.Config.WorkMacList[0];
+        cam.mac = "001122AABB01"; cam.ip = "127.0.0.1"; cam.pwd = "1234"; cam.Static = cam.IsWork = true;
+        cam.Schedules.Clear();
+        for (byte d = 0; d < 7; d++) cam.Schedules.Add(new CConfig.ScheduleSettings { Weekly = d, StartTime = 0, EndTime = 86399 });
+        CConfig.WorkMacSettings rtsp = CGlobal.Config.WorkMacList[1];
+        rtsp.IsWork = args.Length > 1 && args[0] == "rtsp";
+        rtsp.mac = "001122AABB02"; rtsp.ip = rtsp.IsWork ? args[1] : ""; rtsp.Port = 0; rtsp.Static = true; rtsp.CameraName = "Door";
+        rtsp.Schedules = cam.Schedules;
+        CGlobal.Config.Basic.AfterAlarm = 2;
+        CGlobal.Config.Basic.MaxBufferSec = 1;
+        CGlobal.Config.Save();
+        CAviWriteMgr.Init();
+        int since = (int)CNVRTime.DateTimeToTimeStamp(DateTime.UtcNow);
+        CNVRRecord rec = new CNVRRecord();
+        rec.Connect();
+        for (int s = 1; s <= 8; s++)
+        {
+            Thread.Sleep(1000);
+            // The camera's inputs: a sensor alarm for a second, a motion report once.
+            if (s == 2 || s == 3) Camera.Device.Alarm(new TxStruct.AlarmInfo { Type = TxEnum.AlarmLogType.Sensor, IsAlarmOn = s == 2 });
+            if (s == 2) Camera.Device.Alarm(new TxStruct.AlarmInfo { Type = TxEnum.AlarmLogType.Motion, RectList = new List<System.Drawing.Rectangle> { new System.Drawing.Rectangle(0, 0, 16, 16) } });
+            rec.WorkProc();
+            foreach (CNVRRecord.CameraStatusInfo c in rec.CameraStatusList)
+                if (c.Connected) Console.WriteLine("{0}s camera {1} {2} ({3}): recording {4}, frames/s in {5} out {6}", s, c.RecNo, c.CameraName, c.ip, c.Recording, c.FPS_MasterIn, c.FPS_MasterOut);
+        }
+        foreach (KeyValuePair<string, string> c in rec.GetConnectedCameras()) Console.WriteLine("connected: {0} at {1}", c.Key, c.Value);
+        // The camera goes away (its address changes) and is removed.
+        Camera.Device.Port = 0;
+        Thread.Sleep(500);
+        rec.Remove();
+        Console.WriteLine("connected after removal: {0}", rec.GetConnectedCameras().Count);
+        rec.Dispose();
+        CAviWriteMgr.Release();
+        CAviWriteMgr.ThreadWrite.Join();
+        using (SqliteConnection db = new SqliteConnection("Data Source=" + Path.Combine(dir, "NVRDB.db") + ";Version=3"))
+        {
+            db.Open();
+            foreach (string sql in new[] { "select RecNo, FileName, StartTime, EndTime from T_file", "select RecNo, Type, StartTime, EndTime from T_alarm" })
+                using (SqliteDataReader r = new SqliteCommand(sql + " where EndTime>=@t", db) { Parameters = { new SqliteParameter("@t", since) } }.ExecuteReader())
+                    while (r.Read()) Console.WriteLine("row: camera {0} {1} {2} - {3}", r[0], r[1] is string ? "file " + r[1] : "alarm " + (TxEnum.AlarmLogType)r.GetInt32(1), CNVRTime.TimeStampToFormat(r.GetInt32(2), "HH:mm:ss"), CNVRTime.TimeStampToFormat(r.GetInt32(3), "HH:mm:ss"));
+        }
     }
 }
