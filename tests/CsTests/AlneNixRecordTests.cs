@@ -38,6 +38,8 @@ namespace CsTests
         public void Dispose()
         {
             if (_rec != null) _rec.Dispose();
+            // Packages the channels handed on with no writer running.
+            CAviWriteMgr.DropData();
             CGlobal.Config = _config;
             CGlobal.HDDs.Clear();
             Camera.Device = new Camera.DeviceSettings();
@@ -100,7 +102,7 @@ namespace CsTests
             {
                 Start(Cam(1, "127.0.0.1", Today(0, 86399)));
                 _rec.Connect();
-                Until(() => Rows("select FileName from T_file where Status=1 and EndTime>StartTime").Count > 0);
+                Until(() => Rows("select FileName from T_file where Status=1 and EndTime>=StartTime+2").Count > 0);
             }
             finally
             {
@@ -113,7 +115,7 @@ namespace CsTests
             IntPtr pFile = IntPtr.Zero, pStream = IntPtr.Zero;
             Assert.Equal(CAvi.AVIErrCodes.AVIERR_OK, CAvi.AVIFileOpen(ref pFile, avi, CAvi.OpenModes.OF_READ, 0));
             Assert.Equal(CAvi.AVIErrCodes.AVIERR_OK, CAvi.AVIFileGetStream(pFile, ref pStream, (int)CAvi.StreamTypes.streamtypeVIDEO, 0));
-            Assert.True(CAvi.AVIStreamLength(pStream) >= 20);
+            Assert.True(CAvi.AVIStreamLength(pStream) >= 25);
             CAvi.AVIStreamRelease(pStream);
             CAvi.AVIFileRelease(pFile);
             string[] links = Directory.GetFiles(Path.Combine(_dir, CNVRRecord.SYMLINK_DIR_NAME), "340Cam001*.avi");
