@@ -56,9 +56,24 @@ Partial Public Class clsTxCam
     Public Sub Connect(ByVal IP As String, ByVal Port As Integer)
         _IP = IP
         _Port = Port
-        Dim th As New Thread(AddressOf ConnectThread)
-        th.IsBackground = True
-        th.Start()
+        StartWhenIdle(Sub() ConnectThread())
+    End Sub
+
+    ''' <summary>
+    ''' Starts a dial's thread once the calling thread's message loop runs again, as an answer over
+    ''' the network comes after the call has returned. Under Mono a window dialling in its Load is
+    ''' still being created, its InvokeRequired False: an answer at once would run its handlers on
+    ''' the stand-in's thread.
+    ''' </summary>
+    Friend Shared Sub StartWhenIdle(ByVal Work As ThreadStart)
+        Dim tmr As New System.Windows.Forms.Timer With {.Interval = 1}
+        AddHandler tmr.Tick, Sub()
+                                 tmr.Dispose()
+                                 Dim th As New Thread(Work)
+                                 th.IsBackground = True
+                                 th.Start()
+                             End Sub
+        tmr.Start()
     End Sub
 
     Private Sub ConnectThread()

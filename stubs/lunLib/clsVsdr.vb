@@ -48,9 +48,7 @@ Partial Public Class clsVsdr
     Public Sub Connect(ByVal IP As String, ByVal PORT As Integer, ByVal Pwd As String)
         _IP = IP
         _PORT = PORT
-        Dim th As New Thread(AddressOf ConnectThread)
-        th.IsBackground = True
-        th.Start(Pwd)
+        clsTxCam.StartWhenIdle(Sub() ConnectThread(Pwd))
     End Sub
 
     Private Sub ConnectThread(ByVal Pwd As Object)

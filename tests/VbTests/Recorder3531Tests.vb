@@ -9,17 +9,9 @@ Imports lunLib
 Public Class Recorder3531Tests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdr3531Tests" & Process.GetCurrentProcess.Id)
+    Private ReadOnly _Dir As String = FreshState("vsdr3531Tests")
     Private ReadOnly _Forms As New List(Of Form)
     Private _Uc As ucVsdrNet
-
-    Public Sub New()
-        IO.Directory.CreateDirectory(_Dir)
-        clsAppIni.FileName = IO.Path.Combine(_Dir, "vsdrNet.ini")
-        clsTxCam.StateFile = IO.Path.Combine(_Dir, "TxCam.xml")
-        basPublic.showIP = ""
-        basPublic.showPORT = 0
-    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not IsNothing(_Uc) Then _Uc.Dispose()
@@ -28,16 +20,6 @@ Public Class Recorder3531Tests
         Next
         IO.Directory.Delete(_Dir, True)
     End Sub
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal Sec As Integer = 10) As Boolean
-        Dim st As Date = Now
-        Do Until cond()
-            If Now.Subtract(st).TotalSeconds > Sec Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
 
     ''' <summary>The main screen connected to the stand-in through the phone book, as a user dials it.</summary>
     Private Sub Connect(Optional ByVal st As clsTxCamState = Nothing)
@@ -103,7 +85,7 @@ Public Class Recorder3531Tests
     Private Shared Function TakeMessage() As String
         Dim box As Form = Application.OpenForms.OfType(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm")
         If IsNothing(box) Then Return Nothing
-        Dim txt As String = CStr(box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+        Dim txt As String = MessageText(box)
         box.Close()
         Return txt
     End Function

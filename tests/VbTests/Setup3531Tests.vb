@@ -9,20 +9,9 @@ Imports lunLib
 Public Class Setup3531Tests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrSetup3531Tests" & Process.GetCurrentProcess().Id)
+    Private ReadOnly _Dir As String = FreshState("vsdrSetup3531Tests")
     Private ReadOnly _Forms As New List(Of Form)
     Private _Uc As ucVsdrNet
-
-    Public Sub New()
-        IO.Directory.CreateDirectory(_Dir)
-        clsAppIni.FileName = IO.Path.Combine(_Dir, "vsdrNet.ini")
-        clsTxCam.StateFile = IO.Path.Combine(_Dir, "TxCam.xml")
-        For Each f As String In {clsAppIni.FileName, clsTxCam.StateFile}
-            IO.File.Delete(f)
-        Next
-        basPublic.showIP = ""
-        basPublic.showPORT = 0
-    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each frm As Form In _Forms
@@ -30,16 +19,6 @@ Public Class Setup3531Tests
         Next
         If Not IsNothing(_Uc) Then _Uc.Dispose()
     End Sub
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
-        Dim st As Date = Now
-        Do Until cond()
-            If Now.Subtract(st).TotalSeconds > 10 Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
 
     ''' <summary>Connects the viewer to the 3531 stand-in and opens the setup screen.</summary>
     Private Function OpenSetup(Optional ByVal Edit As Action(Of clsTxCamState) = Nothing) As frmSetup3531

@@ -8,36 +8,14 @@ Imports lunLib
 Public Class ViewerTests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrViewerTests" & Process.GetCurrentProcess().Id)
+    Private ReadOnly _Dir As String = FreshState("vsdrViewerTests")
     Private ReadOnly _Forms As New List(Of Form)
-
-    Public Sub New()
-        IO.Directory.CreateDirectory(_Dir)
-        clsAppIni.FileName = IO.Path.Combine(_Dir, "vsdrNet.ini")
-        clsTxCam.StateFile = IO.Path.Combine(_Dir, "TxCam.xml")
-        clsVsdr.StateFile = IO.Path.Combine(_Dir, "Vsdr.xml")
-        For Each f As String In {clsAppIni.FileName, clsTxCam.StateFile, clsVsdr.StateFile}
-            IO.File.Delete(f)
-        Next
-        basPublic.showIP = ""
-        basPublic.showPORT = 0
-    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each frm As Form In _Forms
             frm.Dispose()
         Next
     End Sub
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean)) As Boolean
-        Dim st As Date = Now
-        Do Until cond()
-            If Now.Subtract(st).TotalSeconds > 10 Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
 
     ''' <summary>The main control on a shown form, as frmMain hosts it.</summary>
     Private Function NewMain() As ucVsdrNet
@@ -240,6 +218,5 @@ Public Class ViewerTests
 
         uc.cboLang.SelectedIndex = 0
         Assert.Equal("Hang Up", pb.btnDisConnect.Text)
-        basPublic.MultiLang = New clsMultiLang
     End Sub
 End Class

@@ -9,38 +9,20 @@ Imports lunLib
 Public Class VsdrTests
     Implements IDisposable
 
-    Private ReadOnly _Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vsdrVsdrTests")
+    Private ReadOnly _Dir As String = FreshState("vsdrVsdrTests")
     Private ReadOnly _Forms As New List(Of Form)
     Private ReadOnly _Errors As New List(Of Exception)
-
-    Public Sub New()
-        If IO.Directory.Exists(_Dir) Then IO.Directory.Delete(_Dir, True)
-        IO.Directory.CreateDirectory(_Dir)
-        clsAppIni.FileName = IO.Path.Combine(_Dir, "vsdrNet.ini")
-        clsVsdr.StateFile = IO.Path.Combine(_Dir, "Vsdr.xml")
-        basPublic.showIP = ""
-        basPublic.showPORT = 0
-        basPublic.LastPwd = ""
-        basPublic.ShowVdoWindowFlag = False
-        basPublic.ShowSetupWindowFlag = False
-        basPublic.ShowLogWindowFlag = False
-    End Sub
+    ''' <summary>The timers that work windows: one left waiting would work the next test's window.</summary>
+    Private ReadOnly _Timers As New List(Of Timer)
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each tmr As Timer In _Timers
+            tmr.Dispose()
+        Next
         For Each frm As Form In _Forms
             frm.Dispose()
         Next
     End Sub
-
-    Private Shared Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal Sec As Double = 10) As Boolean
-        Dim st As Date = Now
-        Do Until cond()
-            If Now.Subtract(st).TotalSeconds > Sec Then Return False
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return True
-    End Function
 
     Private Shared Sub Pause(ByVal ms As Integer)
         WaitFor(Function() False, ms / 1000)
@@ -72,6 +54,7 @@ Public Class VsdrTests
     ''' <summary>Works the first shown form of type T from a timer (it may be modal), then closes it.</summary>
     Private Sub OnForm(Of T As Form)(ByVal Body As Action(Of T))
         Dim tmr As New Timer With {.Interval = 50}
+        _Timers.Add(tmr)
         AddHandler tmr.Tick, Sub()
                                  Dim f As T = Application.OpenForms.OfType(Of T).LastOrDefault(Function(x) x.Visible)
                                  If IsNothing(f) Then Exit Sub
@@ -89,11 +72,12 @@ Public Class VsdrTests
     ''' <summary>Closes the next message box and adds its text to Msgs.</summary>
     Private Sub OnMsgBox(ByVal Msgs As List(Of String))
         Dim tmr As New Timer With {.Interval = 50}
+        _Timers.Add(tmr)
         AddHandler tmr.Tick, Sub()
                                  Dim f As Form = Application.OpenForms.OfType(Of Form).LastOrDefault(Function(x) x.GetType.Name = "MessageBoxForm" AndAlso x.Visible)
                                  If IsNothing(f) Then Exit Sub
                                  tmr.Stop()
-                                 Msgs.Add(CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                 Msgs.Add(MessageText(f))
                                  f.Close()
                              End Sub
         tmr.Start()
@@ -107,8 +91,9 @@ Public Class VsdrTests
                          done = True
                      End Sub)
         uc.btn_MouseUp(btn, Nothing)
-        Assert.True(WaitFor(Function() done AndAlso Not Application.OpenForms.OfType(Of T).Any(Function(x) x.Visible), 30), GetType(T).Name & " not worked")
+        Dim closed As Boolean = WaitFor(Function() (done OrElse _Errors.Count > 0) AndAlso Not Application.OpenForms.OfType(Of T).Any(Function(x) x.Visible), 30)
         If _Errors.Count > 0 Then Throw New Exception("in " & GetType(T).Name, _Errors(0))
+        Assert.True(closed AndAlso done, GetType(T).Name & " not worked")
     End Sub
 
     Private Shared Function Invoke(ByVal obj As Object, ByVal Name As String, ByVal ParamArray args() As Object) As Object
