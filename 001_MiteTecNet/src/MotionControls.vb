@@ -463,6 +463,7 @@ Public Class MotionLabel
                 Dim Str As String = (_Index + 1).ToString
                 Dim gfx As Graphics = lbl.CreateGraphics
                 Dim mSize As SizeF = gfx.MeasureString(Str, fnt, lbl.ClientSize, StringFormat.GenericDefault)
+                gfx.Dispose()
                 Dim rC As New Rectangle(CInt((lbl.Width - mSize.Width) / 2), CInt((lbl.Height - mSize.Height) / 2), CInt(mSize.Width), CInt(mSize.Height))
                 gp.AddString(Str, fnt.FontFamily, CInt(fnt.Style), fs, rC, StringFormat.GenericDefault)
             End If

@@ -411,7 +411,8 @@ Public Class TimeScheduleControl
     End Sub
 
     Private Sub pnlDrawTime_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlDrawTime.Paint
-        pnlDrawTime.CreateGraphics.Clear(pnlDrawTime.BackColor)
+        Dim g As Graphics = pnlDrawTime.CreateGraphics
+        g.Clear(pnlDrawTime.BackColor)
         Pwidth = pnlDrawTime.Width
         Pheight = pnlDrawTime.Height
         Pheight25 = Pheight / 1.5
@@ -434,15 +435,16 @@ Public Class TimeScheduleControl
             End If
 
             If i Mod 2 = 0 Then
-                pnlDrawTime.CreateGraphics.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, Pheight25)
+                g.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, Pheight25)
                 Dim time As String = Trim(i / 2)
-                Dim tSize = pnlDrawTime.CreateGraphics.MeasureString(time, fnt) 'size of string in pixel
-                pnlDrawTime.CreateGraphics.DrawString(time, fnt, New SolidBrush(Color.Blue), (i * Ptick) - tSize.Width, 0)
+                Dim tSize = g.MeasureString(time, fnt) 'size of string in pixel
+                g.DrawString(time, fnt, New SolidBrush(Color.Blue), (i * Ptick) - tSize.Width, 0)
             Else
-                pnlDrawTime.CreateGraphics.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, Pheight15)
+                g.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, Pheight15)
             End If
 
         Next
+        g.Dispose()
 
         If ReSize Then
             RaiseEvent Resized(Me)
@@ -459,9 +461,11 @@ Public Class TimeScheduleControl
         Dim x2 = Me.Width
         Dim y2 = y1
         Dim p As Pen = New Pen(Color.Black, 5) '定義筆的顏色為黑色，寬度為5
-        Me.CreateGraphics.Clear(Me.BackColor)
-        Me.CreateGraphics.DrawLine(p, x1, y1, x2, y2) '開始繪製
+        Dim g As Graphics = Me.CreateGraphics
+        g.Clear(Me.BackColor)
+        g.DrawLine(p, x1, y1, x2, y2) '開始繪製
         p.Dispose()  '釋放資源
+        g.Dispose()
     End Sub
 
     Private Sub ucl_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

@@ -268,6 +268,7 @@ namespace libPolygon
                         // Measured with fnt but drawn with lblFnt's family at fntSize. The box is
                         // centred on the label.
                         var size = g.MeasureString(str, fnt, lbl.ClientSize, StringFormat.GenericDefault);
+                        g.Dispose();
                         var rctF = new Rectangle(
                             (int)((lbl.Width - size.Width) / 2),
                             (int)((lbl.Height - size.Height) / 2),
