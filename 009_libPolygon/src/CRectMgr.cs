@@ -57,9 +57,9 @@ namespace libPolygon
             get { return _selectedItem; }
             set
             {
-                // Index is updated even when the item is already selected; a value not in the list
-                // leaves the old index.
-                if (_rects.Contains(value))
+                // Index is updated even when the item is already selected; a null value or one not
+                // in the list leaves the old index.
+                if (value != null && _rects.Contains(value))
                 {
                     _selectedIndex = _rects.IndexOf(value);
                 }

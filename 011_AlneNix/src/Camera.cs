@@ -5,7 +5,8 @@
 // same way. After login it reports its name and recording setting per channel, then sends H.264
 // frames (a key frame every IPInterval) at FrameRate on the streams PD_VideoSelect chose, and one
 // ADPCM block a second while audio is on. Device.Alarm raises an alarm (sensor, motion, video loss)
-// on every connected client, as the camera's own input would.
+// on every connected client, as the camera's own input would; Device.IVSAlarm and
+// Device.MotionEnhancedAlarm raise the analytics' alarms from their descriptor bytes the same way.
 using System;
 using System.Collections.Generic;
 using System.Threading;
@@ -52,6 +53,30 @@ namespace AlneNix
                 {
                     if (camera.OnCameraAlarm != null)
                         camera.OnCameraAlarm(camera, info);
+                }
+            }
+
+            /// <summary>
+            /// The camera's analytics report an IVS alarm (a CIVSAlarm descriptor) to every connected client.
+            /// </summary>
+            public void IVSAlarm(byte[] descriptor)
+            {
+                foreach (Camera camera in Clients())
+                {
+                    if (camera.OnIVSAlarm != null)
+                        camera.OnIVSAlarm(camera, new libIVSDataStruct.CIVSAlarm(descriptor, 0));
+                }
+            }
+
+            /// <summary>
+            /// The camera's analytics report a motion-enhanced alarm (a CMotionEnhancedAlarm descriptor) to every connected client.
+            /// </summary>
+            public void MotionEnhancedAlarm(byte[] descriptor)
+            {
+                foreach (Camera camera in Clients())
+                {
+                    if (camera.OnMotionEnhancedAlarm != null)
+                        camera.OnMotionEnhancedAlarm(camera, new libIVSDataStruct.CMotionEnhancedAlarm(descriptor, 0));
                 }
             }
         }

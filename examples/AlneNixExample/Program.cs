@@ -4,9 +4,11 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Sockets;
+using System.Reflection;
 using System.Runtime.InteropServices;
 using System.Threading;
 using AlneNix;
+using libIVSDataStruct;
 using Mono.Data.Sqlite;
 
 class Program
@@ -159,15 +161,30 @@ class Program
         int since = (int)CNVRTime.DateTimeToTimeStamp(DateTime.UtcNow);
         CNVRRecord rec = new CNVRRecord();
         rec.Connect();
+        // The channel recording camera 1 holds its IVS and motion-enhanced alarm status (CNVRRecord keeps its channels private).
+        CNVRRecChannel chan1 = (CNVRRecChannel)((System.Collections.IDictionary)typeof(CNVRRecord).GetField("_dicChannel", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(rec))[1];
         for (int s = 1; s <= 8; s++)
         {
             Thread.Sleep(1000);
             // The camera's inputs: a sensor alarm for a second, a motion report once.
             if (s == 2 || s == 3) Camera.Device.Alarm(new TxStruct.AlarmInfo { Type = TxEnum.AlarmLogType.Sensor, IsAlarmOn = s == 2 });
             if (s == 2) Camera.Device.Alarm(new TxStruct.AlarmInfo { Type = TxEnum.AlarmLogType.Motion, RectList = new List<System.Drawing.Rectangle> { new System.Drawing.Rectangle(0, 0, 16, 16) } });
+            // The camera's analytics: a removal (IVS, region 1) and a motion-enhanced alarm for a second.
+            if (s == 4 || s == 5)
+            {
+                Camera.Device.IVSAlarm(new byte[] { 0, (byte)IVSTypes.Removal, 1, 0, 0, 0, 0, 0, 1, (byte)(s == 4 ? 1 : 0) });
+                Camera.Device.MotionEnhancedAlarm(s == 5 ? new byte[] { 0, (byte)IVSTypes.Motion, 0 } :
+                    new byte[] { 0, (byte)IVSTypes.Motion, 1, 0, 0, 0, 0, 0, 0, 64, 0, 48, 1, 0, 8, 0, 8, 0, 24, 0, 20, 0, 0, 0, 0, 0 });
+            }
             rec.WorkProc();
             foreach (CNVRRecord.CameraStatusInfo c in rec.CameraStatusList)
                 if (c.Connected) Console.WriteLine("{0}s camera {1} {2} ({3}): recording {4}, frames/s in {5} out {6}", s, c.RecNo, c.CameraName, c.ip, c.Recording, c.FPS_MasterIn, c.FPS_MasterOut);
+            if (s == 4 || s == 5)
+            {
+                foreach (CIVSAlarmStatus i in chan1.ivsAlarm.Values) Console.WriteLine("{0}s camera 1 IVS {1}: alarm {2}", s, i.ivsType, i.isAlarm);
+                foreach (CMotionEnhancedAlarmStatus m in chan1.motionEnhancedAlarm.Values)
+                    Console.WriteLine("{0}s camera 1 motion-enhanced: alarm {1}, objects {2}", s, m.isAlarm, m.isAlarm ? string.Join(" ", m.GetAlarmObjectRectangles()) : "none");
+            }
         }
         foreach (KeyValuePair<string, string> c in rec.GetConnectedCameras()) Console.WriteLine("connected: {0} at {1}", c.Key, c.Value);
         // The camera goes away (its address changes) and is removed.

@@ -5,6 +5,7 @@ using System.IO;
 using System.Reflection;
 using System.Threading;
 using AlneNix;
+using libIVSDataStruct;
 using Mono.Data.Sqlite;
 using Xunit;
 
@@ -144,6 +145,22 @@ namespace CsTests
             List<object[]> rows = Rows("select RecNo, Type, CameraName from T_alarm where EndTime>StartTime order by RecNo");
             Assert.Equal(new object[] { 1L, (long)TxEnum.AlarmLogType.Sensor, "Camera" }, rows[0]);
             Assert.Equal(new object[] { 2L, (long)TxEnum.AlarmLogType.Motion, "" }, rows[1]);
+        }
+
+        [Fact]
+        public void CameraIVSAndMotionEnhancedAlarmsTurnTheChannelsStatusOnAndOff()
+        {
+            Start(Cam(1, "127.0.0.1"));
+            _rec.Connect();
+            Until(() => Status(1).Connected);
+            CNVRRecChannel chan = (CNVRRecChannel)((IDictionary)typeof(CNVRRecord).GetField("_dicChannel", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(_rec))[1];
+            foreach (byte on in new byte[] { 1, 0 })
+            {
+                Camera.Device.IVSAlarm(new byte[] { 0, (byte)IVSTypes.Removal, 1, 0, 0, 0, 0, 0, 1, on });
+                Camera.Device.MotionEnhancedAlarm(new byte[] { 0, (byte)IVSTypes.Motion, on, 0, 0, 0, 0, 0, 0, 64, 0, 48, 0 });
+                Assert.Equal(on == 1, ((CIVSAlarmStatus)chan.ivsAlarm[IVSTypes.Removal]).isAlarm);
+                Assert.Equal(on == 1, ((CMotionEnhancedAlarmStatus)chan.motionEnhancedAlarm[IVSTypes.Motion]).isAlarm);
+            }
         }
 
         [Fact]

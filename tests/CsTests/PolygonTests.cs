@@ -68,5 +68,19 @@ namespace CsTests
                 Assert.Equal(1, mgr.Count);
             }
         }
+
+        [Fact]
+        public void OvalModeDrawsIntoThePickedEmptySlot()
+        {
+            using (Canvas canvas = new Canvas())
+            using (CRectMgr mgr = new CRectMgr(canvas, true, 4, false, CRectMgr.Modes.Oval))
+            {
+                mgr.SelectedIndex = 3;
+                Assert.Equal(3, mgr.SelectedIndex);
+                canvas.Drag(new Point(20, 30), new Point(120, 90));
+                Assert.Equal(new Rectangle(20, 30, 100, 60), mgr.GetRectangles()[3]);
+                Assert.Null(mgr.GetRectByIndex(0));
+            }
+        }
     }
 }
