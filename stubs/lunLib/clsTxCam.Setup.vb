@@ -1,7 +1,7 @@
 ' Stand-in for the "3531" recorder SDK (lunLib.clsTxCam): what the setup screen (frmSetup3531)
 ' calls. Each setup request is answered with evnDvrSetupInfo, once for each channel where the value
 ' belongs to a channel; the network, time and temperature settings are kept in DvrInfo with the
-' channels, and each write saves the recorder's state (TxCam.xml).
+' channels, and each write sends them to the recorder, which saves its state (TxCam.xml).
 Partial Public Class clsTxCam
 
     ''' <summary>The answer to a setup request: which value, and of which channel (-1: the recorder's).</summary>
@@ -87,20 +87,22 @@ Partial Public Class clsTxCam
     End Sub
 
     ''' <summary>The recorder sets the channel's day or night colour to its defaults (the middle of
-    ''' each range) and answers with the channel's colour values.</summary>
+    ''' each range) and answers with the channel's colour values, which the viewer's copy takes.</summary>
     Public Sub GetDvrDayNightDefColor(ByVal DayOrNight As enumDayOrNight, ByVal ChNo As Integer)
         If Not _IsLogin Then Exit Sub
-        With _State.DvrInfo._ChInfo(ChNo)
-            If DayOrNight = enumDayOrNight.Day Then
-                ._day_brightness = MidOf(.brightnessRange) : ._day_contrast = MidOf(.contrastRange)
-                ._day_saturation = MidOf(.saturationRange) : ._day_hue = MidOf(.hueRange)
-                ._day_sharpness = MidOf(.sharpnessRange) : ._day_gamma = MidOf(.gammaRange)
-            Else
-                ._night_brightness = MidOf(.brightnessRange) : ._night_contrast = MidOf(.contrastRange)
-                ._night_saturation = MidOf(.saturationRange) : ._night_hue = MidOf(.hueRange)
-                ._night_sharpness = MidOf(.sharpnessRange) : ._night_gamma = MidOf(.gammaRange)
-            End If
-        End With
+        For Each ChInfo As clsDvrChInfo In {_State.DvrInfo._ChInfo(ChNo), _DvrInfo._ChInfo(ChNo)}
+            With ChInfo
+                If DayOrNight = enumDayOrNight.Day Then
+                    ._day_brightness = MidOf(.brightnessRange) : ._day_contrast = MidOf(.contrastRange)
+                    ._day_saturation = MidOf(.saturationRange) : ._day_hue = MidOf(.hueRange)
+                    ._day_sharpness = MidOf(.sharpnessRange) : ._day_gamma = MidOf(.gammaRange)
+                Else
+                    ._night_brightness = MidOf(.brightnessRange) : ._night_contrast = MidOf(.contrastRange)
+                    ._night_saturation = MidOf(.saturationRange) : ._night_hue = MidOf(.hueRange)
+                    ._night_sharpness = MidOf(.sharpnessRange) : ._night_gamma = MidOf(.gammaRange)
+                End If
+            End With
+        Next
         SaveState()
         RaiseEvent evnDvrSetupInfo(Me, enumDvrSetupInfo.CameraAdvancedAdjust_3531, ChNo)
     End Sub
@@ -118,30 +120,32 @@ Partial Public Class clsTxCam
     End Property
 
     Public Sub SetDvrNetInfo()
-        SaveState()
+        Send("_NetInfo")
     End Sub
     Public Sub SetDvrRecAlarmType()
-        SaveState()
+        Send("_RecAlarmType")
     End Sub
     Public Sub SetDvrPreAlarmSec()
-        SaveState()
+        Send("_PreSec", "_PostSec")
     End Sub
     Public Sub SetDvrIrSchedule()
-        SaveState()
+        Send("ir_cut_on", "ir_cut_off", "ir_cut_duty_cycle", "ir_cut_delay", "ir_schedule_start_time", "ir_schedule_end_time", "irsc_mode")
     End Sub
     ''' <summary>Sets the recorder's clock.</summary>
     Public Sub SetDvrTime(ByVal DvrTime As Date)
         If IsNothing(_State) Then Exit Sub
-        _State.DvrInfo._TimeOffsetSec = DvrTime.Subtract(Now).TotalSeconds
-        SaveState()
+        _DvrInfo._TimeOffsetSec = DvrTime.Subtract(Now).TotalSeconds
+        Send("_TimeOffsetSec")
     End Sub
     Public Sub SetDvrTimeZone()
-        SaveState()
+        Send("_UtcOffset")
     End Sub
     Public Sub SetDvrTimeServer()
-        SaveState()
+        Send("_TimeSrvEnable", "_TimeSrvName")
     End Sub
+    ''' <summary>Sets the offset added to the measured temperature; the recorder reports its temperature with it.</summary>
     Public Sub SetDvrTemperOffset()
-        SaveState()
+        Send("_TemperOffset")
+        RaiseFan()
     End Sub
 End Class

@@ -220,7 +220,7 @@ Partial Public Class clsTxCam
         Public _PreSec As Integer = 5
         Public _PostSec As Integer = 10
         Public _VideoSize As String = "1920x1080"
-        Public lstSupportBitrate As New List(Of Integer)(New Integer() {512, 1024, 2048, 4096})
+        Public lstSupportBitrate() As Integer = {512, 1024, 2048, 4096}
         Public brightnessRange As New stRange
         Public contrastRange As New stRange
         Public saturationRange As New stRange

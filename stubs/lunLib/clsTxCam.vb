@@ -1,8 +1,10 @@
 ' Stand-in for the "3531" recorder SDK (lunLib.clsTxCam): a plain recorder that runs in process.
-' Its state (clsTxCamState) is loaded from TxCam.xml beside the program at Connect and saved back
-' when the viewer writes settings. It answers only at the address and port named there; each call
-' is answered with the events the real recorder sends, computed from that state. Live pictures are
-' plain generated frames showing the channel name and the time.
+' Its state (clsTxCamState) is loaded from TxCam.xml beside the program at Connect, again each
+' second while the file changes, and saved back when the viewer writes settings. It answers only
+' at the address and port named there; each call is answered with the events the real recorder
+' sends, computed from that state. Live pictures are plain generated frames showing the channel
+' name and the time. The viewer edits its own copy of the settings (DvrInfo, Motion), which the
+' Set calls send to the recorder.
 Imports System.Threading
 
 Partial Public Class clsTxCam
@@ -34,6 +36,11 @@ Partial Public Class clsTxCam
     Public Event EvnLogPlayResponse(ByVal sender As clsTxCam, ByVal logType As enumDvrLogType, ByVal LogNo As UInteger, ByVal recStart As Date, ByVal recEnd As Date, ByVal logTime As Date, ByVal NoVideoFile As enumNoVideoFile)
 
     Private _State As clsTxCamState = Nothing
+    ''' <summary>When the state file was last read or written here.</summary>
+    Private _FileTime As Date
+    ''' <summary>The viewer's copy of the recorder's settings.</summary>
+    Private _DvrInfo As clsDvrInfo = Nothing
+    Private _Motions As List(Of clsMotion) = Nothing
     Private _IP As String = ""
     Private _Port As Integer
     Private _IsConnected As Boolean = False
@@ -80,12 +87,15 @@ Partial Public Class clsTxCam
         Dim st As clsTxCamState
         Try
             st = clsTxCamState.Load(StateFile)
+            _FileTime = IO.File.GetLastWriteTimeUtc(StateFile)
         Catch ex As Exception
             RaiseEvent SOCK_CLOSE(Me, "", ex.Message)
             Exit Sub
         End Try
         If _Port = st.Port AndAlso SameHost(_IP, st.Host) Then
             _State = st
+            _DvrInfo = CopyOf(st.DvrInfo)
+            _Motions = CopyOf(st.Motions)
             _IsConnected = True
             RaiseEvent SOCK_CONNECT(Me, st.Mac)
         Else
@@ -163,8 +173,7 @@ Partial Public Class clsTxCam
 
     Public ReadOnly Property DvrInfo() As clsDvrInfo
         Get
-            If IsNothing(_State) Then Return Nothing
-            Return _State.DvrInfo
+            Return _DvrInfo
         End Get
     End Property
 
@@ -174,7 +183,7 @@ Partial Public Class clsTxCam
         With _State
             Select Case Info
                 Case enumDvrStateInfo.Temperature, enumDvrStateInfo.FanRPM
-                    RaiseEvent evnDvrFanInfo(Me, .Temperature, .FanRPM0, .FanRPM1)
+                    RaiseFan()
                 Case enumDvrStateInfo.hdd_mgr_info
                     RaiseEvent evnHddMgrInfo(Me, .Disks.ToArray)
                 Case enumDvrStateInfo.Rec_time
@@ -183,14 +192,28 @@ Partial Public Class clsTxCam
                     RaiseFPS()
                 Case enumDvrStateInfo.Alarm_state
                     For Each alm As stNotifyAlarmState In .Alarms.ToArray
-                        If alm.AlarmType = enumAlarmType.Tampering Then
-                            RaiseEvent EvnIvsAlarm(Me, alm.ChNo, .Mac, _IP, alm.IsAlarm, "Tampering", Now, Nothing, 0)
-                        Else
-                            RaiseEvent EnvNotifyAlarmState(Me, .Mac, alm)
-                        End If
+                        RaiseAlarm(alm)
                     Next
             End Select
         End With
+    End Sub
+
+    Private Sub RaiseAlarm(ByVal alm As stNotifyAlarmState)
+        If alm.AlarmType = enumAlarmType.Tampering Then
+            RaiseEvent EvnIvsAlarm(Me, alm.ChNo, _State.Mac, _IP, alm.IsAlarm, "Tampering", Now, Nothing, 0)
+        Else
+            RaiseEvent EnvNotifyAlarmState(Me, _State.Mac, alm)
+        End If
+    End Sub
+
+    ''' <summary>The temperature with the offset set on the recorder added (a signed byte), and the fans.</summary>
+    Private Shared Function FanInfo(ByVal st As clsTxCamState) As Integer()
+        Return {(st.Temperature + st.DvrInfo._TemperOffset) And 255, st.FanRPM0, st.FanRPM1}
+    End Function
+
+    Private Sub RaiseFan()
+        Dim f() As Integer = FanInfo(_State)
+        RaiseEvent evnDvrFanInfo(Me, CByte(f(0)), f(1), f(2))
     End Sub
 
     ''' <summary>The alarms standing on a channel.</summary>
@@ -224,6 +247,10 @@ Partial Public Class clsTxCam
     ''' <summary>Switches the recorder's screen page; the playback page answers with the recorded range.</summary>
     Public Sub SelectDvrPage(ByVal Page As enumDvrPageInfo)
         If Not _IsLogin Then Exit Sub
+        If Page = enumDvrPageInfo.PlayBack AndAlso _State.PlayBackInUse Then
+            RaiseEvent evnDvrPlayBackUsing(Me)
+            Exit Sub
+        End If
         _Page = Page
         PageSelected(Page)
         If Page = enumDvrPageInfo.PlayBack Then
@@ -259,56 +286,121 @@ Partial Public Class clsTxCam
 
     Public Property Motion(ByVal ChNo As Integer) As clsMotion
         Get
-            Return _State.Motions(ChNo)
+            Return _Motions(ChNo)
         End Get
         Set(ByVal value As clsMotion)
-            _State.Motions(ChNo) = value
+            _Motions(ChNo) = value
+            _State.Motions(ChNo) = CopyOf(value)
             SaveState()
         End Set
     End Property
 
-    ' Setting writes: each sends the settings held in DvrInfo/Motion, which the recorder keeps.
+    ' Setting writes: each sends its settings, of every channel, from the viewer's DvrInfo to the recorder.
     Public Sub SetDvrCamName()
-        SaveState()
+        Send("_Name")
     End Sub
     Public Sub SetDvrVinLIst()
-        SaveState()
+        Send("_Enable", "_VinType", "_IPCamIP", "_RtspURL", "_RtspUid", "_RtspPwd")
     End Sub
     Public Sub SetDvrVideoSource()
-        SaveState()
+        Send("_VideoSource")
     End Sub
     Public Sub SetDvrVideoBitrate()
-        SaveState()
+        Send("_Bitrate", "_Gop", "_VoFrameRate", "_RcMode")
     End Sub
     Public Sub SetVideoAlarmControl()
-        SaveState()
+        Send("osd_en", "vloss_alarm_en", "Tampering_en", "Recordd1format_en")
     End Sub
     Public Sub SetDvrMirrorFlip()
-        SaveState()
+        Send("_MirrorFlip")
     End Sub
     Public Sub SetDvrVideoColor()
-        SaveState()
+        Send("_Brightness", "_Contrast", "_Saturation", "_Hue")
     End Sub
     Public Sub SetDvrDayNightColor()
-        SaveState()
+        Send("_day_brightness", "_day_contrast", "_day_saturation", "_day_hue", "_day_gamma", "_day_sharpness",
+             "_night_brightness", "_night_contrast", "_night_saturation", "_night_hue", "_night_gamma", "_night_sharpness")
     End Sub
     Public Sub SetDvrRecSchedule(ByVal ScType As enumScType)
+        Send(If(ScType = enumScType.Alarm, "_lstAlarmSC", "_lstRecSC"))
+    End Sub
+
+    ''' <summary>
+    ''' Sends the named settings of the viewer's DvrInfo (a field of DvrInfo, or of each channel) to
+    ''' the recorder, which takes its own copy of them and saves its state.
+    ''' </summary>
+    Private Sub Send(ByVal ParamArray Fields() As String)
+        If IsNothing(_State) Then Exit Sub
+        Dim v As clsDvrInfo = CopyOf(_DvrInfo)
+        For Each f As String In Fields
+            Dim fi As Reflection.FieldInfo = GetType(clsDvrInfo).GetField(f)
+            If Not IsNothing(fi) Then
+                fi.SetValue(_State.DvrInfo, fi.GetValue(v))
+            Else
+                fi = GetType(clsDvrChInfo).GetField(f)
+                For Ch As Integer = 0 To _State.DvrInfo._TotCh - 1
+                    fi.SetValue(_State.DvrInfo._ChInfo(Ch), fi.GetValue(v._ChInfo(Ch)))
+                Next
+            End If
+        Next
         SaveState()
     End Sub
+
+    ''' <summary>A deep copy, through the state file's XML form.</summary>
+    Private Shared Function CopyOf(Of T)(ByVal obj As T) As T
+        Dim xs As New Xml.Serialization.XmlSerializer(GetType(T))
+        Using ms As New IO.MemoryStream
+            xs.Serialize(ms, obj)
+            ms.Position = 0
+            Return CType(xs.Deserialize(ms), T)
+        End Using
+    End Function
 
     Private Sub SaveState()
         If IsNothing(_State) Then Exit Sub
         SyncLock _State
             _State.Save(StateFile)
+            _FileTime = IO.File.GetLastWriteTimeUtc(StateFile)
         End SyncLock
     End Sub
 
+    ''' <summary>
+    ''' When the state file has changed since it was read or written here, takes it as the
+    ''' recorder's state and reports what changed, as a recorder does when it happens: alarms going
+    ''' on or off, temperature and fans, disks. An address that is no longer the recorder's drops
+    ''' the connection. False once dropped.
+    ''' </summary>
+    Private Function Reload() As Boolean
+        Dim t As Date = IO.File.GetLastWriteTimeUtc(StateFile)
+        If t = _FileTime Then Return True
+        Dim Old As clsTxCamState = _State
+        _State = clsTxCamState.Load(StateFile)
+        _FileTime = t
+        If _Port <> _State.Port OrElse Not SameHost(_IP, _State.Host) Then
+            Dispose()
+            RaiseEvent SOCK_CLOSE(Me, _State.Mac, String.Format("The connection to {0}:{1} was closed by the recorder", _IP, _Port))
+            Return False
+        End If
+        Dim OnNow = _State.Alarms.Where(Function(x) x.IsAlarm), OnBefore = Old.Alarms.Where(Function(x) x.IsAlarm)
+        For Each alm As stNotifyAlarmState In OnNow.Except(OnBefore)
+            RaiseAlarm(alm)
+        Next
+        For Each alm As stNotifyAlarmState In OnBefore.Except(OnNow)
+            alm.IsAlarm = False
+            RaiseAlarm(alm)
+        Next
+        If Not FanInfo(Old).SequenceEqual(FanInfo(_State)) Then RaiseFan()
+        If Not Old.Disks.SequenceEqual(_State.Disks) Then RaiseEvent evnHddMgrInfo(Me, _State.Disks.ToArray)
+        Return True
+    End Function
+
     ' Logs: clsTxCam.Logs.vb; playback and AVI export: clsTxCam.Play.vb.
 
-    ''' <summary>Once a second while logged in: channel rates and live frames.</summary>
+    ''' <summary>Once a second while logged in: what changed in the state file, channel rates and live frames.</summary>
     Private Sub Tick(ByVal state As Object)
         If Not _IsLogin Then Exit Sub
         Try
+            If Not Reload() Then Exit Sub
             RaiseFPS()
             PlayTick()
             For Ch As Integer = 0 To _State.DvrInfo._TotCh - 1
@@ -321,9 +413,11 @@ Partial Public Class clsTxCam
     End Sub
 
     Private Sub RaiseFPS()
-        Dim ChInfo() As clsDvrChInfo = _State.DvrInfo._ChInfo
-        For Each ch As clsDvrChInfo In ChInfo
-            ch._FPS = IIf(ch._Enable, ch._VoFrameRate, 0)
+        Dim ChInfo() As clsDvrChInfo = _DvrInfo._ChInfo
+        For Ch As Integer = 0 To ChInfo.Length - 1
+            With _State.DvrInfo._ChInfo(Ch)
+                ChInfo(Ch)._FPS = IIf(._Enable, ._VoFrameRate, 0)
+            End With
         Next
         RaiseEvent evnDvrFPS(Me, _State.DvrInfo._TotCh, ChInfo)
     End Sub

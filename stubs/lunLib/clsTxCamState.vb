@@ -1,6 +1,7 @@
 ' Stand-in for the "3531" recorder: the recorder's state, kept in TxCam.xml beside the program.
 ' The file is written with its defaults when it is missing; edit it to give the recorder other
-' input (address, name, disks, alarms, ...). Settings the viewer writes are saved back to it.
+' input (address, name, disks, alarms, ...), also while the viewer is connected: the recorder
+' reports the changes. Settings the viewer writes are saved back to it.
 Imports System.Xml.Serialization
 
 Public Class clsTxCamState
@@ -24,6 +25,8 @@ Public Class clsTxCamState
     Public RecStart As Date = Today.AddDays(-7)
     Public RecEnd As Date = Today
     Public FreeSpace As Single = 62.5
+    ''' <summary>True while another client plays back: a playback request is refused.</summary>
+    Public PlayBackInUse As Boolean = False
     Public Disks As New List(Of clsTxCam.stHddMgrInfo)
     Public DvrInfo As New clsTxCam.clsDvrInfo
     Public Motions As New List(Of clsTxCam.clsMotion)

@@ -1,8 +1,9 @@
 ' Stand-in for the VSDR recorder SDK (lunLib.clsVsdr): a plain recorder that runs in process. Its
-' state (clsVsdrState) is loaded from Vsdr.xml beside the program at Connect and saved back when
-' the viewer writes settings. It answers only at the address and port named there; each call is
-' answered with the events the real recorder sends, computed from that state. Pictures are plain
-' generated frames showing the channel name and the time.
+' state (clsVsdrState) is loaded from Vsdr.xml beside the program at Connect, again each second
+' while the file changes, and saved back when the viewer writes settings. It answers only at the
+' address and port named there; each call is answered with the events the real recorder sends,
+' computed from that state. Pictures are plain generated frames showing the channel name and the
+' time.
 Imports System.Threading
 
 Partial Public Class clsVsdr
@@ -27,6 +28,8 @@ Partial Public Class clsVsdr
     Public Event EvnAdminPageResponse(ByVal sender As clsVsdr, ByRef AdminPage As clsADMINSETTING_PAGE)
 
     Private _State As clsVsdrState = Nothing
+    ''' <summary>When the state file was last read or written here.</summary>
+    Private _FileTime As Date
     Private _IP As String = ""
     Private _PORT As Integer
     Private _Connected As Boolean = False
@@ -56,6 +59,7 @@ Partial Public Class clsVsdr
         Dim st As clsVsdrState
         Try
             st = clsVsdrState.Load(StateFile)
+            _FileTime = IO.File.GetLastWriteTimeUtc(StateFile)
         Catch ex As Exception
             RaiseEvent SckError(Me, ex.Message)
             Exit Sub
@@ -192,8 +196,32 @@ Partial Public Class clsVsdr
         If IsNothing(_State) Then Exit Sub
         SyncLock _State
             _State.Save(StateFile)
+            _FileTime = IO.File.GetLastWriteTimeUtc(StateFile)
         End SyncLock
     End Sub
+
+    ''' <summary>
+    ''' When the state file has changed since it was read or written here, takes it as the
+    ''' recorder's state and reports the alarm inputs that went on or off. An address that is no
+    ''' longer the recorder's drops the connection, as the recorder going away does. False once dropped.
+    ''' </summary>
+    Private Function Reload() As Boolean
+        Dim t As Date = IO.File.GetLastWriteTimeUtc(StateFile)
+        If t = _FileTime Then Return True
+        Dim Old As clsVsdrState = _State
+        _State = clsVsdrState.Load(StateFile)
+        _FileTime = t
+        If _PORT <> _State.Port OrElse Not clsTxCam.SameHost(_IP, _State.Host) Then
+            Dispose()
+            RaiseEvent SckClose(Me, _IP, _PORT, _State.Name, True)
+            Return False
+        End If
+        For Ch As Integer = 0 To _State.Alarms.Count - 1
+            Dim Was As Boolean = Ch < Old.Alarms.Count AndAlso Old.Alarms(Ch).State
+            If _State.Alarms(Ch).State <> Was Then RaiseEvent Alarm(Me, CByte(Ch), 0, _State.Alarms(Ch).State)
+        Next
+        Return True
+    End Function
 
     ' Video.
     Public Sub VdoStart()
@@ -228,10 +256,11 @@ Partial Public Class clsVsdr
         Return MakeFrame(Ch, 352, 240)
     End Function
 
-    ''' <summary>Once a second: the next channel of the scan with the recorded range, and the frames.</summary>
+    ''' <summary>Once a second: what changed in the state file, the next channel of the scan with the recorded range, and the frames.</summary>
     Private Sub Tick(ByVal o As Object)
         If Not _IsLogin Then Exit Sub
         Try
+            If Not Reload() Then Exit Sub
             _ScanCh = (_ScanCh + 1) Mod _State.TotCh
             RaiseEvent RecRange(Me, CByte(_ScanCh), _State.ScanRate, _State.RecStart, _State.RecEnd, _State.HddPresent)
             Dim pics() As PictureBox = _Pics

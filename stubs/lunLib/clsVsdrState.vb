@@ -1,6 +1,7 @@
 ' Stand-in for the VSDR recorder: the recorder's state, kept in Vsdr.xml beside the program. The
-' file is written with its defaults when it is missing; edit it to give the recorder other input.
-' Settings the viewer writes are saved back to it.
+' file is written with its defaults when it is missing; edit it to give the recorder other input,
+' also while the viewer is connected: the recorder reports the changes. Settings the viewer writes
+' are saved back to it.
 Imports System.Xml.Serialization
 
 Public Class clsVsdrState

@@ -299,4 +299,40 @@ Public Class Recorder3531Tests
         basPublic.dicPanicCH(1).Close()
         Assert.Empty(basPublic.dicPanicCH)
     End Sub
+
+    ''' <summary>
+    ''' The recorder's changes while connected reach the main screen: alarms on (a panic opens its
+    ''' window) and off, temperature, disks; playback in use refuses PLAY BACK; a new port drops the connection.
+    ''' </summary>
+    <Fact>
+    Public Sub StateFileChanges_WhileConnected_ReachTheViewer()
+        Connect()
+        Dim st As clsTxCamState = clsTxCamState.Load(clsTxCam.StateFile)
+        st.Alarms.Add(New clsTxCam.stNotifyAlarmState With {.ChNo = 2, .AlarmType = clsTxCam.enumAlarmType.Panic, .IsAlarm = True})
+        st.Alarms.Add(New clsTxCam.stNotifyAlarmState With {.ChNo = 5, .AlarmType = clsTxCam.enumAlarmType.Sensor, .IsAlarm = True})
+        st.Temperature = 45
+        st.Disks(1) = New clsTxCam.stHddMgrInfo With {.HD_ID = 1, .Disk_ID = "SATA-1", .SizeGB = 2000, .UsedGB = 1500, .HddStatus = "FAIL"}
+        st.PlayBackInUse = True
+        st.Save(clsTxCam.StateFile)
+        Assert.True(WaitFor(Function() basPublic.dicPanicCH.ContainsKey(2) AndAlso _Uc.picSensor5.Visible AndAlso _Uc.lblTemper.Text = "45 (℃)" AndAlso _Uc.lblHddState1.Text = "FAIL"))
+        basPublic.dicPanicCH(2).Close()
+        Assert.Equal(Color.Red, _Uc.btnAlarm5.BackColor)
+
+        Dim msg As String = Nothing
+        Assert.True(Drive(Sub() PressWithPwd(_Uc.btnPlayBack, "2222"), Function()
+                                                                           msg = TakeMessage()
+                                                                           Return Not IsNothing(msg)
+                                                                       End Function))
+        Assert.Equal("Local Playback is currently in use", msg)
+        Assert.Null(Open(Of frmLive3531)())
+
+        st.Alarms.RemoveAt(1)
+        st.Save(clsTxCam.StateFile)
+        Assert.True(WaitFor(Function() Not _Uc.picSensor5.Visible))
+        Assert.Equal(Color.Silver, _Uc.btnAlarm5.BackColor)
+        st.Port = 34001
+        st.Save(clsTxCam.StateFile)
+        Assert.True(WaitFor(Function() IsNothing(basPublic.my3531)))
+        Assert.Contains("Disconnect, DVR-3531", _Uc.lblVsdrInfo.Text)
+    End Sub
 End Class

@@ -119,15 +119,18 @@ Public Class Setup3531Tests
             Assert.True(.Recordd1format_en)
         End With
 
-        ' Mirror/flip goes to the recorder at once.
-        frm.cboFlip.SelectedIndex = 3
-        Assert.Equal(3, Saved().DvrInfo._ChInfo(2)._MirrorFlip)
-
         frm.txtCamName.Text = "Gate"
         Calls(frm, "txtCamName_Validated", frm.txtCamName, EventArgs.Empty)
         frm.cboNtscPal.SelectedItem = "NTSC"
         frm.cboRecBitrate.SelectedItem = 512
         frm.chkChEnable.Checked = True
+        ' Mirror/flip goes to the recorder at once, and only it: the unsaved edits stay with the viewer.
+        frm.cboFlip.SelectedIndex = 3
+        With Saved().DvrInfo._ChInfo(2)
+            Assert.Equal(3, ._MirrorFlip)
+            Assert.Equal(4096, ._Bitrate)
+            Assert.Equal(clsTxCam.enumVideoSource.PAL, ._VideoSource)
+        End With
         frm.btnCamInfoCancel.PerformClick()
         Assert.Equal("Door", frm.txtCamName.Text)
         Assert.Equal("PAL", frm.cboNtscPal.SelectedItem)
@@ -376,6 +379,7 @@ Public Class Setup3531Tests
         frm.chkTimeSrvEnable.Checked = True
         frm.txtTimeSrvName.Text = "127.0.0.1"
         frm.nudTemperOffset.Value = -3
+        Assert.Equal("35 (℃)", _Uc.lblTemper.Text)
         With Saved().DvrInfo
             Assert.Equal(25, ._UtcOffset)
             Assert.True(._TimeSrvEnable)

@@ -119,6 +119,25 @@ Public Class ViewerTests
         Assert.Null(basPublic.myVsdr)
     End Sub
 
+    ''' <summary>The VSDR recorder's alarm inputs going on and off while connected reach the main screen; a new port drops the connection.</summary>
+    <Fact>
+    Public Sub VsdrStateFileChanges_WhileConnected_ReachTheViewer()
+        Dim uc As ucVsdrNet = NewMain()
+        Dial(uc, "127.0.0.1")
+        Assert.True(WaitFor(Function() uc.lblVsdrInfo.Text.Contains("Successful connection")))
+        Dim st As clsVsdrState = clsVsdrState.Load(clsVsdr.StateFile)
+        For Each on_ As Boolean In {True, False}
+            st.Alarms(4) = New clsVsdr.stAlarmState With {.AlmName = "ALM5", .State = on_}
+            st.Save(clsVsdr.StateFile)
+            Assert.True(WaitFor(Function() uc.btnAlarm4.BackColor = If(on_, Color.Red, Color.Silver)), on_.ToString)
+        Next
+        st.Port = 6717
+        st.Save(clsVsdr.StateFile)
+        Assert.True(WaitFor(Function() uc.lblVsdrInfo.Text.Contains("Disconnect, VSDR-16 [ 127.0.0.1:6716 ]")))
+        Assert.False(basPublic.myVsdr.Connected)
+        uc.Dispose()
+    End Sub
+
     <Fact>
     Public Sub Connect_WrongPortOrHost_TakesTheFailurePath()
         Dim uc As ucVsdrNet = NewMain()
