@@ -191,7 +191,9 @@ Public Class frmShow
             If myVsdr.PlayMode = enumPlayMode.RE_VIDEO Then
                 SendUserAction(enumUserActionType.PlayBackOpen)
                 If IsNothing(myPlayCtrl) Then myPlayCtrl = New frmPlayCtrl
-                myPlayCtrl.Show(Me)
+                ' Shown once the modal loop runs: Mono raises Shown before it disables the other
+                ' windows for ShowDialog, and would disable the play control with them.
+                BeginInvoke(New MethodInvoker(Sub() myPlayCtrl.Show(Me)))
             Else
                 SendUserAction(enumUserActionType.LiveViewOpen)
             End If

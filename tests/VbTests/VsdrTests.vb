@@ -148,6 +148,8 @@ Public Class VsdrTests
                                                                           pc = Application.OpenForms.OfType(Of frmPlayCtrl).FirstOrDefault
                                                                           Return Not IsNothing(pc)
                                                                       End Function))
+                                                  ' It takes the mouse: Mono's modal grid has not disabled its window with the others.
+                                                  Assert.True(GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {pc.Handle}).Enabled, "play control disabled")
                                                   Assert.Equal(Today.AddDays(-3), FrameTime(0))
                                                   pc.dtpQryTime.Value = mid
                                                   pc.btnSearch.PerformClick()
