@@ -279,7 +279,7 @@ Public Class Recorder3531Tests
         Assert.Contains("idx1", Text.Encoding.ASCII.GetString(data))
     End Sub
 
-    ''' <summary>Panic alarms on two channels open one window each with the channel's picture; closing frees the channel.</summary>
+    ''' <summary>Panic alarms on two channels open one window each with the channel's picture, kept after LIVE; closing frees the channel.</summary>
     <Fact>
     Public Sub PanicAlarm_OpensOneWindowPerChannel()
         Dim st As clsTxCamState = clsTxCamState.Load(clsTxCam.StateFile)
@@ -293,6 +293,15 @@ Public Class Recorder3531Tests
         Assert.Contains("CH4", frm.Text)
         Assert.True(WaitFor(Function() Not IsNothing(frm.picPanic.Image)))
         Assert.Same(frm.picPanic, basPublic.my3531.PicBox(3))
+        ' LIVE takes every channel's picture; closing it gives the panic windows theirs back.
+        Assert.True(Drive(Sub() PressWithPwd(_Uc.btnLive, "1111"),
+                          Function()
+                              If Not frmLive3531.IsShow Then Return False
+                              Open(Of frmLive3531)().Close()
+                              Return True
+                          End Function))
+        frm.picPanic.Image = Nothing
+        Assert.True(WaitFor(Function() Not IsNothing(frm.picPanic.Image)), "panic picture after LIVE")
         frm.Close()
         Assert.False(basPublic.dicPanicCH.ContainsKey(3))
         Assert.Null(basPublic.my3531.PicBox(3))
