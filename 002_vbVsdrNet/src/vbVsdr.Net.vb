@@ -17,6 +17,7 @@ Public Class frmMain
 
     Private Sub myUcVsdrNet__EvnClose(ByVal sender As MiteTec.Net.ucVsdrNet) Handles myUcVsdrNet._EvnClose
         '發生關閉要求事情，關閉本程式
+        _IsFormClosing = True
         Me.Close()
     End Sub
 

@@ -182,7 +182,7 @@ Public Class ViewerTests
         frm.Show()
         Assert.True(WaitFor(Function() Not IsNothing(basPublic.my3531) AndAlso basPublic.my3531.IsConnected))
 
-        ' The host named by /PID is this process: the Exit action arrives in its copy-data folder.
+        ' The host named by /PID is this process: the one Exit action arrives in its copy-data folder.
         basPublic._APP_PID = Process.GetCurrentProcess().Id
         Dim inbox As String = IO.Path.Combine(clsAPI.CopyDataFolder, basPublic._APP_PID.ToString)
         If IO.Directory.Exists(inbox) Then IO.Directory.Delete(inbox, True)
@@ -190,9 +190,8 @@ Public Class ViewerTests
         basPublic._APP_PID = 0
         Assert.True(WaitFor(Function() frm.IsDisposed OrElse Not frm.Visible))
         Assert.Null(basPublic.my3531)
-        Dim msgs() As String = IO.Directory.GetFiles(inbox, "*.cds")
         Dim info As clsCopyDataInfo.stUserActionInfo
-        Using fs As IO.FileStream = IO.File.OpenRead(msgs.Last())
+        Using fs As IO.FileStream = IO.File.OpenRead(Assert.Single(IO.Directory.GetFiles(inbox, "*.cds")))
             info = CType(New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(fs), clsCopyDataInfo.stUserActionInfo)
         End Using
         Assert.Equal(clsCopyDataInfo.enumUserActionType.Exit, info.LogType)
