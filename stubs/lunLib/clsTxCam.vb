@@ -122,7 +122,9 @@ Partial Public Class clsTxCam
         RaiseEvent LOGIN_STATE(Me, _State.Mac, _IsLogin)
         If _IsLogin Then
             RaiseEvent EvnDvrPwdInfo(Me, _State.LivePwd, _State.PlayPwd, _State.AdminPwd)
-            _Timer = New System.Threading.Timer(AddressOf Tick, Nothing, 0, 1000)
+            ' The tick runs on the viewer's thread: Mono's GDI+ can't draw the frames beside the viewer's own drawing.
+            Dim ui As SynchronizationContext = SynchronizationContext.Current
+            _Timer = New System.Threading.Timer(Sub(o) If IsNothing(ui) Then Tick(o) Else ui.Post(AddressOf Tick, o), Nothing, 0, 1000)
         End If
     End Sub
 

@@ -95,7 +95,9 @@ Partial Public Class clsVsdr
         RaiseEvent SckConnect(Me, _IP, _PORT)
         RaiseEvent VsdrInfo(Me, _IP, _PORT, _State.Name, _State.TotCh)
         RaiseEvent AlarmName(Me, _State.Alarms.ToArray)
-        _Timer = New System.Threading.Timer(AddressOf Tick, Nothing, 0, 1000)
+        ' The tick runs on the viewer's thread: Mono's GDI+ can't draw the frames beside the viewer's own drawing.
+        Dim ui As SynchronizationContext = SynchronizationContext.Current
+        _Timer = New System.Threading.Timer(Sub(o) If IsNothing(ui) Then Tick(o) Else ui.Post(AddressOf Tick, o), Nothing, 0, 1000)
     End Sub
 
     Public ReadOnly Property Connected() As Boolean
