@@ -48,6 +48,15 @@ Module basPublic
         End If
     End Sub
 
+    ''' <summary>The open panic windows take their channels' pictures back, once a window that took them all closes.</summary>
+    Public Sub ShowDVR3531_PanicVideoStream()
+        If IsNothing(my3531) OrElse Not my3531.IsConnected Then Exit Sub
+        For Each frm As frmPanicAlarm In dicPanicCH.Values
+            my3531.PicBox(frm.chNo) = frm.picPanic
+            my3531.VideoSelect(frm.chNo) = clsTxCam.enumVS.Show
+        Next
+    End Sub
+
     Public Sub SendUserAction(ByVal _LogType As clsCopyDataInfo.enumUserActionType)
         If (_APP_PID <> 0) Then
             ' Any failure here is swallowed, such as the host process having exited, so that

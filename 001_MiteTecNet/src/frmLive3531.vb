@@ -120,12 +120,8 @@ Public Class frmLive3531
         CloseDVR3531_AllVideoStream()
         If IsNothing(my3531) = False AndAlso my3531.IsConnected Then
             my3531.SelectDvrPage(clsTxCam.enumDvrPageInfo.Menu)
-            ' The open panic windows take their channels back.
-            For Each frm As frmPanicAlarm In dicPanicCH.Values
-                my3531.PicBox(frm.chNo) = frm.picPanic
-                my3531.VideoSelect(frm.chNo) = clsTxCam.enumVS.Show
-            Next
         End If
+        ShowDVR3531_PanicVideoStream()
 
         IsShow = False
     End Sub

@@ -128,6 +128,7 @@ Partial Public Class frmSetup3531
         If Not IsNothing(my3531) Then
             CloseDVR3531_AllVideoStream()
             my3531.SetUpPicBox(0) = Nothing
+            ShowDVR3531_PanicVideoStream()
         End If
         SendUserAction(lunLib.clsCopyDataInfo.enumUserActionType.Setup3531_Hide)
         frmSetup3531.IsShow = False

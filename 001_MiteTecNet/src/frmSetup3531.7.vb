@@ -7,8 +7,10 @@ Partial Public Class frmSetup3531
 #Region "Recorder answers"
     Private Sub AddDvr3531Handler()
         If IsNothing(my3531) OrElse Not my3531.IsConnected Then Exit Sub
+        ' The recorder answers with its saved settings, which the viewer's copy takes before the
+        ' saved copies that the Chk*Diff functions compare with and Cancel restores from are taken.
+        my3531.GetDvrSetupInfo(enumDvrSetupInfo.IP_Addr)
         AddHandler my3531.evnDvrSetupInfo, AddressOf my3531_evnDvrSetupInfo
-        ' The saved copies that the Chk*Diff functions compare with and Cancel restores from.
         _dvrInfoClone = CopyOf(my3531.DvrInfo)
         ReDim _DvrMotionClone(my3531.MaxCH - 1)
         For i As Integer = 0 To my3531.MaxCH - 1

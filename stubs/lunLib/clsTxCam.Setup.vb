@@ -52,9 +52,18 @@ Partial Public Class clsTxCam
         Public _RecAlarmType As enumDvrRecAlarmType = enumDvrRecAlarmType.Sensor Or enumDvrRecAlarmType.Motion
     End Class
 
-    ''' <summary>Asks for a setup value; evnDvrSetupInfo answers.</summary>
+    ''' <summary>
+    ''' Asks for a setup value; evnDvrSetupInfo answers. The requests made as setup opens (those before
+    ''' CamSetEnabled) are answered with the recorder's saved settings, which the viewer's copy takes,
+    ''' so edits left unsaved are gone; the camera values asked again when a channel is picked leave the
+    ''' copy as it is.
+    ''' </summary>
     Public Sub GetDvrSetupInfo(ByVal Info As enumDvrSetupInfo)
         If Not _IsLogin Then Exit Sub
+        If Info < enumDvrSetupInfo.CamSetEnabled Then
+            _DvrInfo = CopyOf(_State.DvrInfo)
+            _Motions = CopyOf(_State.Motions)
+        End If
         Dim Answer As enumDvrSetupInfo = Info
         Select Case Info
             Case enumDvrSetupInfo.CamSetEnabled, enumDvrSetupInfo.EnBitFlag, enumDvrSetupInfo.Type, enumDvrSetupInfo.Interface

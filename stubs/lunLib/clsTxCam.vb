@@ -349,7 +349,7 @@ Partial Public Class clsTxCam
     End Sub
 
     ''' <summary>A deep copy, through the state file's XML form.</summary>
-    Private Shared Function CopyOf(Of T)(ByVal obj As T) As T
+    Friend Shared Function CopyOf(Of T)(ByVal obj As T) As T
         Dim xs As New Xml.Serialization.XmlSerializer(GetType(T))
         Using ms As New IO.MemoryStream
             xs.Serialize(ms, obj)

@@ -1,5 +1,6 @@
 ' Stand-in for the VSDR recorder SDK (lunLib.clsVsdr): its nested types and enums, as the viewer's
-' files use them. The setup pages are classes, so the viewer's edits land in the recorder's copy.
+' files use them. The viewer edits its own copy of the setup pages (GetSetupSetting); only
+' SetCamPage and SetAdminPage send it to the recorder.
 Partial Public Class clsVsdr
 
     Public Enum enumPlayMode As Byte

@@ -165,27 +165,38 @@ Partial Public Class clsVsdr
         End Set
     End Property
 
+    ''' <summary>The viewer's copies of the setup pages, taken at GetSetupSetting; only SetCamPage and SetAdminPage send them.</summary>
+    Private _CamPage As stCAMPAGE = Nothing
+    Private _AdminPage As clsADMINSETTING_PAGE = Nothing
+
     Public ReadOnly Property myCAMPAGE() As stCAMPAGE
         Get
-            Return _State.CamPage
+            Return _CamPage
         End Get
     End Property
     Public ReadOnly Property myAdminPage() As clsADMINSETTING_PAGE
         Get
-            Return _State.AdminPage
+            Return _AdminPage
         End Get
     End Property
 
-    ''' <summary>Sends the camera and admin pages.</summary>
+    ''' <summary>Sends the camera and admin pages: the viewer gets its own copy of the recorder's.</summary>
     Public Sub GetSetupSetting()
         If Not _IsLogin Then Exit Sub
-        RaiseEvent EvnCamPageResponse(Me, _State.CamPage)
-        RaiseEvent EvnAdminPageResponse(Me, _State.AdminPage)
+        _CamPage = clsTxCam.CopyOf(_State.CamPage)
+        _AdminPage = clsTxCam.CopyOf(_State.AdminPage)
+        RaiseEvent EvnCamPageResponse(Me, _CamPage)
+        RaiseEvent EvnAdminPageResponse(Me, _AdminPage)
     End Sub
+    ''' <summary>The recorder takes a copy of the viewer's camera page and saves it.</summary>
     Public Sub SetCamPage()
+        If IsNothing(_State) Then Exit Sub
+        _State.CamPage = clsTxCam.CopyOf(_CamPage)
         SaveState()
     End Sub
     Public Sub SetAdminPage()
+        If IsNothing(_State) Then Exit Sub
+        _State.AdminPage = clsTxCam.CopyOf(_AdminPage)
         SaveState()
     End Sub
     Public Sub SetVsdrTime(ByVal t As Date)

@@ -52,7 +52,7 @@ Public Class Recorder3531Tests
                                  If tick() Then
                                      done = True
                                  ElseIf Now.Subtract(st).TotalSeconds > 20 Then
-                                     For Each f As Form In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x Is frmLive3531 OrElse TypeOf x Is frmLog3531 OrElse TypeOf x Is frmPwd).ToList
+                                     For Each f As Form In Application.OpenForms.OfType(Of Form).Where(Function(x) TypeOf x Is frmLive3531 OrElse TypeOf x Is frmLog3531 OrElse TypeOf x Is frmSetup3531 OrElse TypeOf x Is frmPwd).ToList
                                          f.Close()
                                      Next
                                  End If
@@ -279,7 +279,7 @@ Public Class Recorder3531Tests
         Assert.Contains("idx1", Text.Encoding.ASCII.GetString(data))
     End Sub
 
-    ''' <summary>Panic alarms on two channels open one window each with the channel's picture, kept after LIVE; closing frees the channel.</summary>
+    ''' <summary>Panic alarms on two channels open one window each with the channel's picture, kept after LIVE and SETUP; closing frees the channel.</summary>
     <Fact>
     Public Sub PanicAlarm_OpensOneWindowPerChannel()
         Dim st As clsTxCamState = clsTxCamState.Load(clsTxCam.StateFile)
@@ -293,15 +293,17 @@ Public Class Recorder3531Tests
         Assert.Contains("CH4", frm.Text)
         Assert.True(WaitFor(Function() Not IsNothing(frm.picPanic.Image)))
         Assert.Same(frm.picPanic, basPublic.my3531.PicBox(3))
-        ' LIVE takes every channel's picture; closing it gives the panic windows theirs back.
-        Assert.True(Drive(Sub() PressWithPwd(_Uc.btnLive, "1111"),
-                          Function()
-                              If Not frmLive3531.IsShow Then Return False
-                              Open(Of frmLive3531)().Close()
-                              Return True
-                          End Function))
-        frm.picPanic.Image = Nothing
-        Assert.True(WaitFor(Function() Not IsNothing(frm.picPanic.Image)), "panic picture after LIVE")
+        ' LIVE and SETUP take every channel's picture; closing them gives the panic windows theirs back.
+        For Each btn As Button In {_Uc.btnLive, _Uc.btnSetup}
+            Assert.True(Drive(Sub() PressWithPwd(btn, If(btn Is _Uc.btnLive, "1111", "8888")),
+                              Function()
+                                  If Not frmLive3531.IsShow AndAlso Not frmSetup3531.IsShow Then Return False
+                                  Application.OpenForms.OfType(Of Form).First(Function(x) TypeOf x Is frmLive3531 OrElse TypeOf x Is frmSetup3531).Close()
+                                  Return True
+                              End Function))
+            frm.picPanic.Image = Nothing
+            Assert.True(WaitFor(Function() Not IsNothing(frm.picPanic.Image)), "panic picture after " & btn.Name)
+        Next
         frm.Close()
         Assert.False(basPublic.dicPanicCH.ContainsKey(3))
         Assert.Null(basPublic.my3531.PicBox(3))

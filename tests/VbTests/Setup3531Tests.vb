@@ -414,8 +414,26 @@ Public Class Setup3531Tests
         Assert.True(frmSetup3531.IsShow)
         frm.Close()
         Assert.False(frmSetup3531.IsShow)
-        basPublic.my3531.DvrInfo._NetInfo._IPAddr = "127.0.0.9"
-        basPublic.my3531.GetDvrSetupInfo(clsTxCam.enumDvrSetupInfo.IP_Addr)
-        Assert.Equal("127.0.0.1", frm.ipbIPAddr.IPAddr)
+        basPublic.my3531.DvrInfo._ChInfo(0)._Enable = False
+        basPublic.my3531.GetDvrSetupInfo(clsTxCam.enumDvrSetupInfo.CamSetEnabled)
+        Assert.True(frm.chkChEnable.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub Reopened_ShowsTheSavedValues_AndAnEditLeftByClosingIsNeverSent()
+        Dim frm As frmSetup3531 = OpenSetup()
+        frm.cboRecBitrate.SelectedItem = 4096
+        frm.Close()
+        frm = New frmSetup3531
+        _Forms.Add(frm)
+        frm.Show()
+        Application.DoEvents()
+        Assert.Equal(2048, frm.cboRecBitrate.SelectedItem)
+        Assert.False(CBool(Calls(frm, "ChkDvrCamInfoDiff", CByte(0))))
+        frm.lstCam.SelectedIndex = 1
+        frm.cboRecBitrate.SelectedItem = 1024
+        frm.btnCamInfoSave.PerformClick()
+        Assert.Equal(2048, Saved().DvrInfo._ChInfo(0)._Bitrate)
+        Assert.Equal(1024, Saved().DvrInfo._ChInfo(1)._Bitrate)
     End Sub
 End Class

@@ -24,6 +24,7 @@ Public Module TestSupport
         basPublic.ShowVdoWindowFlag = False
         basPublic.ShowSetupWindowFlag = False
         basPublic.ShowLogWindowFlag = False
+        frmSetup3531.IsShow = False
         Return dir
     End Function
 

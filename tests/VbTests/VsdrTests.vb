@@ -284,7 +284,7 @@ Public Class VsdrTests
     End Sub
 
     <Fact>
-    Public Sub Setup_FillsCameraAndAdminTabs_AndOkKeepsTheChanges()
+    Public Sub Setup_FillsCameraAndAdminTabs_CancelDropsTheChanges_AndOkKeepsThem()
         Dim st As clsVsdrState = State()
         st.LoginPwd = "1234"
         st.AdminPage.txt_Admin_PWD = "1234"
@@ -304,6 +304,11 @@ Public Class VsdrTests
         Dim uc As ucVsdrNet = Connected("1234")
         Dim msgs As New List(Of String)
 
+        Press(Of frmSetup)(uc, uc.btnSetup, Sub(f)
+                                                Assert.True(WaitFor(Function() f.tabSetup.TabPages.Contains(f.pgAdmin)), "admin tab")
+                                                f.txtCamName.Text = "Unsaved1"
+                                                f.btnCancel.PerformClick()
+                                            End Sub)
         Press(Of frmSetup)(uc, uc.btnSetup, Sub(f)
                                                 Assert.True(WaitFor(Function() f.tabSetup.TabPages.Contains(f.pgAdmin)), "admin tab")
                                                 Assert.Equal("01.CAM01", f.lstCam.Items(0))
