@@ -53,17 +53,13 @@ Partial Public Class clsTxCam
     End Class
 
     ''' <summary>
-    ''' Asks for a setup value; evnDvrSetupInfo answers. The requests made as setup opens (those before
-    ''' CamSetEnabled) are answered with the recorder's saved settings, which the viewer's copy takes,
-    ''' so edits left unsaved are gone; the camera values asked again when a channel is picked leave the
-    ''' copy as it is.
+    ''' Asks for a setup value; evnDvrSetupInfo answers. The network request, made only as setup opens,
+    ''' is answered with all of the recorder's saved settings, which the viewer's copy takes, so edits
+    ''' left unsaved are gone; the camera values asked again when a channel is picked leave the copy as
+    ''' it is.
     ''' </summary>
     Public Sub GetDvrSetupInfo(ByVal Info As enumDvrSetupInfo)
         If Not _IsLogin Then Exit Sub
-        If Info < enumDvrSetupInfo.CamSetEnabled Then
-            _DvrInfo = CopyOf(_State.DvrInfo)
-            _Motions = CopyOf(_State.Motions)
-        End If
         Dim Answer As enumDvrSetupInfo = Info
         Select Case Info
             Case enumDvrSetupInfo.CamSetEnabled, enumDvrSetupInfo.EnBitFlag, enumDvrSetupInfo.Type, enumDvrSetupInfo.Interface
@@ -81,6 +77,10 @@ Partial Public Class clsTxCam
             Case enumDvrSetupInfo.PreAlmRange
                 Answer = enumDvrSetupInfo.DvrPreSec
             Case enumDvrSetupInfo.IP_Addr, enumDvrSetupInfo.MASK_Addr, enumDvrSetupInfo.MAC_Addr
+                If Info = enumDvrSetupInfo.IP_Addr Then
+                    _DvrInfo = CopyOf(_State.DvrInfo)
+                    _Motions = CopyOf(_State.Motions)
+                End If
                 RaiseEvent evnDvrSetupInfo(Me, Info, -1)
                 Exit Sub
         End Select
