@@ -147,8 +147,8 @@ namespace libAudioCodec
             index = _preindex;
 
             int iiLoop;
-            // Each output byte takes 4 input bytes, and any remainder is ignored.
-            int Index = PCM.Length / 4;
+            // Each output byte takes 4 input bytes at 16 bits and 2 at 8 bits, and any remainder is ignored.
+            int Index = PCM.Length * 4 / bitPerSample;
             if (null == ADPCM || ADPCM.Length != Index) ADPCM = new byte[Index];
             ushort TempA, TempB;
             int iIndex = 0;
@@ -157,10 +157,10 @@ namespace libAudioCodec
             {
                 for (iiLoop = 0; iiLoop < ADPCM.Length; iiLoop++)
                 {
-                    TempA = (ushort)(BitConverter.ToUInt16(PCM, iIndex) & 0x00ff);
-                    iIndex += 2;
-                    TempB = (ushort)((BitConverter.ToUInt16(PCM, iIndex) >> 8) & 0x00ff);
-                    iIndex += 2;
+                    TempA = PCM[iIndex];
+                    iIndex += 1;
+                    TempB = PCM[iIndex];
+                    iIndex += 1;
                     ADPCM[iiLoop] = (byte)(((ADPCM_Encode(TempA) << 4) & 0xf0) |
                         (ADPCM_Encode(TempB) & 0x0f));
                 }

@@ -31,6 +31,20 @@ namespace CsTests
             {
                 Assert.InRange(BitConverter.ToInt16(decoded, i * 2) - samples[i], -800, 800);
             }
+
+            // At 8 bits each byte is one sample, so every byte of the input is encoded.
+            byte[] pcm8 = new byte[200];
+            for (int i = 0; i < pcm8.Length; i++)
+            {
+                pcm8[i] = (byte)(128 + 60 * Math.Sin(i * 2 * Math.PI / 40));
+            }
+            new clsAdpcm(8).Encode(pcm8, ref adpcm, ref sample, ref index);
+            Assert.Equal(pcm8.Length / 2, adpcm.Length);
+            Assert.True(new clsAdpcm(8).Decode(adpcm, ref decoded, sample, index));
+            for (int i = 40; i < pcm8.Length; i++)
+            {
+                Assert.InRange(decoded[i] - pcm8[i], -12, 12);
+            }
         }
 
         [Fact]
