@@ -78,7 +78,7 @@ namespace libIVSDataStruct
             List<Point[]> pointsAry = new List<Point[]>();
             lock (ROI_AlarmStatus)
             {
-                foreach (CROIAlarmStatus roiStatus in ROI_AlarmStatus.Values) { pointsAry.Add(roiStatus.ROI_Info.ToArray()); }
+                foreach (CROIAlarmStatus roiStatus in ROI_AlarmStatus.Values) { if (roiStatus.ROI_Info != null) pointsAry.Add(roiStatus.ROI_Info.ToArray()); }
             }
             return pointsAry.Count > 0 ? pointsAry : null;
         }

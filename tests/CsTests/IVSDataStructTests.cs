@@ -82,6 +82,14 @@ namespace CsTests
         }
 
         [Fact]
+        public void TamperingAlarmHasNoRegionPoints()
+        {
+            CIVSAlarmStatus status = new CIVSAlarmStatus(IVSTypes.Tampering);
+            Assert.Equal(AlarmCheckingResults.AlarmTrigger, status.Update(new CIVSAlarm(new byte[] { 0, (byte)IVSTypes.Tampering, 1 }, 0)));
+            Assert.Null(status.GetAlarmPoints());
+        }
+
+        [Fact]
         public void RegionCloneIsADeepCopy()
         {
             CIVSRegion region = new CIVSRegion();
