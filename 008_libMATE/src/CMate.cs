@@ -102,7 +102,11 @@ namespace libMATE
                     ss.TerminateConnectionToClient();
                 }
             }
-            catch (Exception) { }
+            catch (Exception ex)
+            {
+                _running = false;
+                Console.WriteLine(ex.ToString());
+            }
             // Closed is raised even when starting the listener fails, for example when the port is
             // in use.
             if (Closed != null)

@@ -185,5 +185,28 @@ namespace CsTests
                 mate.Stop();
             }
         }
+
+        [Fact]
+        public void CMateListensOnceItsBusyPortIsFree()
+        {
+            TcpListener other = new TcpListener(IPAddress.Any, 0);
+            other.Start();
+            int port = ((IPEndPoint)other.LocalEndpoint).Port;
+            CMate mate = new CMate();
+            ManualResetEvent closed = new ManualResetEvent(false);
+            mate.Closed += (s, e) => closed.Set();
+            mate.Start(port);
+            Assert.True(closed.WaitOne(10000));
+            other.Stop();
+            mate.Start(port);
+            try
+            {
+                Connect(port).Close();
+            }
+            finally
+            {
+                mate.Stop();
+            }
+        }
     }
 }
