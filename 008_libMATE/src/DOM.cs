@@ -244,7 +244,8 @@ namespace libMATE
           }
           catch (Exception ex)
           {
-
+              ReadBytes = 0;
+              TerminateConnectionToClient();
           }
 
       }

@@ -165,7 +165,7 @@ namespace CsTests
         }
 
         [Fact]
-        public void CMateDropsClientWithWrongSync()
+        public void CMateDropsClientWithWrongSyncOrBadXml()
         {
             CMate mate = new CMate();
             int port = FreePort();
@@ -177,6 +177,15 @@ namespace CsTests
                     NetworkStream ns = client.GetStream();
                     ns.ReadTimeout = 10000;
                     ns.Write(Header(1171, 10, 0), 0, 32);
+                    Assert.Equal(0, ns.Read(new byte[1], 0, 1));
+                }
+                using (TcpClient client = Connect(port))
+                {
+                    NetworkStream ns = client.GetStream();
+                    ns.ReadTimeout = 10000;
+                    byte[] xml = Encoding.ASCII.GetBytes("<StatusMsg>");
+                    ns.Write(Header(1172, xml.Length, 0), 0, 32);
+                    ns.Write(xml, 0, xml.Length);
                     Assert.Equal(0, ns.Read(new byte[1], 0, 1));
                 }
             }
