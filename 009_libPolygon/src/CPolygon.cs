@@ -385,8 +385,8 @@ namespace libPolygon
         }
         private void _parent_MouseClick(object sender, MouseEventArgs e)
         {
-            // Only a selected polygon adds corners, and only on a left click.
-            if (!_activated)
+            // Only a selected, enabled polygon adds corners, and only on a left click.
+            if (!_activated || !_enabled)
             {
                 return;
             }

@@ -46,6 +46,11 @@ namespace CsTests
                 canvas.Click(50, 50);
                 Assert.Equal(3, mgr.GetPolygon(1).Points.Length);
                 Assert.Single(mgr.GetPolygon(0).Points);
+
+                // A disabled polygon takes no more corners, even while selected.
+                mgr.GetPolygon(0).Enabled = false;
+                canvas.Click(60, 60);
+                Assert.Single(mgr.GetPolygon(0).Points);
             }
         }
 
