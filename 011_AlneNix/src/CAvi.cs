@@ -134,19 +134,19 @@ namespace AlneNix
             );
         
         [DllImport("avifil32.dll")]
-        public static extern AVIErrCodes AVIStreamGetFrameOpen(
+        public static extern IntPtr AVIStreamGetFrameOpen(
             IntPtr pAviStream,
             ref BITMAPINFOHEADER bih
             );
         [DllImport("avifil32.dll")]
-        public static extern AVIErrCodes AVIStreamGetFrame(
-            int pGetFrameObj,
+        public static extern IntPtr AVIStreamGetFrame(
+            IntPtr pGetFrameObj,
             int lPos
             );
         [DllImport("avifil32.dll")]
         public static extern AVIErrCodes EditStreamSetInfo(
             IntPtr pAviStream,
-            AVI_STREAM_INFO psi,
+            ref AVI_STREAM_INFO psi,
             int cbSize
             );
         #endregion
