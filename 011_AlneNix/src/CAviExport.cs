@@ -62,6 +62,7 @@ namespace AlneNix
         private int _AudioIndex;
 
         private bool _disposed;
+        private bool _closed;
         private bool _bFindIFrame;
         /// <summary>
         /// AVI 文件句柄
@@ -282,6 +283,7 @@ namespace AlneNix
         {
             // Open resets isSpot. A caller that wants re-encoding must set it after Open.
             isSpot = false;
+            _closed = false;
             CAvi.AVIErrCodes rt = CAvi.AVIErrCodes.AVIERR_OK;
 
             // 创建 avi 文件
@@ -451,12 +453,12 @@ namespace AlneNix
                     // 有 pcm 数据写入文件
                     if(wav!=null)
                         {
-                            rt = CAvi.AVIStreamWrite(pAudioStream, _AudioIndex, 1, wav,
+                            rt = CAvi.AVIStreamWrite(pAudioStream, _AudioIndex, wav.Length / 2, wav,
                                 wav.Length, CAvi.SampleFlags.AVIIF_KEYFRAME,
                                 0, 0);
                             if (rt == CAvi.AVIErrCodes.AVIERR_OK)
                             {
-                                _AudioIndex++;
+                                _AudioIndex += wav.Length / 2;
                             }
                         }
                     #endregion
@@ -476,6 +478,9 @@ namespace AlneNix
         /// </summary>
         public void Close()
         {
+            if (_closed)
+                return;
+            _closed = true;
             _IsOpen = false;
             // Streams are released before the file that owns them.
             if (_pTextStream != IntPtr.Zero)
@@ -498,7 +503,7 @@ namespace AlneNix
                 CAvi.AVIFileRelease(_pAviFile);
                 _pAviFile = IntPtr.Zero;
             }
-            // This runs on every Close, whether or not a file was opened.
+            // This runs on the first Close, whether or not a file was opened.
             CAvi.AVIFileExit();
             // Re-encoding happens only after every handle is released, so the encoder reads a
             // finished file.
@@ -591,7 +596,7 @@ namespace AlneNix
             // = 16000. That is the same as the 16000-byte suggested buffer, one second of audio.
             psi.dwRate = 8000;
             psi.dwSuggestedBufferSize = 16000;
-            psi.dwSampleSize = 16;
+            psi.dwSampleSize = 2;
 
             CAvi.AVIErrCodes rt = CAvi.AVIFileCreateStream(pAviFile, ref pAudioStream, ref psi);
 

@@ -235,6 +235,13 @@ namespace CsTests
             foreach (byte[] b in new[] { pcm, libAudioCodec.CPCMA.decode(pcma), libAudioCodec.CPCMU.decode(pcmu) })
                 expected.Write(b, 0, b.Length);
             Assert.Equal(expected.ToArray(), Assert.Single(audio));
+            // The audio stream's length counts 16-bit samples.
+            IntPtr pFile = IntPtr.Zero, pStream = IntPtr.Zero;
+            Assert.Equal(CAvi.AVIErrCodes.AVIERR_OK, CAvi.AVIFileOpen(ref pFile, file, CAvi.OpenModes.OF_READ, 0));
+            Assert.Equal(CAvi.AVIErrCodes.AVIERR_OK, CAvi.AVIFileGetStream(pFile, ref pStream, (int)CAvi.StreamTypes.streamtypeAUDIO, 0));
+            Assert.Equal(expected.Length / 2, CAvi.AVIStreamLength(pStream));
+            CAvi.AVIStreamRelease(pStream);
+            CAvi.AVIFileRelease(pFile);
             Assert.Equal(3, text.Count);
             string caption = "[" + new DateTime(2024, 5, 6, 7, 8, 10, DateTimeKind.Utc).ToLocalTime().ToString("yyyy-MM-dd HH:mm:ss") + " Gate]";
             Assert.Equal(129, text[1].Length);
