@@ -13,6 +13,7 @@ namespace AlneNix
         }
         private IntPtr _pAviFile = IntPtr.Zero;
         private IntPtr _pVideoStream = IntPtr.Zero;
+        private int _InitCount = 0;
         private String _FullFileName;
         /// <summary>
         /// Stays -1 unless a Write open reads the stream length; a created file starts from index
@@ -42,9 +43,10 @@ namespace AlneNix
         public bool Open(string FullFileName, OpenType type)
         {
             _FullFileName = FullFileName;
-            // Every Open calls AVIFileInit, and each Close calls AVIFileExit once, so the two must
-            // stay paired.
+            // Every Open calls AVIFileInit, and each Close with an unmatched Open calls AVIFileExit
+            // once, so the two must stay paired.
             CAvi.AVIFileInit();
+            _InitCount++;
             CAvi.AVIErrCodes err = CAvi.AVIErrCodes.AVIERR_OK;
             switch (type)
             {
@@ -92,7 +94,11 @@ namespace AlneNix
                 CAvi.AVIFileRelease(_pAviFile);
                 _pAviFile = IntPtr.Zero;
             }
-            CAvi.AVIFileExit();
+            if (_InitCount > 0)
+            {
+                CAvi.AVIFileExit();
+                _InitCount--;
+            }
         }
 
         private CAvi.AVIErrCodes CreateStream(IntPtr pAviFile, ref IntPtr pVideoStream)
