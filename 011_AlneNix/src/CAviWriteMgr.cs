@@ -157,27 +157,27 @@ namespace AlneNix
                                     case WriteErrCode.OK:
                                         lock (_WriteQueueLock)
                                         {
-                                            _WriteQueue.Dequeue();
+                                            if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                                         }
                                         break;
                                     case WriteErrCode.WriteException:   //打开写入通，可能是磁盘写错误，不换文件
                                         CLog.WriteLine(CLog.LogType.Error, "[AviWrite] Write To File Error RecNo[{0}]", dp.RecNo);
                                         lock (_WriteQueueLock)
                                         {
-                                            _WriteQueue.Dequeue();
+                                            if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                                         }
                                         break;
                                     case WriteErrCode.OpenException:   //打开或创建出错，换文件
                                         CLog.WriteLine(CLog.LogType.Error, "[AviWrite] Open Exception , Drop Frame Queue RecNo[{0}]", dp.RecNo);
                                         lock (_WriteQueueLock)
                                         {
-                                            _WriteQueue.Dequeue();
+                                            if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                                         }
                                         break;
                                     case WriteErrCode.FAULT:
                                         lock (_WriteQueueLock)
                                         {
-                                            _WriteQueue.Dequeue();
+                                            if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                                         }
                                         break;
                                     // NoFile does not dequeue: the same package is retried on the
@@ -189,7 +189,7 @@ namespace AlneNix
                                         CLog.WriteLine(CLog.LogType.Error, "[AviWrite] HDD Exception , Drop Frame Queue RecNo[{0}]", dp.RecNo);
                                         lock (_WriteQueueLock)
                                         {
-                                            _WriteQueue.Dequeue();
+                                            if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                                         }
                                         break;
                                 }
@@ -198,7 +198,7 @@ namespace AlneNix
                             {
                                 lock (_WriteQueueLock)
                                 {
-                                    _WriteQueue.Dequeue();
+                                    if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                                 }
                             }
                         }
@@ -206,7 +206,7 @@ namespace AlneNix
                         {
                             lock (_WriteQueueLock)
                             {
-                                _WriteQueue.Dequeue();
+                                if (_WriteQueue.Count > 0 && _WriteQueue.Peek() == dp) _WriteQueue.Dequeue();
                             }
                         }
                         if (CGlobal.Config.Basic.AviWriteSleep > 0)
@@ -520,6 +520,10 @@ namespace AlneNix
         private static void MarkBadFile(TxStruct.DBFileInfo fi)
         {
             string fullBadFile = fi.FullFileName.ToUpper().Replace(".AVI", ".bad");
+            if (File.Exists(fullBadFile))
+            {
+                File.Delete(fullBadFile);
+            }
             File.Move(fi.FullFileName, fullBadFile);
             string sqlWrite = "delete from T_file";
             sqlWrite += " where SN=" + fi.SerialNumber.ToString() + " and FileName='" + SqlText(fi.FileName) + "'";
