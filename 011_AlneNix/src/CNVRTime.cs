@@ -3,6 +3,7 @@ using System.Runtime.InteropServices;
 using System.Security.Principal;
 using System.Diagnostics;
 using System.Globalization;
+using System.ComponentModel;
 
 namespace AlneNix
 {
@@ -64,7 +65,10 @@ namespace AlneNix
             st.second = (short)dt.Second;
             st.milliseconds = (short)dt.Millisecond;
 
-            SetLocalTime(ref st);
+            if (SetLocalTime(ref st) == 0)
+            {
+                throw new Win32Exception(Marshal.GetLastWin32Error());
+            }
         }
 
         /// <summary>
