@@ -188,6 +188,7 @@ namespace AlneNix
             CH264 h264 = new CH264();
             IntPtr intPtrFrame = IntPtr.Zero;
             GCHandle gcFrame;
+            GCHandle gcBmp;
             Bitmap bitmap;
             MemoryStream ms;
             byte[] bmpBytes;
@@ -219,6 +220,7 @@ namespace AlneNix
                     ms = new MemoryStream();
                     bitmap.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp);
                     bmpBytes = ms.ToArray();
+                    gcBmp = GCHandle.Alloc(bmpBytes, GCHandleType.Pinned);
                     biout = Marshal.UnsafeAddrOfPinnedArrayElement(bmpBytes, 14);
                     dataout = Marshal.UnsafeAddrOfPinnedArrayElement(bmpBytes, 54);
                     ms.Dispose();
@@ -229,6 +231,7 @@ namespace AlneNix
                     bitmap.Dispose();
                     h264.Close();
                     gcFrame.Free();
+                    gcBmp.Free();
                 }
             }
         }
