@@ -6,7 +6,6 @@ using System.Windows.Forms;
 using libTools;
 using libPolygon;
 using System.Drawing.Drawing2D;
-using patterned = System.Collections.Generic;
 using libIVSDataStruct;
 
 namespace libDeviceSetupUI
@@ -660,7 +659,7 @@ namespace libDeviceSetupUI
         private CIVSInfo _LPR_IVS_Info;
 		private CIVSCurrentDetections _curDetections;
 		private bool _curDetectionsChanged;
-        public patterned::Dictionary<IVSTypes, CIVSDefinations> definations;
+        public Dictionary<IVSTypes, CIVSDefinations> definations;
         private Dictionary<TabPage, IVSTypes> _pageMap;
         private Label _lblIndex;
         private Label _lblIndex1;
@@ -2426,7 +2425,7 @@ namespace libDeviceSetupUI
             }
         }
 
-		public frmIVSSetup (patterned::Dictionary<IVSTypes, CIVSDefinations> defMap)
+		public frmIVSSetup (Dictionary<IVSTypes, CIVSDefinations> defMap)
 		{
 			definations = defMap;
 			InitializeComponent();
