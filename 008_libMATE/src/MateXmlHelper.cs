@@ -101,11 +101,11 @@ namespace libMATE
             }
             foreach (FieldInfo fieldInfo in fields)
             {
-                object[] tmp = new object[1];
-                tmp[0] = fieldInfo.Name;
+                object[] args = new object[1];
+                args[0] = fieldInfo.Name;
                 // The search covers all descendants, not only direct children, so a nested tag
                 // with the same name as a field also matches.
-                XmlNodeList nodeList = (XmlNodeList)GetterElement.Invoke(parsingNode, tmp);
+                XmlNodeList nodeList = (XmlNodeList)GetterElement.Invoke(parsingNode, args);
                 if (nodeList.Count <= 0)
                 {
                     continue;
@@ -281,14 +281,14 @@ namespace libMATE
             {
                 return DateTime.MinValue;
             }
-            int vv;
+            int seconds;
             // The value is seconds added to Constants.BaseTime and must fit Int32; text that is
             // not a number gives DateTime.MinValue.
-            if (!Int32.TryParse(value, out vv))
+            if (!Int32.TryParse(value, out seconds))
             {
                 return DateTime.MinValue;
             }
-            return Constants.BaseTime.AddSeconds(vv);
+            return Constants.BaseTime.AddSeconds(seconds);
         }
 
         /// <summary>

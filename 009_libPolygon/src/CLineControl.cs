@@ -65,18 +65,18 @@ namespace libPolygon
             // p is half the width, rounded up. Width 3 gives p = 2. With centres (10,10) and
             // (50,30): left 8, top 8, w 44, h 24.
             var p = (this._lineWidth + 1) / 2;
-            var ptpt1 = _pt1.CenterLocation;
-            var ptpt2 = _pt2.CenterLocation;
-            var left = Math.Min(ptpt1.X, ptpt2.X) - p;
-            var top = Math.Min(ptpt1.Y, ptpt2.Y) - p;
-            var w = Math.Abs(ptpt2.X - ptpt1.X) + p * 2;
-            var h = Math.Abs(ptpt2.Y - ptpt1.Y) + p * 2;
+            var center1 = _pt1.CenterLocation;
+            var center2 = _pt2.CenterLocation;
+            var left = Math.Min(center1.X, center2.X) - p;
+            var top = Math.Min(center1.Y, center2.Y) - p;
+            var w = Math.Abs(center2.X - center1.X) + p * 2;
+            var h = Math.Abs(center2.Y - center1.Y) + p * 2;
             this.SetBounds(left, top, w, h);
             var ps = new List<Point>();
             // fpt is the leftmost centre. The six vertices follow the diagonal from fpt to spt,
             // offset by p, in local coordinates.
-            var fpt = (ptpt1.X < ptpt2.X) ? ptpt1 : ptpt2;
-            var spt = fpt.Equals(ptpt1) ? ptpt2 : ptpt1;
+            var fpt = (center1.X < center2.X) ? center1 : center2;
+            var spt = fpt.Equals(center1) ? center2 : center1;
             fpt = new Point(fpt.X - left, fpt.Y - top);
             spt = new Point(spt.X - left, spt.Y - top);
             ps.Add(new Point(fpt.X + p, fpt.Y));

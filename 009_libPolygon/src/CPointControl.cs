@@ -55,14 +55,14 @@ namespace libPolygon
             this.Location = new Point(x, y);
         }
 
-        private Point _oldPT = Point.Empty;
+        private Point _pressPoint = Point.Empty;
         protected override void OnMouseDown(MouseEventArgs mevent)
         {
             base.OnMouseDown(mevent);
             Checked = true;
             if (mevent.Button != MouseButtons.Left) return;
             // The press point, in this control's own coordinates.
-            _oldPT = mevent.Location;
+            _pressPoint = mevent.Location;
         }
 
         protected override void OnMouseMove(MouseEventArgs mevent)
@@ -71,7 +71,7 @@ namespace libPolygon
             if (mevent.Button != MouseButtons.Left) return;
             // The control moves with the mouse, so measuring from the press point in local
             // coordinates gives the delta from the last move.
-            var ptAdd = new Point(mevent.X - _oldPT.X, mevent.Y - _oldPT.Y);
+            var ptAdd = new Point(mevent.X - _pressPoint.X, mevent.Y - _pressPoint.Y);
             Point pt;
             pt = new Point(Location.X + ptAdd.X, Location.Y + ptAdd.Y);
             // The new location is clamped so the whole button stays inside the parent's client

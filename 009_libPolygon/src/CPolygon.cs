@@ -34,11 +34,11 @@ namespace libPolygon
             _changed = true;
             RaiseEvent(PointsChanged);
         }
-        private void RaiseEvent(EventHandler mevent)
+        private void RaiseEvent(EventHandler handler)
         {
-            if (mevent != null)
+            if (handler != null)
             {
-                mevent(this, new EventArgs());
+                handler(this, new EventArgs());
             }
         }
         /// <summary>

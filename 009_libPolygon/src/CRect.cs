@@ -269,13 +269,13 @@ namespace libPolygon
                         // centred on the label.
                         var size = g.MeasureString(str, fnt, lbl.ClientSize, StringFormat.GenericDefault);
                         g.Dispose();
-                        var rctF = new Rectangle(
+                        var textBounds = new Rectangle(
                             (int)((lbl.Width - size.Width) / 2),
                             (int)((lbl.Height - size.Height) / 2),
                             (int)size.Width, (int)size.Height
                             );
                         paths.AddString(str, lblFnt.FontFamily, (int)lblFnt.Style
-                            , fntSize, rctF, System.Drawing.StringFormat.GenericDefault);
+                            , fntSize, textBounds, System.Drawing.StringFormat.GenericDefault);
                     }
                     if (!string.IsNullOrEmpty(_name))
                     {

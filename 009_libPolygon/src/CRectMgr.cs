@@ -326,19 +326,19 @@ namespace libPolygon
             foreach (CRect r in _rects)
             {
                 if (r == null) continue;
-                CAdjustInfo i = r.GetAdjustInfo(pt);
-                if (i.move)
+                CAdjustInfo hit = r.GetAdjustInfo(pt);
+                if (hit.move)
                 {
                     if (rect == null)
                     {
                         rect = r;
-                        info = i;
+                        info = hit;
                     }
                 }
-                else if (i.HasDirections)
+                else if (hit.HasDirections)
                 {
                     rect = r;
-                    info = i;
+                    info = hit;
                 }
             }
         }

@@ -13,16 +13,16 @@ namespace libTools
             for (int nCurByteIndex = 0; nCurByteIndex < submask_bytes.Length; nCurByteIndex++)
             {
                 byte shifted = 0x00;
-                for (int shitedIndex = 7; shitedIndex >= 0; shitedIndex--)
+                for (int bitIndex = 7; bitIndex >= 0; bitIndex--)
                 {
-                    int masked = submask_bytes[nCurByteIndex] >> shitedIndex & 0x01;
+                    int masked = submask_bytes[nCurByteIndex] >> bitIndex & 0x01;
                     if (masked == 0)
                     {
                         break;
                     }
 
-                    // This sets the same bit as 1 << shitedIndex.
-                    shifted = (byte)(shifted | (byte)Math.Pow(2, shitedIndex));
+                    // This sets the same bit as 1 << bitIndex.
+                    shifted = (byte)(shifted | (byte)Math.Pow(2, bitIndex));
                 }
 
                 if (shifted != submask_bytes[nCurByteIndex])

@@ -190,12 +190,12 @@ namespace AlneNix
             {
                 try
                 {
-                    string sourecFileName = this.DOM_PATH + "config.xml";
+                    string sourceFileName = this.DOM_PATH + "config.xml";
                     string destFileName = System.AppDomain.CurrentDomain.BaseDirectory + "config.xml";
 
-                    if (File.Exists(sourecFileName))
+                    if (File.Exists(sourceFileName))
                     {
-                        File.Copy(sourecFileName, destFileName, true);
+                        File.Copy(sourceFileName, destFileName, true);
                         if (!this.Deserialize(ref config))
                         {
                             this.Save();

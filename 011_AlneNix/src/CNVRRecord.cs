@@ -1556,12 +1556,12 @@ namespace AlneNix
 				return;
 			}
 			DateTime now = DateTime.UtcNow;
-			TimeSpan ts2 = now - alarm.LastTriggerTime;
+			TimeSpan sinceLastTrigger = now - alarm.LastTriggerTime;
 
 			if (alarm.Recording || alarm.On)
 			{
-				DateTime ts = alarm.StartTime.AddSeconds(CGlobal.Config.Basic.AfterAlarm);
-				if (ts < now)
+				DateTime afterAlarmEnd = alarm.StartTime.AddSeconds(CGlobal.Config.Basic.AfterAlarm);
+				if (afterAlarmEnd < now)
 				{
 					// Whole-course mode keeps a camera motion alarm recording past the AfterAlarm
 					// window only while it is still on.
@@ -1582,7 +1582,7 @@ namespace AlneNix
 
 			// A camera motion alarm stays on only while triggers keep arriving. More than 3 s
 			// after LastTriggerTime it switches off, which then closes the log entry below.
-			if (alarm.On && ts2.TotalSeconds > 3)
+			if (alarm.On && sinceLastTrigger.TotalSeconds > 3)
 			{
 				alarm.On = false;
 			}
