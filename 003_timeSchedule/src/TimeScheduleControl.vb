@@ -3,7 +3,7 @@ Public Class TimeScheduleControl
     Dim lastMouseDown As Integer
     Dim lastScMouseDown As Integer
     Dim lastScBtWidth As Integer
-    Dim scBtnTrnRight As Boolean
+    Dim draggingRightEdge As Boolean
     Dim MoveFlag As Boolean
 
     '後面是物件本身變數
@@ -12,8 +12,8 @@ Public Class TimeScheduleControl
     Dim ActiveButton As Button = Nothing
     Dim Pwidth As Integer
     Dim Pheight As Integer
-    Dim Pheight25 As Integer
-    Dim Pheight15 As Integer
+    Dim HourTickTop As Integer
+    Dim HalfHourTickTop As Integer
     Dim Ptick As Integer
 
     ''' <summary>
@@ -130,7 +130,6 @@ Public Class TimeScheduleControl
     End Sub
 
     Private Sub MyScBtn_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim isright As Boolean = True
         Dim buttonMe As Button = CType(sender, Button)
 
         ' The resize cursor appears within 3 px of an edge. MouseDown uses 5 px to pick which edge
@@ -148,10 +147,9 @@ Public Class TimeScheduleControl
         End Select
 
         If e.Button = MouseButtons.Left And buttonMe.Cursor = Cursors.SizeWE Then
-            Select Case scBtnTrnRight
+            Select Case draggingRightEdge
                 Case False
-                    Dim DefPos As Integer = e.X - lastScMouseDown
-                    ChgScBtnLeftWidth(DefPos)
+                    ChgScBtnLeftWidth(e.X - lastScMouseDown)
                 Case True
                     ' This turns the pointer position into control coordinates of the right edge:
                     ' the old right edge plus the drag distance since mouse down.
@@ -177,14 +175,14 @@ Public Class TimeScheduleControl
             lastMouseDown = buttonMe.Left
             lastScBtWidth = buttonMe.Width
 
-            ActiveButton = CType(sender, Button)
+            ActiveButton = buttonMe
             MoveFlag = True
 
             If e.X < 5 Then
-                scBtnTrnRight = False
+                draggingRightEdge = False
             End If
             If e.X > buttonMe.Width - 5 Then
-                scBtnTrnRight = True
+                draggingRightEdge = True
             End If
 
 
@@ -290,11 +288,11 @@ Public Class TimeScheduleControl
             ActiveButton.Height = Me.Height / 3
             ' The right edge rounds to the nearest tick. With Ptick 7, x 40 has remainder 5 > 3
             ' and becomes 42, while x 38 has remainder 3 and becomes 35.
-            Dim reMyLeft As Integer = eX Mod Ptick
-            If reMyLeft > Ptick \ 2 Then
-                ActiveButton.Width = eX - reMyLeft + Ptick - lastMouseDown
+            Dim remainder As Integer = eX Mod Ptick
+            If remainder > Ptick \ 2 Then
+                ActiveButton.Width = eX - remainder + Ptick - lastMouseDown
             Else
-                ActiveButton.Width = eX - reMyLeft - lastMouseDown
+                ActiveButton.Width = eX - remainder - lastMouseDown
             End If
 
             If eX >= Me.Width Then ActiveButton.Width = Me.Width - lastMouseDown
@@ -369,40 +367,34 @@ Public Class TimeScheduleControl
         ' The time is turned into a half-hour index: "09:30" gives 9 * 2 + 30 \ 30 = 19. With
         ' Ptick 7 the left edge is TimeLocation(18) = 133. Minutes under 30 round down to the
         ' hour.
-        Dim reStartX As Integer = Val(Split(StartTime, ":")(0)) * 2 + Val(Split(StartTime, ":")(1)) \ 30
-        Dim reEndX As Integer = Val(Split(EndTime, ":")(0)) * 2 + Val(Split(EndTime, ":")(1)) \ 30
+        Dim startHalfHour As Integer = Val(Split(StartTime, ":")(0)) * 2 + Val(Split(StartTime, ":")(1)) \ 30
+        Dim endHalfHour As Integer = Val(Split(EndTime, ":")(0)) * 2 + Val(Split(EndTime, ":")(1)) \ 30
 
         Dim tX, tWidth As Single
         tX = 0
-        If reStartX > 0 Then
-            tX = TimeLocation(reStartX - 1)
+        If startHalfHour > 0 Then
+            tX = TimeLocation(startHalfHour - 1)
         End If
-        tWidth = (reEndX - reStartX) * Ptick
+        tWidth = (endHalfHour - startHalfHour) * Ptick
         ' This Point is not a location. X carries the left edge and Y carries the width.
-        Dim re As Point = New Point(tX, tWidth)
-        Return re
+        Return New Point(tX, tWidth)
     End Function
 
     Private Function LeftToTimeTx(ByVal InBtn As Button) As String
-        Dim re As Object
         ' Left 0, or any Left that is not in TimeLocation, gives IndexOf -1 and so "00:00". Left
         ' 133 with Ptick 7 gives index 18 + 1 = 19, which is "09:30".
         Dim iTime As Integer = Array.IndexOf(TimeLocation, InBtn.Left) + 1
-        re = (iTime \ 2).ToString.PadLeft(2, "0") & ":" & ((iTime Mod 2) * 30).ToString.PadLeft(2, "0")
-        Return re
+        Return (iTime \ 2).ToString.PadLeft(2, "0") & ":" & ((iTime Mod 2) * 30).ToString.PadLeft(2, "0")
     End Function
 
     Private Function WidthToTimeTx(ByVal InBtn As Button) As String
-        Dim re As Object
-
         Dim iLeft As Integer = Array.IndexOf(TimeLocation, InBtn.Left) + 1
         ' The end is the start index plus whole ticks of width. Left 133 and Width 14 with Ptick 7
         ' give 19 + 2 = 21, which is "10:30".
         Dim iTime As Integer = iLeft + (InBtn.Width \ Ptick)
 
 
-        re = (iTime \ 2).ToString.PadLeft(2, "0") & ":" & ((iTime Mod 2) * 30).ToString.PadLeft(2, "0")
-        Return re
+        Return (iTime \ 2).ToString.PadLeft(2, "0") & ":" & ((iTime Mod 2) * 30).ToString.PadLeft(2, "0")
     End Function
 
 
@@ -415,8 +407,8 @@ Public Class TimeScheduleControl
         g.Clear(pnlDrawTime.BackColor)
         Pwidth = pnlDrawTime.Width
         Pheight = pnlDrawTime.Height
-        Pheight25 = Pheight / 1.5
-        Pheight15 = Pheight / 1.2
+        HourTickTop = Pheight / 1.5
+        HalfHourTickTop = Pheight / 1.2
         ' Ptick and TimeLocation are filled only here, and ucl_Resize calls this directly. Every
         ' time and pixel conversion depends on this having run.
         Ptick = Pwidth / 48
@@ -435,12 +427,12 @@ Public Class TimeScheduleControl
             End If
 
             If i Mod 2 = 0 Then
-                g.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, Pheight25)
+                g.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, HourTickTop)
                 Dim time As String = Trim(i / 2)
                 Dim tSize = g.MeasureString(time, fnt) 'size of string in pixel
                 g.DrawString(time, fnt, New SolidBrush(Color.Blue), (i * Ptick) - tSize.Width, 0)
             Else
-                g.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, Pheight15)
+                g.DrawLine(Pens.Black, i * Ptick, Pheight, i * Ptick, HalfHourTickTop)
             End If
 
         Next

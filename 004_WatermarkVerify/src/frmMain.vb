@@ -5,7 +5,7 @@ Imports System.IO.File
 
 Public Class frmMain
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Text = "Watermark Verify Tools (v" + System.Windows.Forms.Application.ProductVersion().ToString() + ")"
+        Me.Text = "Watermark Verify Tools (v" + System.Windows.Forms.Application.ProductVersion() + ")"
     End Sub
 
 

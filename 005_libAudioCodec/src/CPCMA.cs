@@ -12,7 +12,7 @@ namespace libAudioCodec
         public static short alaw_to_s16(byte a_val)
         {
             // Even bits are stored toggled, so XOR with 0x55 restores the segment and mantissa.
-            a_val ^= (byte)0x55;
+            a_val ^= 0x55;
             int t = a_val & 0x7F;
             // Segment 0 is linear: mantissa shifted by 4 plus a half-step of 8, e.g. t = 1 gives
             // 24.

@@ -29,12 +29,12 @@ namespace libAudioCodec
             {
                 pcm = new byte[buffer_len];
             }
-            short[] tmp = new short[length];
+            short[] samples = new short[length];
             for (int i = 0; i < length; i++)
             {
-                tmp[i] = decode_proc(func(i));
+                samples[i] = decode_proc(func(i));
             }
-            Buffer.BlockCopy(tmp, 0, pcm, 0, buffer_len);
+            Buffer.BlockCopy(samples, 0, pcm, 0, buffer_len);
             return buffer_len;
         }
     }

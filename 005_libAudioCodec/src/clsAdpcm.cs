@@ -110,26 +110,26 @@ namespace libAudioCodec
         private ushort ADPCMDecode(byte code)
         {
             int Predict = _presample;
-            int WarpIndex;
+            int delta;
             sbyte Index = (sbyte)_preindex;
             int step = StepSizeTable[Index];
 
             // The delta is step/8 plus step, step/2 and step/4 for code bits 2, 1 and 0; with step
             // 16 and code 7 it is 2+16+8+4 = 30.
-            WarpIndex = step >> 3;
-            if (0x04 == (code & 0x04)) WarpIndex += step;
-            if (0x02 == (code & 0x02)) WarpIndex += (step >> 1);
-            if (0x01 == (code & 0x01)) WarpIndex += (step >> 2);
+            delta = step >> 3;
+            if (0x04 == (code & 0x04)) delta += step;
+            if (0x02 == (code & 0x02)) delta += (step >> 1);
+            if (0x01 == (code & 0x01)) delta += (step >> 2);
 
-            if (0x08 == (code & 0x08)) Predict -= (ushort)WarpIndex;
-            else Predict += (ushort)WarpIndex;
+            if (0x08 == (code & 0x08)) Predict -= delta;
+            else Predict += delta;
 
             if (Predict > _sampleMax) Predict = _sampleMax;
             else if (Predict < 0) Predict = 0;
 
             // The sign bit does not affect adaptation. Magnitudes 0 to 3 shrink the step index by
             // one, and larger ones grow it by 2 to 8.
-            Index += (sbyte)IndexTable[code];
+            Index += IndexTable[code];
             if (Index < 0) Index = 0;
             else if (Index > _indexMax) Index = _indexMax;
 
@@ -148,8 +148,8 @@ namespace libAudioCodec
 
             int iiLoop;
             // Each output byte takes 4 input bytes at 16 bits and 2 at 8 bits, and any remainder is ignored.
-            int Index = PCM.Length * 4 / bitPerSample;
-            if (null == ADPCM || ADPCM.Length != Index) ADPCM = new byte[Index];
+            int adpcmLength = PCM.Length * 4 / bitPerSample;
+            if (null == ADPCM || ADPCM.Length != adpcmLength) ADPCM = new byte[adpcmLength];
             ushort TempA, TempB;
             int iIndex = 0;
 
@@ -184,7 +184,7 @@ namespace libAudioCodec
         private byte ADPCM_Encode(ushort sample)
         {
             int Predict = _presample;
-            int diff, Warp;
+            int diff, delta;
             sbyte Index = (sbyte)_preindex;
             int step = StepSizeTable[Index];
 
@@ -196,12 +196,12 @@ namespace libAudioCodec
                 code = 0x08;
                 diff = -diff;
             }
-            Warp = step >> 3;
+            delta = step >> 3;
             if (diff >= step)
             {
                 code |= 0x04;
                 diff -= step;
-                Warp += step;
+                delta += step;
             }
 
             step >>= 1;
@@ -209,20 +209,20 @@ namespace libAudioCodec
             {
                 code |= 0x02;
                 diff -= step;
-                Warp += step;
+                delta += step;
             }
 
             step >>= 1;
             if (diff >= step)
             {
                 code |= 0x01;
-                Warp += step;
+                delta += step;
             }
 
             // The state is advanced with the same quantized delta the decoder rebuilds, not the
             // exact input, which keeps both predictors in step.
-            if (0x08 == (code & 0x08)) Predict -= Warp;
-            else Predict += Warp;
+            if (0x08 == (code & 0x08)) Predict -= delta;
+            else Predict += delta;
 
             if (Predict > _sampleMax) Predict = _sampleMax;
             else if (Predict < 0) Predict = 0;

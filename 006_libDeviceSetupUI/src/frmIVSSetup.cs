@@ -562,9 +562,8 @@ namespace libDeviceSetupUI
             /// </summary>
             private PointF ratio_from_view(Size viewSize)
             {
-                Size reference = ReferenceSize;
                 return new PointF(
-                    (float)reference.Width / (float)viewSize.Width,
+                    (float)ReferenceSize.Width / (float)viewSize.Width,
                     (float)ReferenceSize.Height / (float)viewSize.Height);
             }
 
@@ -2324,7 +2323,7 @@ namespace libDeviceSetupUI
             // only), not Scroll, so the settings stay unchanged.
             if (ivsType == IVSTypes.CameraTampering)
             {
-                hsbCameraTamperingSensitivity.Value = (int)_IVSInfo[ivsType].ivsSet.cameraTamperingSensitivity;
+                hsbCameraTamperingSensitivity.Value = _IVSInfo[ivsType].ivsSet.cameraTamperingSensitivity;
             }
         }
 
@@ -2511,15 +2510,15 @@ namespace libDeviceSetupUI
                 }
                 finally
                 {
-                    if (fatPen != null) ((System.IDisposable)fatPen).Dispose();
-                    if (translateMatrix != null) ((System.IDisposable)translateMatrix).Dispose();
+                    if (fatPen != null) fatPen.Dispose();
+                    if (translateMatrix != null) translateMatrix.Dispose();
                 }
 
                 label.Region = new Region(gPath);
             }
             finally
             {
-                if (gPath != null) ((System.IDisposable)gPath).Dispose();
+                if (gPath != null) gPath.Dispose();
             }
             label.Visible = true;
         }
@@ -2954,8 +2953,7 @@ namespace libDeviceSetupUI
             CIVSRegion ivsReg = _LPR_IVS_Info.ivsSet.Regions[lstROI1.SelectedIndex];
 
             chkLPRROIEnabled.Checked = ivsReg.enabled;
-            var nameSettings = ivsReg.hasNameSettings;
-            SetControlVisible(nameSettings, lblLPRROIName, txtLPRROIName);
+            SetControlVisible(ivsReg.hasNameSettings, lblLPRROIName, txtLPRROIName);
             txtLPRROIName.Text = ivsReg.name;
         }
 
@@ -3000,54 +2998,51 @@ namespace libDeviceSetupUI
                             chkAbandonROIEnabled.Checked = ivsReg.enabled;
                             break;
                         case IVSTypes.RemovableObject:
-                            hsbRemovalSensitivity.Value = (int)ivsReg.sensitivity;
+                            hsbRemovalSensitivity.Value = ivsReg.sensitivity;
                             hsbRemovalSensitivity.Enabled = true;
                             chkRemovalROIEnabled.Checked = ivsReg.enabled;
                             break;
                         case IVSTypes.LPR:
                             chkLPRROIEnabled.Checked = ivsReg.enabled;
-                            var nameSettings = ivsReg.hasNameSettings;
-                            SetControlVisible(nameSettings, lblLPRROIName, txtLPRROIName);
+                            SetControlVisible(ivsReg.hasNameSettings, lblLPRROIName, txtLPRROIName);
                             txtLPRROIName.Text = ivsReg.name;
                             break;
                         case IVSTypes.PeopleCounting:
                             // The parallel number belongs to the whole set even though it is
                             // reloaded for each region.
-                            hsbParallNum.Value = (int)_curIVSInfo.ivsSet.parallel_num;
+                            hsbParallNum.Value = _curIVSInfo.ivsSet.parallel_num;
                             chkPeopleCountingEnabled.Checked = ivsReg.enabled;
                             break;
                         case IVSTypes.Fall:
-                            hsbFallSensitivity.Value = (int)ivsReg.sensitivity;
+                            hsbFallSensitivity.Value = ivsReg.sensitivity;
                             chkFallEnabled.Checked = ivsReg.enabled;
                             break;
                         case IVSTypes.Loitering:
-                            hsbLoiteringSensitivity.Value = (int)ivsReg.sensitivity;
-                            nudLoiteringSeconds.Value = (int)ivsReg.seconds;
+                            hsbLoiteringSensitivity.Value = ivsReg.sensitivity;
+                            nudLoiteringSeconds.Value = ivsReg.seconds;
                             chkLoiteringEnabled.Checked = ivsReg.enabled;
                             break;
                         case IVSTypes.OccupiedRoad:
-                            hsbOccupiedThreshold.Value = (int)ivsReg.sensitivity;
+                            hsbOccupiedThreshold.Value = ivsReg.sensitivity;
                             hsbOccupiedThreshold.Enabled = true;
                             chkOccupiedEnabled.Checked = ivsReg.enabled;
                             lblOccupiedCurrentValue.Text = string.Format("({0})", ivsReg.currentValue);
-                            hsbOccupiedFilter.Value = (int)ivsReg.filter;
-                            var nameSettings0 = ivsReg.hasNameSettings;
-                            SetControlVisible(nameSettings0,
+                            hsbOccupiedFilter.Value = ivsReg.filter;
+                            SetControlVisible(ivsReg.hasNameSettings,
                                 lblOccupiedROIName, txtOccupiedROIName);
                             txtOccupiedROIName.Text = ivsReg.name;
-                            var algorithmSettings = ivsReg.hasAlgorithmParameters;
-                            SetControlVisible(algorithmSettings,
+                            SetControlVisible(ivsReg.hasAlgorithmParameters,
                                 lblOccupiedComplex, lblOccupiedComplexValue, hsbOccupiedComplex,
                                 lblOccupiedCarFront, lblOccupiedCarFrontValue, hsbOccupiedCarFront,
                                 lblOccupiedLicensePlate, lblOccupiedLicensePlateValue, hsbOccupiedLicensePlate,
                                 lblOccupiedWheel, lblOccupiedWheelValue, hsbOccupiedWheel,
                                 lblOccupiedBackground, lblOccupiedBackgroundValue, hsbOccupiedBackground);
 
-                            hsbOccupiedComplex.Value = (int)ivsReg.complex;
-                            hsbOccupiedCarFront.Value = (int)ivsReg.car_front;
-                            hsbOccupiedLicensePlate.Value = (int)ivsReg.licenseplate;
-                            hsbOccupiedWheel.Value = (int)ivsReg.wheel;
-                            hsbOccupiedBackground.Value = (int)ivsReg.background;
+                            hsbOccupiedComplex.Value = ivsReg.complex;
+                            hsbOccupiedCarFront.Value = ivsReg.car_front;
+                            hsbOccupiedLicensePlate.Value = ivsReg.licenseplate;
+                            hsbOccupiedWheel.Value = ivsReg.wheel;
+                            hsbOccupiedBackground.Value = ivsReg.background;
 
                             // Asks the host for the live value of the selected region; the host
                             // answers through UpdateCurrentValue.
@@ -3068,7 +3063,7 @@ namespace libDeviceSetupUI
 
 			nudHumanHeight.Value = _curIVSInfo.ivsSet.fightingHumanHeight;
 
-			hsbFightingSensitivity.Value = (int)_curIVSInfo.ivsSet.fightingSensitivity;
+			hsbFightingSensitivity.Value = _curIVSInfo.ivsSet.fightingSensitivity;
 		}
 
 		/// <summary>

@@ -170,7 +170,7 @@ namespace libIVSDataStruct
         public byte currentValue;
         public byte filter;
 
-        public byte seconds = 5;
+        public byte seconds = CIVSSettings.LOITERING_SECONDS_DEF;
         public string name = string.Empty;
 
         public bool hasNameSettings;

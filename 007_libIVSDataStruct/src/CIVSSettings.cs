@@ -105,7 +105,7 @@ namespace libIVSDataStruct
         /// <summary>
         /// 目前只支持画面移动检测
         /// </summary>
-        public byte cameraTamperingSensitivity = 5;
+        public byte cameraTamperingSensitivity = TAMPERING_SENSITIVITY_DEF;
 
         /// <summary>
         /// 目前支持画面移动检测
@@ -116,14 +116,14 @@ namespace libIVSDataStruct
         /// <summary>
         /// 目前支持人员计数
         /// </summary>
-        public byte parallel_num = 3;
+        public byte parallel_num = PEOPLECOUNTING_PARALLEL_NUM_DEF;
 
         /// <summary>
         /// 目前支持打架斗殴
         /// </summary>
-        public byte fightingSensitivity = 5;
-        public ushort fightingAlarmInterval = 5;
-        public ushort fightingHumanHeight = 60;
+        public byte fightingSensitivity = FIGHTING_SENSITIVITY_DEF;
+        public ushort fightingAlarmInterval = FIGHTING_ALARM_INTERVAL_DEF;
+        public ushort fightingHumanHeight = FIGHTING_HUMAN_HEIGHT_DEF;
 
         /// <summary>
         /// 目前支持车牌识别
@@ -632,10 +632,10 @@ namespace libIVSDataStruct
             switch (this.ivsType)
             {
                 case IVSTypes.Removal:
-                    region.sensitivity = 3;
+                    region.sensitivity = REMOVAL_SENSITIVITY_DEF;
                     break;
                 case IVSTypes.Occupied:
-                    region.sensitivity = 70;
+                    region.sensitivity = OCCUPIED_THRESHOLD_DEF;
                     break;
                 default:
                     break;
@@ -691,8 +691,7 @@ namespace libIVSDataStruct
             Dictionary<IVSTypes, CIVSDefinations> ivs_definitations = new Dictionary<IVSTypes, CIVSDefinations>();
             ivs_definitations.Add(ivsType, this.defination);
             var all_data = this.ToDescriptorData();
-            CIVSSettings clone = new CIVSSettings(ivs_definitations, all_data, 0, all_data.Length);
-            return clone;
+            return new CIVSSettings(ivs_definitations, all_data, 0, all_data.Length);
         }
     }
 }
