@@ -78,12 +78,11 @@ namespace libMATE
 
         public byte[] WriteToTxPacket()
         {
-            byte[] output;
             using (BEMemoryStream ms = new BEMemoryStream())
             {
                 // Header: marker byte 190, a length placeholder that is never filled (always 0),
                 // then function code 1 for alarm start.
-                ms.WriteByte((Byte)190);
+                ms.WriteByte(190);
                 ms.WriteInt32(0);
                 ms.WriteByte(1);
                 ms.WriteStringWithLength(Message.DeviceAlarmID);
@@ -119,9 +118,8 @@ namespace libMATE
                 {
                     ms.WriteInt32(0);
                 }
-                output = ms.ToArray();
+                return ms.ToArray();
             }
-            return output;
         }
         MesasgeTypes ITxMateEventPacket.messageType
         {

@@ -33,7 +33,7 @@ namespace libMATE
             {
                 // Same header as the start packet: marker 190, an unfilled length of 0, and
                 // function code 2 for alarm stop.
-                ms.WriteByte((Byte)190);
+                ms.WriteByte(190);
                 ms.WriteInt32(0);
                 ms.WriteByte(0x2);
                 ms.WriteStringWithLength(Message.FeedID.DeviceAlarmID);

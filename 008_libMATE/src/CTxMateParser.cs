@@ -36,7 +36,7 @@ namespace libMATE
                 // within the caller's array.
                 ms.Seek(1, SeekOrigin.Begin);
                 // The declared length is read only to advance past it and is never checked.
-                int length = ms.ReadInt32();
+                ms.ReadInt32();
                 functionCodes CommandFunction = (functionCodes)(Byte)ms.ReadByte();
                 switch (CommandFunction)
                 {

@@ -84,8 +84,7 @@ namespace libPolygon
             {
                 if (pt.X > Parent.ClientRectangle.Right - Width)
                 {
-                    var rectangle = Parent.ClientRectangle;
-                    pt.X = rectangle.Right - Width;
+                    pt.X = Parent.ClientRectangle.Right - Width;
                 }
             }
 

@@ -193,8 +193,7 @@ namespace libPolygon
             Color color = LineColor;
             if (_lblText != null)
             {
-                // Same value as color above.
-                _lblText.BackColor = LineColor;
+                _lblText.BackColor = color;
             }
             foreach (CLineControl line in _lines)
             {

@@ -159,8 +159,7 @@ namespace libPolygon
             if (!p.Activated) return;
             foreach (var x in _polygons)
             {
-                var b = x.Equals(p);
-                if (!b) x.Activated = false;
+                if (!x.Equals(p)) x.Activated = false;
             }
             // Fires once, after all the other polygons are cleared.
             if (ActivatedPolygonChanged != null) ActivatedPolygonChanged(this, new EventArgs());

@@ -294,7 +294,7 @@ namespace libPolygon
                 }
                 finally
                 {
-                    if (paths != null) ((IDisposable)paths).Dispose();
+                    if (paths != null) paths.Dispose();
                 }
             }
         }
@@ -367,14 +367,12 @@ namespace libPolygon
                 if (ptLocation.X < 0) ptLocation.X = 0;
                 if (ptLocation.X > (lbl.Parent.ClientSize.Width - lbl.Width))
                 {
-                    var size = lbl.Parent.ClientSize;
-                    ptLocation.X = size.Width - lbl.Width;
+                    ptLocation.X = lbl.Parent.ClientSize.Width - lbl.Width;
                 }
                 if (ptLocation.Y < 0) ptLocation.Y = 0;
                 if (ptLocation.Y > (lbl.Parent.ClientSize.Height - lbl.Height))
                 {
-                    var size = lbl.Parent.ClientSize;
-                    ptLocation.Y = size.Height - lbl.Height;
+                    ptLocation.Y = lbl.Parent.ClientSize.Height - lbl.Height;
                 }
                 lbl.Location = ptLocation;
             }
@@ -400,8 +398,7 @@ namespace libPolygon
                     if (r < (rct.X + MinimumSize.Width)) r = (rct.X + MinimumSize.Width);
                     if (r > lbl.Parent.ClientSize.Width)
                     {
-                        var size = lbl.Parent.ClientSize;
-                        r = size.Width;
+                        r = lbl.Parent.ClientSize.Width;
                     }
                     rct.Width = r - rct.X;
                 }

@@ -524,8 +524,7 @@ namespace libPolygon
                             {
                                 y = tmpY;
                             }
-                            Rectangle newRect = new Rectangle(x, y, width, height);
-                            _addingRect.Rect = newRect;
+                            _addingRect.Rect = new Rectangle(x, y, width, height);
                             _container.Update();
                         }
                     }
@@ -559,9 +558,8 @@ namespace libPolygon
                 }
                 return;
             }
-            Rectangle newrect = _addingRect.Rect;
             // Rectangles smaller than CRect.MinimumSize are dropped and their array slot emptied.
-            if (newrect.Width >= CRect.MinimumSize.Width &&
+            if (_addingRect.Rect.Width >= CRect.MinimumSize.Width &&
                 _addingRect.Rect.Height >= CRect.MinimumSize.Height)
             {
                 #region add new rect
@@ -581,8 +579,7 @@ namespace libPolygon
             {
                 if (Modes.List != _mode)
                 {
-                    int i = _rects.IndexOf(_addingRect);
-                    _rects[i] = null;
+                    _rects[_rects.IndexOf(_addingRect)] = null;
                 }
                 _addingRect.Dispose();
                 SelectedItem = null;

@@ -32,7 +32,7 @@ namespace libTools
 
                 // After the first partial byte, the later bytes must be zero for the mask to be
                 // contiguous.
-                if (submask_bytes[nCurByteIndex] < (byte)255)
+                if (submask_bytes[nCurByteIndex] < 255)
                 {
                     int index = nCurByteIndex + 1;
                     while (index < submask_bytes.Length)

@@ -141,7 +141,7 @@ namespace AlneNix
         /// <summary>
         /// 音频解码
         /// </summary>
-        private CAdpcm _adpcm = new CAdpcm((byte)16);
+        private CAdpcm _adpcm = new CAdpcm(16);
         /// <summary>
         /// Holds every handle and the buffer in one place, so a single Free releases whatever was
         /// acquired, whichever step the copy stopped at.
@@ -207,7 +207,7 @@ namespace AlneNix
             {
                 // Keeps 20 MiB in reserve (20 × 1024 × 1024 = 20971520). If the drive is not
                 // found, the allowance stays 0.
-                _AviExportAllowSpace = (long)disk.AvailableFreeSpace - 20971520;
+                _AviExportAllowSpace = disk.AvailableFreeSpace - 20971520;
             }
             #endregion
         }
@@ -270,7 +270,7 @@ namespace AlneNix
             }
             catch (Exception ex)
             {
-                CLog.WriteLine("Read DriverInfo Error {0}", ex.Message.ToString());
+                CLog.WriteLine("Read DriverInfo Error {0}", ex.Message);
             }
 
             return null;
@@ -580,8 +580,7 @@ namespace AlneNix
             {
                 psi.szName[i] = Convert.ToUInt16(saryName[i]);
             }
-            CAvi.AVIErrCodes rt = CAvi.AVIFileCreateStream(pAviFile, ref pVideoStream, ref psi);
-            return rt;
+            return CAvi.AVIFileCreateStream(pAviFile, ref pVideoStream, ref psi);
         }
         /// <summary>
         /// 创建音频流
@@ -614,7 +613,7 @@ namespace AlneNix
                 if (pAudioStream != IntPtr.Zero)
                 {
                     // The same 18 is passed as the format length.
-                    rt = CAvi.AVIStreamSetFormat(pAudioStream, 0, ref pcmwf, (int)pcmwf.cbSize);
+                    rt = CAvi.AVIStreamSetFormat(pAudioStream, 0, ref pcmwf, pcmwf.cbSize);
                 }
             }
             return rt;
@@ -645,9 +644,7 @@ namespace AlneNix
             psi.rcFrame.bottom = Height + 20;
             psi.rcFrame.right = Width; // width of the video frame
 
-            CAvi.AVIErrCodes rt = CAvi.AVIFileCreateStream(pAviFile, ref pTextStream, ref psi);
-
-            return rt;
+            return CAvi.AVIFileCreateStream(pAviFile, ref pTextStream, ref psi);
         }
         /// <summary>
         /// 设置图像流格式
@@ -665,8 +662,7 @@ namespace AlneNix
             bih.biSize = 40; // The number of bytes required by the structure. This member does not include the size of the color table or the size of the color masks, if they are appended to the end of structure. See Remarks.
             // This is the uncompressed 24-bit size, for example 1920 × 1080 × 3 = 6220800 bytes.
             bih.biSizeImage = bih.biWidth * bih.biHeight * 3;
-            CAvi.AVIErrCodes rt = CAvi.AVIStreamSetFormat(pVideoStream, 0, ref bih, 40);
-            return rt;
+            return CAvi.AVIStreamSetFormat(pVideoStream, 0, ref bih, 40);
         }
         /// <summary>
         /// use文本流拷贝

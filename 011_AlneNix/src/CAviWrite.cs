@@ -149,8 +149,7 @@ namespace AlneNix
                 asi.szName[i] = Convert.ToUInt16(label[i]);
             }
 
-            CAvi.AVIErrCodes err = CAvi.AVIFileCreateStream(pAviFile, ref pVideoStream, ref asi);
-            return err;
+            return CAvi.AVIFileCreateStream(pAviFile, ref pVideoStream, ref asi);
         }
 
         private CAvi.AVIErrCodes SetStreamFormat(IntPtr pVideoStream)
@@ -165,8 +164,7 @@ namespace AlneNix
             // bytes.
             bi.biSizeImage = bi.biWidth * bi.biHeight * 3;
             // The last argument is the byte size of the header and must match biSize.
-            CAvi.AVIErrCodes err = CAvi.AVIStreamSetFormat(pVideoStream, 0, ref bi, 40);
-            return err;
+            return CAvi.AVIStreamSetFormat(pVideoStream, 0, ref bi, 40);
         }
 
         public void Dispose()

@@ -18,7 +18,7 @@ namespace AlneNix
         public delegate void EH_DeviceResponse(CNICInfo nic,CTxUDPParser.ResponseInfo info);
 
         private CTxUDPDefine.TypeIDs _DeviceTypeID;
-        private System.Net.EndPoint _epBroadCast = new System.Net.IPEndPoint(System.Net.IPAddress.Broadcast,6750);
+        private System.Net.EndPoint _epBroadCast = new System.Net.IPEndPoint(System.Net.IPAddress.Broadcast,SENDPORT_);
         private CBroadCastUDP _bcUDP;
         /// <summary>
         /// Guards _bcUDP. Public senders take it and then call BroadCast, which takes it again;
@@ -132,18 +132,15 @@ namespace AlneNix
 
         private byte[] GetResponseAliveExCMD(CBroadCastUDP udp)
         {
-            byte[] cmd = null;
-
             System.Net.IPEndPoint epTCPServer = new System.Net.IPEndPoint(udp.NIC.bindEP.Address, CGlobal.Config.Basic.TCPListenPort);
             byte DHCP = 0;
             if (_nic.DHCPEnabled) DHCP = 30;
 
             // IPAddress.Parse throws FormatException if _nic.IP or _nic.Gateway is not a valid
             // address.
-            cmd = CTxUDPCmd.ResponseAliveEx(_DeviceTypeID, epTCPServer, udp.NIC.ni.GetPhysicalAddress().GetAddressBytes(),
+            return CTxUDPCmd.ResponseAliveEx(_DeviceTypeID, epTCPServer, udp.NIC.ni.GetPhysicalAddress().GetAddressBytes(),
                 System.Net.IPAddress.Parse(_nic.IP), System.Net.IPAddress.Parse(_nic.Gateway), DHCP,
                 CGlobal.Config.Basic.DNSUsed);
-            return cmd;
         }
 
         public void ResponseAliveEx(System.Net.EndPoint ep)

@@ -2367,7 +2367,6 @@ namespace AlneNix
 							ProcSensorAlarm(chan);
 							ProcVideoLossAlarm(chan);
 
-							CNVRRecChannel.Alarm alarm = chan.VLossAlarm;
 							if (chan.VLossAlarm.ForceDisconnect)
 							{
 								alarmChanNoList.Add(chan.RecNo);
@@ -2407,7 +2406,6 @@ namespace AlneNix
 					if (_dicRtsp.Values.Count > 0)
 					{
 						CRTSPLive555[] rtsps = new CRTSPLive555[_dicRtsp.Values.Count];
-						rtsps = new CRTSPLive555[_dicRtsp.Values.Count];
 						_dicRtsp.Values.CopyTo(rtsps, 0);
 						rtsp = null;
 						foreach (CRTSPLive555 r in rtsps)

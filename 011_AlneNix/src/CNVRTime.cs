@@ -4,6 +4,7 @@ using System.Security.Principal;
 using System.Diagnostics;
 using System.Globalization;
 using System.ComponentModel;
+using libTools;
 
 namespace AlneNix
 {
@@ -77,8 +78,7 @@ namespace AlneNix
         /// </summary>
         public static double DateTimeToTimeStamp(DateTime dt)
         {
-            TimeSpan ts = dt - new DateTime(1970, 1, 1, 0, 0, 0);
-            return ts.TotalSeconds;
+            return (dt - Constants.BaseTime).TotalSeconds;
         }
 
         /// <summary>
@@ -93,7 +93,7 @@ namespace AlneNix
             t = t - days * 86400d;
             double hours = t / 3600d;
             t = t - hours * 3600d;
-            return new DateTime(1970, 1, 1, 0, 0, 0).AddDays(days).AddHours(hours).AddSeconds(t);
+            return Constants.BaseTime.AddDays(days).AddHours(hours).AddSeconds(t);
         }
 
         public static string TimeStampToFormat(double dTimeStamp, string format)
@@ -107,7 +107,7 @@ namespace AlneNix
 
             // ToLocalTime treats an Unspecified value as UTC, so the timestamp is read as UTC and
             // shown in local time.
-            return (new DateTime(1970, 1, 1, 0, 0, 0).AddDays(days).AddHours(hours).AddSeconds(t)).ToLocalTime().ToString(format);
+            return (Constants.BaseTime.AddDays(days).AddHours(hours).AddSeconds(t)).ToLocalTime().ToString(format);
         }
 
         public static string TimeStampToFormat(int dTimeStamp, string format)
