@@ -110,11 +110,11 @@ class Program
         CBroadCastMgr bc = new CBroadCastMgr(CTxUDPDefine.TypeIDs.NVR);
         bc.IsResponseAlive = true;
         bc.OnDeviceResponse += (nic, info) => Console.WriteLine("device: {0} {1}:{2}", info.mac, info.ip, info.port);
-        using (UdpClient device = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.2"), 6750)))
+        using (UdpClient device = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.2"), CNICInfo.PORT)))
         {
             device.Client.ReceiveTimeout = 3000;
-            byte[] query = CTxUDPCmd.QueryDevice(CTxUDPDefine.TypeIDs.VideoServer, new IPEndPoint(IPAddress.Parse("127.0.0.2"), 6750), new byte[] { 0, 0x11, 0x22, 0xAA, 0xBB, 0xCC });
-            device.Send(query, query.Length, new IPEndPoint(IPAddress.Loopback, 6750));
+            byte[] query = CTxUDPCmd.QueryDevice(CTxUDPDefine.TypeIDs.VideoServer, new IPEndPoint(IPAddress.Parse("127.0.0.2"), CNICInfo.PORT), new byte[] { 0, 0x11, 0x22, 0xAA, 0xBB, 0xCC });
+            device.Send(query, query.Length, new IPEndPoint(IPAddress.Loopback, CNICInfo.PORT));
             for (int i = 0; i < 2; i++)
             {
                 IPEndPoint from = null;

@@ -54,7 +54,7 @@ Partial Public Class clsVsdr
         clsTxCam.StartWhenIdle(Sub() ConnectThread(Pwd))
     End Sub
 
-    Private Sub ConnectThread(ByVal Pwd As Object)
+    Private Sub ConnectThread(ByVal Pwd As String)
         RaiseEvent SckTryConnect(Me, _IP, _PORT)
         Dim st As clsVsdrState
         Try
@@ -70,7 +70,7 @@ Partial Public Class clsVsdr
         End If
         _State = st
         _Connected = True
-        If CStr(Pwd) = _State.LoginPwd Then
+        If Pwd = _State.LoginPwd Then
             LoginOk()
         Else
             WaitShowDlg = True
@@ -129,7 +129,7 @@ Partial Public Class clsVsdr
     End Property
     Public ReadOnly Property TotChBitMask() As UInt32
         Get
-            Return CUInt((CULng(1) << TotCh) - 1UL)
+            Return CUInt((1UL << TotCh) - 1UL)
         End Get
     End Property
     Public ReadOnly Property CurSelCh() As UInt32

@@ -209,7 +209,7 @@ namespace CsTests
                 export.Write(v);
                 TxStruct.FramePackage a = new TxStruct.FramePackage { type = TxEnum.PackageType.Audio, data = new byte[i == 0 ? 178 : 160 + i % 2 * 2], Time = t0 + i };
                 a.data[0] = 0x55;
-                a.Tail.FormatMap = (byte)(TxEnum.RecAudioCodec)i;
+                a.Tail.FormatMap = (byte)i;
                 export.Write(a);
             }
             export.Close();
@@ -269,11 +269,11 @@ namespace CsTests
             bc.OnDeviceResponse += (nic, info) => seen.Add(info);
             try
             {
-                using (UdpClient device = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.2"), 6750)))
+                using (UdpClient device = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.2"), CNICInfo.PORT)))
                 {
                     device.Client.ReceiveTimeout = 3000;
-                    byte[] query = CTxUDPCmd.QueryDevice(CTxUDPDefine.TypeIDs.VideoServer, new IPEndPoint(IPAddress.Parse("127.0.0.2"), 6750), new byte[6]);
-                    device.Send(query, query.Length, new IPEndPoint(IPAddress.Loopback, 6750));
+                    byte[] query = CTxUDPCmd.QueryDevice(CTxUDPDefine.TypeIDs.VideoServer, new IPEndPoint(IPAddress.Parse("127.0.0.2"), CNICInfo.PORT), new byte[6]);
+                    device.Send(query, query.Length, new IPEndPoint(IPAddress.Loopback, CNICInfo.PORT));
                     List<ushort> cmds = new List<ushort>();
                     for (int i = 0; i < 2; i++)
                     {

@@ -11,7 +11,7 @@ using Xunit;
 
 namespace CsTests
 {
-    // The IVS setup dialog (006) driven as a host and a user would, and the slips mended with it.
+    // The IVS setup dialog (libDeviceSetupUI) driven as a host and a user would.
     public class IVSSetupTests
     {
         // One definition entry: type, vendor, max regions, polygon flag, max points.

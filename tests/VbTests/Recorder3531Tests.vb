@@ -243,7 +243,7 @@ Public Class Recorder3531Tests
     Public Sub AviExport_WritesAnAviPerChannel_AndIV50ThePlayer()
         Connect()
         basPublic.my3531.AviOutPath = _Dir
-        Dim frames As String = "", step_ As Integer = 0
+        Dim camerasAndStatus As String = "", step_ As Integer = 0
         Dim ok As Boolean = Drive(Sub() PressWithPwd(_Uc.btnPlayBack, "2222"),
                                   Function()
                                       Dim live As frmLive3531 = Open(Of frmLive3531)()
@@ -259,7 +259,7 @@ Public Class Recorder3531Tests
                                           Case 1
                                               Dim n As Integer
                                               If Not Integer.TryParse(avi.lblAviFrames.Text, n) OrElse n < 2 Then Return False
-                                              frames = avi.lblAviCameras.Text & " " & avi.lblAviStatus.Text
+                                              camerasAndStatus = avi.lblAviCameras.Text & " " & avi.lblAviStatus.Text
                                               avi.btnAviClose.PerformClick()
                                               live.Close()
                                               Return True
@@ -267,7 +267,7 @@ Public Class Recorder3531Tests
                                       Return False
                                   End Function)
         Assert.True(ok)
-        Assert.Equal("16 AviRec", frames)
+        Assert.Equal("16 AviRec", camerasAndStatus)
         Dim files() As String = IO.Directory.GetFiles(IO.Path.Combine(_Dir, "IV50"), "*.avi")
         Assert.Equal(16, files.Length)
         Assert.True(IO.File.Exists(IO.Path.Combine(_Dir, "IV50", "AviPlayr.exe")))
