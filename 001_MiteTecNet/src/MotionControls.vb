@@ -262,8 +262,7 @@ Public Class MotionManager
                             Dim Y As Integer = oldXY.Y
                             If CurX < oldXY.X Then X = CurX
                             If CurY < oldXY.Y Then Y = CurY
-                            Dim R As New Rectangle(X, Y, W, H)
-                            _AddingLabel.Rect = R
+                            _AddingLabel.Rect = New Rectangle(X, Y, W, H)
                             _Container.Update()
                         End If
                     Else
@@ -441,8 +440,7 @@ Public Class MotionLabel
     ''' client side minus 1, at least 1 pixel; a 40x25 label gets 24 px.
     ''' </summary>
     Private Sub SetRegion()
-        Dim sz As Size = lbl.ClientSize
-        Dim fs As Integer = Math.Min(sz.Width, lbl.ClientSize.Height) - 1
+        Dim fs As Integer = Math.Min(lbl.ClientSize.Width, lbl.ClientSize.Height) - 1
         If fs < 1 Then fs = 1
         Dim fnt As New Font("Arial", fs, FontStyle.Bold, GraphicsUnit.Pixel)
         If _Masked Then

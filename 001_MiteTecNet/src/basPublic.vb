@@ -62,10 +62,10 @@ Module basPublic
             ' Any failure here is swallowed, such as the host process having exited, so that
             ' reporting never interrupts the user's action.
             Try
-                Dim pTable As Process = Process.GetProcessById(_APP_PID)
-                Dim hWnd As IntPtr = pTable.MainWindowHandle
-                ' Mono gives every process a zero main window handle: there the copy-data channel
-                ' (stubs/lunLib clsAPI) is keyed by the host's process id.
+                Dim hostProcess As Process = Process.GetProcessById(_APP_PID)
+                Dim hWnd As IntPtr = hostProcess.MainWindowHandle
+                ' Mono gives every process a zero main window handle: there the copy-data channel is
+                ' keyed by the host's process id.
                 If hWnd = IntPtr.Zero AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then hWnd = New IntPtr(_APP_PID)
                 ' A process without a main window has a zero handle and is sent nothing.
                 If (hWnd <> IntPtr.Zero) Then

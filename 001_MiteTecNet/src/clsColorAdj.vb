@@ -96,16 +96,16 @@ Public Class clsColorAdj
             Next
             ' Row 4 is the translation row. With saturation 0 and brightness 0, the 0.5*(1 -
             ' contrast) term keeps mid-grey at 0.5, so contrast pivots around the middle.
-            matColor(4, i) = (CType(tempBrightness, Single) + 0.5 * (1.0F - tempContrast))
+            matColor(4, i) = (tempBrightness + 0.5 * (1.0F - tempContrast))
         Next
         Return matColor
     End Function
 
     Public Shared Sub AdjImage(ByRef img As Bitmap, ByVal Brightness As Single, ByVal Contrast As Single, ByVal Colorfulness As Single)
         ' A brightness of 51 becomes 0.2, a fifth of full scale added to each channel.
-        Dim bl As Single = CSng(Brightness / 255)
-        Dim cr As Single = CSng(Contrast / 255)
-        Dim cf As Single = CSng(Colorfulness / 255)
+        Dim bl As Single = Brightness / 255
+        Dim cr As Single = Contrast / 255
+        Dim cf As Single = Colorfulness / 255
         Dim matColor As ColorMatrix = GetMatrix(bl, cr, cf)
         Dim g As Graphics = Graphics.FromImage(img)
         Dim bmRect As Rectangle = New Rectangle(0, 0, img.Width, img.Height)

@@ -15,8 +15,8 @@ Public Class frmApply
         If lstCh.Items.Count > 0 Then
             ' One slot fewer than there are channels, because the current channel is skipped. For
             ' example, 5 channels give slots 0 to 3.
-            ReDim lstApply(CInt(lstCh.Items.Count - 2))
-            For i = 0 To CInt(lstCh.Items.Count - 1)
+            ReDim lstApply(lstCh.Items.Count - 2)
+            For i = 0 To lstCh.Items.Count - 1
                 If i <> _curChNo Then
                     ' The list was cleared first, so the returned index matches the lstApply slot.
                     ' ChIndex maps that slot back to the channel number.

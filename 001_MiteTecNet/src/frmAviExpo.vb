@@ -138,14 +138,14 @@ Public Class frmAviExpo
     End Sub
 
     Private Sub btnSelPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelPath.Click
-        Dim FolderBrowserDialog1 As New FolderBrowserDialog()
+        Dim dlg As New FolderBrowserDialog()
 
         ' Show the FolderBrowserDialog.
-        Dim result As DialogResult = FolderBrowserDialog1.ShowDialog()
+        Dim result As DialogResult = dlg.ShowDialog()
         ' On Cancel the path stays as it was. The device is only updated while connected, but the
         ' text box always shows the new path.
         If (result = DialogResult.OK) Then
-            Me._AVIPATH = FolderBrowserDialog1.SelectedPath
+            Me._AVIPATH = dlg.SelectedPath
             Select Case Me._IsVsdr
                 Case False
                     If Not IsNothing(my3531) Then
@@ -162,14 +162,14 @@ Public Class frmAviExpo
             End Select
             txtAviOutPath.Text = _AVIPATH
         End If
-        FolderBrowserDialog1.Dispose()
+        dlg.Dispose()
     End Sub
 
     ''' <summary>
     ''' CheckedChanged fires for both the button being cleared and the one being set. Only the
     ''' checked one sends its type to the device.
     ''' </summary>
-    Private Sub rdoCpmpress_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoIV50.CheckedChanged, rdoH264.CheckedChanged
+    Private Sub rdoCompress_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoIV50.CheckedChanged, rdoH264.CheckedChanged
         If Not IsNothing(my3531) Then
             If my3531.IsConnected Then
                 Dim rdo As RadioButton = sender

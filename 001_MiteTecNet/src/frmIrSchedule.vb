@@ -111,7 +111,7 @@ Public Class frmIrSchedule
             cboIrScMode.Enabled = True
             ' The item is selected by its text. Items display their enum_IrSc_SupportedMode name,
             ' so this only works while the enum_irsc_mode names are the same.
-            cboIrScMode.Text = CStr(tpI.irsc_mode.ToString)
+            cboIrScMode.Text = tpI.irsc_mode.ToString
         End If
     End Sub
 

@@ -123,8 +123,8 @@ Partial Public Class frmLog3531
                     _TotDispLogPage = _LogCount.TotalLogCount \ _DisplayedRowCount + 1
                     '恰好整除处理，如总行数是8行，每页显示4行，如果不处理，总页数为3，但实际
                     '应为2页，即8/4是恰好整除，需要减1
-                    Dim bIs2 As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
-                    If bIs2 Then
+                    Dim dividesEvenly As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
+                    If dividesEvenly Then
                         _TotDispLogPage = _TotDispLogPage - 1
                     End If
                 End If
@@ -145,8 +145,8 @@ Partial Public Class frmLog3531
                     _TotDispLogPage = _LogCount.TotalLogCount \ _DisplayedRowCount + 1
                     '恰好整除处理，如总行数是8行，每页显示4行，如果不处理，总页数为3，但实际
                     '应为2页，即8/4是恰好整除，需要减1
-                    Dim bIs2 As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
-                    If bIs2 Then
+                    Dim dividesEvenly As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
+                    If dividesEvenly Then
                         _TotDispLogPage = _TotDispLogPage - 1
                     End If
                 End If
@@ -164,8 +164,8 @@ Partial Public Class frmLog3531
                     _TotDispLogPage = _LogCount.TotalLogCount \ _DisplayedRowCount + 1
                     '恰好整除处理，如总行数是8行，每页显示4行，如果不处理，总页数为3，但实际
                     '应为2页，即8/4是恰好整除，需要减1
-                    Dim bIs2 As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
-                    If bIs2 Then
+                    Dim dividesEvenly As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
+                    If dividesEvenly Then
                         _TotDispLogPage = _TotDispLogPage - 1
                     End If
                 End If
@@ -183,8 +183,8 @@ Partial Public Class frmLog3531
                     _TotDispLogPage = _LogCount.TotalLogCount \ _DisplayedRowCount + 1
                     '恰好整除处理，如总行数是8行，每页显示4行，如果不处理，总页数为3，但实际
                     '应为2页，即8/4是恰好整除，需要减1
-                    Dim bIs2 As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
-                    If bIs2 Then
+                    Dim dividesEvenly As Boolean = (_LogCount.TotalLogCount Mod _DisplayedRowCount = 0)
+                    If dividesEvenly Then
                         _TotDispLogPage = _TotDispLogPage - 1
                     End If
                 End If
@@ -262,9 +262,7 @@ Partial Public Class frmLog3531
             ' pages.
             dgvSysLog.Rows.Clear()
             For i = 0 To lstLog.Count - 1
-                Dim iRow_ As Integer, DgRow As DataGridViewRow
-                iRow_ = dgvSysLog.Rows.Add()
-                DgRow = dgvSysLog.Rows(iRow_)
+                Dim DgRow As DataGridViewRow = dgvSysLog.Rows(dgvSysLog.Rows.Add())
                 DgRow.Cells(colSysLogNo.Index).Value = lstLog.Item(i).LogNo
                 DgRow.Cells(colSysLogTime.Index).Value = lstLog.Item(i).UtcTime.ToString("yyyy/MM/dd HH:mm:ss")
                 DgRow.Cells(colSysLogUid.Index).Value = lstLog.Item(i).UserId

@@ -30,11 +30,11 @@ Public Class frmPhoneBook
 
     Private Sub btnKey_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnKey0.Click, btnKey1.Click, btnKey2.Click, btnKey3.Click, btnKey4.Click, btnKey5.Click, btnKey6.Click, btnKey7.Click, btnKey8.Click, btnKey9.Click, btnKey10.Click, btnKey11.Click, _
         btnKey12.Click, btnKey13.Click, btnKey14.Click, btnKey15.Click, btnBackspace.Click
-        Dim U As Button = CType(sender, Button)
+        Dim btn As Button = CType(sender, Button)
 
         ' With a selection, Backspace deletes the selection. Without one, it deletes the character
         ' before the caret, and does nothing at the start.
-        If U.Equals(btnBackspace) Then
+        If btn.Equals(btnBackspace) Then
             If txtIP.SelectedText.Length > 0 Then
                 Dim CursorIndex As Integer = txtIP.SelectionStart
                 Dim Ans As String = txtIP.Text.Remove(txtIP.SelectionStart, txtIP.SelectedText.Length)
@@ -68,7 +68,7 @@ Public Class frmPhoneBook
                 txtIP.Focus()
             End If
             CursorIndex = txtIP.SelectionStart
-            Ans = txtIP.Text.Insert(CursorIndex, U.Text)
+            Ans = txtIP.Text.Insert(CursorIndex, btn.Text)
             txtIP.Text = Ans
             txtIP.SelectionStart = CursorIndex + 1
             txtIP.Focus()
@@ -76,8 +76,8 @@ Public Class frmPhoneBook
     End Sub
 
     Private Sub btnConnect_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConnect.Click, btnAddNew.Click, btnClear.Click, btnDisConnect.Click, btnExit.Click
-        Dim U As Button = CType(sender, Button)
-        Select Case U.Name
+        Dim btn As Button = CType(sender, Button)
+        Select Case btn.Name
             ' This edits the selected slot and does nothing when no row is selected. An empty
             ' result from the editor keeps the old entry.
             Case btnAddNew.Name
@@ -803,10 +803,10 @@ Public Class frmPhoneBook
                     If I >= 2 Then Continue For
 
                     With HddMgrInfo(I)
-                        ' percent is the free share and ipercent the used share. For SizeGB 1000
+                        ' freePercent is the free share and usedPercent the used share. For SizeGB 1000
                         ' and UsedGB 250, the label shows "75.00%" and the bar 25.
-                        Dim percent As Double = (.SizeGB - .UsedGB) / .SizeGB * 100
-                        Dim ipercent As Double = 100 - percent
+                        Dim freePercent As Double = (.SizeGB - .UsedGB) / .SizeGB * 100
+                        Dim usedPercent As Double = 100 - freePercent
 
                         Select Case I
                             Case 0
@@ -818,13 +818,13 @@ Public Class frmPhoneBook
 
                                 ' The range check keeps values outside 0 to 100 away from the
                                 ' ProgressBar, which rejects them.
-                                If ipercent >= 0 AndAlso ipercent <= 100 Then
-                                    If _ucMain.pgbHddSpace0.Value <> ipercent Then
-                                        _ucMain.pgbHddSpace0.Value = ipercent
+                                If usedPercent >= 0 AndAlso usedPercent <= 100 Then
+                                    If _ucMain.pgbHddSpace0.Value <> usedPercent Then
+                                        _ucMain.pgbHddSpace0.Value = usedPercent
                                     End If
                                 End If
-                                If _ucMain.lblHddPercent0.Text <> percent.ToString("0.00") & "%" Then
-                                    _ucMain.lblHddPercent0.Text = percent.ToString("0.00") & "%"
+                                If _ucMain.lblHddPercent0.Text <> freePercent.ToString("0.00") & "%" Then
+                                    _ucMain.lblHddPercent0.Text = freePercent.ToString("0.00") & "%"
                                 End If
                             Case 1
                                 If _ucMain.lblHddId1.Text <> .HD_ID.ToString Then _ucMain.lblHddId1.Text = .HD_ID.ToString
@@ -833,14 +833,14 @@ Public Class frmPhoneBook
                                 If _ucMain.lblHddName1.Text <> .Disk_ID Then _ucMain.lblHddName1.Text = .Disk_ID
                                 If _ucMain.lblHddState1.Text <> .HddStatus.ToString Then _ucMain.lblHddState1.Text = .HddStatus.ToString
 
-                                If ipercent >= 0 AndAlso ipercent <= 100 Then
-                                    If _ucMain.pgbHddSpace1.Value <> ipercent Then
-                                        _ucMain.pgbHddSpace1.Value = ipercent
+                                If usedPercent >= 0 AndAlso usedPercent <= 100 Then
+                                    If _ucMain.pgbHddSpace1.Value <> usedPercent Then
+                                        _ucMain.pgbHddSpace1.Value = usedPercent
                                     End If
                                 End If
 
-                                If _ucMain.lblHddPercent1.Text <> percent.ToString("0.00") & "%" Then
-                                    _ucMain.lblHddPercent1.Text = percent.ToString("0.00") & "%"
+                                If _ucMain.lblHddPercent1.Text <> freePercent.ToString("0.00") & "%" Then
+                                    _ucMain.lblHddPercent1.Text = freePercent.ToString("0.00") & "%"
                                 End If
                         End Select
                     End With
@@ -965,8 +965,7 @@ Public Class frmPhoneBook
                 Else
                     Select Case LoginState
                         Case clsTxCam.enumDvrLoginState.NoUse
-                            Dim Msg As String = String.Format("No Authority")
-                            MsgBox(Msg, MsgBoxStyle.Information)
+                            MsgBox("No Authority", MsgBoxStyle.Information)
                         Case clsTxCam.enumDvrLoginState.PwdErr
                             SendUserAction(clsCopyDataInfo.enumUserActionType.LoginFailed)
 
@@ -992,9 +991,9 @@ Public Class frmPhoneBook
         ' The reply is handled on a new worker thread, which then uses Invoke. The modal dialogs
         ' opened there only make that worker wait. The thread that raised the event is released at
         ' once.
-        Dim myThread As New ParameterizedThreadStart(AddressOf show_evnDvrResponsePagePwd)
-        Dim myTh As New Thread(myThread)
-        myTh.Start(New Object() {sender, dvrPageInfo, LoginState, PwdErrCount, CanUse})
+        Dim threadProc As New ParameterizedThreadStart(AddressOf show_evnDvrResponsePagePwd)
+        Dim worker As New Thread(threadProc)
+        worker.Start(New Object() {sender, dvrPageInfo, LoginState, PwdErrCount, CanUse})
 
     End Sub
 

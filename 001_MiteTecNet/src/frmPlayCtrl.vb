@@ -55,40 +55,40 @@ Public Class frmPlayCtrl
                 End If
             End With
         ElseIf IsNothing(my3531) = False Then
-            Dim xFF As Byte = 255
+            Dim fastestSpeed As Byte = 255
             With c.Name
                 If .Equals(btnFastBackward.Name) Then
                     ' When the index changes, SelectedIndexChanged sends the previous
                     ' _CurPlayAction at 255 before this call sends the new direction.
                     cboSpeed.SelectedIndex = cboSpeed.Items.Count - 1
-                    my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.BACKWARD, xFF)
+                    my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.BACKWARD, fastestSpeed)
                     SetBtnColor(btnFastBackward)
                 ElseIf .Equals(btnBackward.Name) Then
                     ' Index i sends speed i + 1, and the last item sends 255. For example, index 4
                     ' sends 5 and index 30 gives 31, which equals Count and becomes 255.
                     Dim xSpeed As Byte = cboSpeed.SelectedIndex + 1
                     If xSpeed = cboSpeed.Items.Count Then
-                        xSpeed = xFF
+                        xSpeed = fastestSpeed
                     End If
                     my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.BACKWARD, xSpeed)
                     SetBtnColor(btnBackward)
                 ElseIf .Equals(btnStop.Name) Then
                     Dim xSpeed As Byte = cboSpeed.SelectedIndex + 1
                     If xSpeed = cboSpeed.Items.Count Then
-                        xSpeed = xFF
+                        xSpeed = fastestSpeed
                     End If
                     my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.STOP, xSpeed)
                     SetBtnColor(btnStop)
                 ElseIf .Equals(btnForward.Name) Then
                     Dim xSpeed As Byte = cboSpeed.SelectedIndex + 1
                     If xSpeed = cboSpeed.Items.Count Then
-                        xSpeed = xFF
+                        xSpeed = fastestSpeed
                     End If
                     my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.FORWARD, xSpeed)
                     SetBtnColor(btnForward)
                 ElseIf .Equals(btnFastForward.Name) Then
                     cboSpeed.SelectedIndex = cboSpeed.Items.Count - 1
-                    my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.FORWARD, xFF)
+                    my3531.SetDvrPlayAction(clsTxCam.enumDvrPlayAction.FORWARD, fastestSpeed)
                     SetBtnColor(btnFastForward)
                 ElseIf .Equals(btnSearch.Name) Then
                     my3531.SetDvrTimeSearch(dtpQryTime.Value, dtpQryTime.MinDate, dtpQryTime.MaxDate)
@@ -181,8 +181,8 @@ Public Class frmPlayCtrl
         SetToolTip()
     End Sub
 
-    Private _OffColor As System.Drawing.Color = Color.FromArgb(255, CLng(224), CLng(224), CLng(224))
-    Private _OnColor As System.Drawing.Color = Color.FromArgb(255, CLng(0), CLng(192), CLng(192))
+    Private _OffColor As System.Drawing.Color = Color.FromArgb(255, 224, 224, 224)
+    Private _OnColor As System.Drawing.Color = Color.FromArgb(255, 0, 192, 192)
 
     Public Overloads Sub Show(ByVal Owner As System.Windows.Forms.IWin32Window)
         MyBase.Show(Owner)

@@ -177,9 +177,8 @@ Partial Public Class frmSetup
         If Device.State(0).Rate = 0 Then
             cboRecSpeed.SelectedIndex = 0
         Else
-            Dim Kk As Integer = 1000 \ Device.State(0).Rate
-            Dim str As String = Kk.ToString & " fps"
-            cboRecSpeed.SelectedItem = str
+            Dim fps As Integer = 1000 \ Device.State(0).Rate
+            cboRecSpeed.SelectedItem = fps.ToString & " fps"
         End If
 
         lblPtz.BackColor = IIf(Device._FLAG_PTZTYPE_CAMERA = True, CheckColor, UnCheckColor)
@@ -237,19 +236,18 @@ Partial Public Class frmSetup
 
         Dim Device As stCAMSETTING = myVsdr.myCAMPAGE.Setting(lstCam.SelectedIndex)
         Device.Info.txtCamName = txtCamName.Text
-        Dim strCam As String = String.Format("{0:00}.{1}", lstCam.SelectedIndex + 1, txtCamName.Text)
-        lstCam.Items(lstCam.SelectedIndex) = strCam
+        lstCam.Items(lstCam.SelectedIndex) = String.Format("{0:00}.{1}", lstCam.SelectedIndex + 1, txtCamName.Text)
 
         ' MaxLength counts characters, but the default code page can need more than one byte per
         ' character. The copy therefore keeps at most 24 bytes, and bCamName must hold at least
         ' 24.
-        Dim strName() As Byte = System.Text.Encoding.Default.GetBytes(txtCamName.Text)
-        If strName.Length > 24 Then
-            Array.Copy(strName, 0, Device.Info.bCamName, 0, 24)
+        Dim nameBytes() As Byte = System.Text.Encoding.Default.GetBytes(txtCamName.Text)
+        If nameBytes.Length > 24 Then
+            Array.Copy(nameBytes, 0, Device.Info.bCamName, 0, 24)
         Else
             ' Zero-fill first so a shorter name leaves no bytes of the previous one.
             Array.Clear(Device.Info.bCamName, 0, 24)
-            Array.Copy(strName, 0, Device.Info.bCamName, 0, strName.Length)
+            Array.Copy(nameBytes, 0, Device.Info.bCamName, 0, nameBytes.Length)
 
         End If
 
@@ -340,8 +338,7 @@ Partial Public Class frmSetup
         End If
         Dim Device As stCAMSETTING = myVsdr.myCAMPAGE.Setting(lstCam.SelectedIndex)
 
-        ' Inside this method this local hides the Val function.
-        Dim Val As Byte = 0
+        Dim weekdayBits As Byte = 0
         If IsNothing(txtRecWeek.Text) = False AndAlso txtRecWeek.Text <> "" Then
             Dim str() As String = txtRecWeek.Text.Split(",")
             For i As Integer = 0 To str.Length - 1
@@ -350,12 +347,12 @@ Partial Public Class frmSetup
                         ' Each listed day n from 0 to 7 sets bit 2^n, so "0,2" stores 1 Or 4 = 5.
                         ' Non-numeric or out-of-range entries are ignored, and empty text stores
                         ' 0.
-                        Val = Val Or 2 ^ CByte(str(i))
+                        weekdayBits = weekdayBits Or 2 ^ CByte(str(i))
                     End If
                 End If
             Next
         End If
-        Device.Schedule.Weekday = Val
+        Device.Schedule.Weekday = weekdayBits
         Device = Nothing
 
     End Sub

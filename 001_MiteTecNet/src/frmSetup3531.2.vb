@@ -134,7 +134,7 @@ Partial Public Class frmSetup3531
         frmSetup3531.IsShow = False
     End Sub
 
-    Private Sub IintPreAlarmRange()
+    Private Sub InitPreAlarmRange()
         cboPreSec.Items.Clear()
         cboPostSec.Items.Clear()
         ' Index equals seconds here: "OFF", 1, 2, 3, 4, 5.
@@ -193,7 +193,7 @@ Partial Public Class frmSetup3531
             _MotionMgr = New MotionManager(Me.picSetup, True, 4, False)
             chkMotionAdd.Checked = True
         End If
-        IintPreAlarmRange()
+        InitPreAlarmRange()
         AddDvr3531Handler()
         '20121112,顯示 fw 版號
         GetDvrSetupInfo()

@@ -263,11 +263,11 @@ Partial Public Class frmSetup3531
                     If Me.cboRecBitrate.SelectedItem <> ._Bitrate Then Me.cboRecBitrate.SelectedItem = ._Bitrate
                     If Me.cboRecGop.SelectedItem <> ._Gop.ToString.Trim Then Me.cboRecGop.SelectedItem = ._Gop.ToString.Trim
                     If Me.cboRecFPS.SelectedItem <> ._VoFrameRate.ToString.Trim Then Me.cboRecFPS.SelectedItem = ._VoFrameRate.ToString.Trim
-                    ' 1 is CBR and 2 is VBR. Any other mode leaves the previous selection.
+                    ' Any other mode leaves the previous selection.
                     Select Case ._RcMode
-                        Case 1 'CBR
+                        Case clsTxCam.enumDvrRcMode.CBR
                             If Me.cboRecMode.SelectedItem <> "CBR" Then Me.cboRecMode.SelectedItem = "CBR"
-                        Case 2
+                        Case clsTxCam.enumDvrRcMode.VBR
                             If Me.cboRecMode.SelectedItem <> "VBR" Then Me.cboRecMode.SelectedItem = "VBR"
                     End Select
                 Case enumDvrSetupInfo.DvrSdVideoSource
@@ -547,7 +547,7 @@ Partial Public Class frmSetup3531
             If frmA.ShowDialog(Me, Me.lstScCam, _LastCamChNo) = Windows.Forms.DialogResult.OK Then
                 For tmpInt = 0 To frmA.lstApply.Length - 1
                     If frmA.lstApply(tmpInt).IsCheck = True Then
-                        Call ApplySchedule(enumScType.DvrRec, _LastCamChNo, CInt(frmA.lstApply(tmpInt).ChIndex))
+                        Call ApplySchedule(enumScType.DvrRec, _LastCamChNo, frmA.lstApply(tmpInt).ChIndex)
                     End If
                 Next
             End If
@@ -565,7 +565,7 @@ Partial Public Class frmSetup3531
             If frmA.ShowDialog(Me, Me.lstScAlmCam, _LastCamChNo) = Windows.Forms.DialogResult.OK Then
                 For tmpInt = 0 To frmA.lstApply.Length - 1
                     If frmA.lstApply(tmpInt).IsCheck = True Then
-                        Call ApplySchedule(enumScType.DvrAlarm, _LastCamChNo, CInt(frmA.lstApply(tmpInt).ChIndex))
+                        Call ApplySchedule(enumScType.DvrAlarm, _LastCamChNo, frmA.lstApply(tmpInt).ChIndex)
                     End If
                 Next
             End If

@@ -37,7 +37,7 @@ Partial Public Class ucVsdrNet
     End Sub
 
 #Region "##語系功能##"
-    Private Sub LoadLangMemu()
+    Private Sub LoadLangMenu()
         cboLang.Items.Clear()
 
         For i = 0 To MultiLang.LangMenu.Length - 1
@@ -400,7 +400,7 @@ Partial Public Class ucVsdrNet
         MultiLang.LoadLangMenu()
         MultiLang.LoadLangFile()
         MultiLang.LoadLang(Me)
-        LoadLangMemu()
+        LoadLangMenu()
 
     End Sub
 End Class

@@ -41,7 +41,7 @@ Public Class vsdrShow
         pnlVdo.Dock = DockStyle.Fill
         pnlVdo.BackColor = Color.Black
         For i As Integer = 0 To 3
-            btnSplit(i) = ToolButton(CStr(CInt(i + 1) ^ 2), 30)
+            btnSplit(i) = ToolButton(CStr((i + 1) ^ 2), 30)
             AddHandler btnSplit(i).Click, AddressOf btnSplit_Click
         Next
         For i As Integer = 0 To 15
@@ -131,7 +131,7 @@ Public Class vsdrShow
 
     ''' <summary>Lays out the selected channels, as many as the split shows, in a square grid.</summary>
     Private Sub ShowSplit()
-        Dim n As Integer = CInt(_SplitMode + 1)
+        Dim n As Integer = _SplitMode + 1
         Dim cell As Integer = 0
         For i As Integer = 0 To 15
             btnCh(i).Visible = i < _TotCh
