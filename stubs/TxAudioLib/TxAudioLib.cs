@@ -1,4 +1,4 @@
-// Stand-in for the recorder's outside audio library TxAudioLib. CAdpcm is 005's
+// Stand-in for the recorder's outside audio library TxAudioLib. CAdpcm is the
 // libAudioCodec.clsAdpcm under the name AlneNix uses; the others carry audio to the sound card,
 // which this machine does not have: WaveOutPlayer takes the buffers at the playing rate and
 // drops them.
