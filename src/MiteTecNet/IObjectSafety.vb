@@ -7,7 +7,7 @@
  Global.System.Runtime.InteropServices.InterfaceType(Global.System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIUnknown)> _
 Public Interface IObjectSafety
     Sub GetInterfaceSafetyOptions( _
-        ByVal riid As Integer, _
+        ByRef riid As Global.System.Guid, _
         ByRef pdwSupportedOptions As Integer, _
         ByRef pdwEnabledOptions As Integer)
 
@@ -15,7 +15,7 @@ Public Interface IObjectSafety
     ''' Only bits set in dwOptionsSetMask change; dwEnabledOptions gives their new values.
     ''' </summary>
     Sub SetInterfaceSafetyOptions( _
-        ByVal riid As Integer, _
+        ByRef riid As Global.System.Guid, _
         ByVal dwOptionsSetMask As Integer, _
         ByVal dwEnabledOptions As Integer)
 End Interface

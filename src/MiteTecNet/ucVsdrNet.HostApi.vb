@@ -4,7 +4,7 @@ Partial Public Class ucVsdrNet
     Inherits System.Windows.Forms.UserControl
     Implements IObjectSafety
 
-    Public Sub GetInterfaceSafetyOptions(ByVal riid As Integer, _
+    Public Sub GetInterfaceSafetyOptions(ByRef riid As Guid, _
                     ByRef pdwSupportedOptions As Integer, ByRef pdwEnabledOptions As Integer) _
             Implements IObjectSafety.GetInterfaceSafetyOptions
         Const INTERFACESAFE_FOR_UNTRUSTED_CALLER As Integer = &H1
@@ -13,7 +13,7 @@ Partial Public Class ucVsdrNet
         pdwEnabledOptions = INTERFACESAFE_FOR_UNTRUSTED_CALLER Or INTERFACESAFE_FOR_UNTRUSTED_DATA
     End Sub
 
-    Public Sub SetInterfaceSafetyOptions(ByVal riid As Integer, _
+    Public Sub SetInterfaceSafetyOptions(ByRef riid As Guid, _
             ByVal dwOptionsSetMask As Integer, ByVal dwEnabledOptions As Integer) _
             Implements IObjectSafety.SetInterfaceSafetyOptions
     End Sub
