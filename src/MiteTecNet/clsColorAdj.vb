@@ -37,6 +37,7 @@ Public Class clsColorAdj
         r = New Rectangle(0, 0, w, h)
         gp.DrawImage(img, r, 0, 0, w, h, GraphicsUnit.Pixel, im)
         gp.Dispose()
+        im.Dispose()
         bmd = New BitmapData
         bmd = bm.LockBits(r, ImageLockMode.ReadOnly, PixelFormat.Format32bppRgb)
         allR = 0
@@ -114,6 +115,7 @@ Public Class clsColorAdj
         imAtt.SetColorMatrix(matColor)
         g.DrawImage(img, bmRect, 0, 0, (img.Width), (img.Height), GraphicsUnit.Pixel, imAtt)
         g.Dispose()
+        imAtt.Dispose()
     End Sub
 
 End Class
