@@ -16,10 +16,10 @@ Partial Public Class frmLog3531
                 Me.Invoke(New ivk_my3531_EvnDvrLogCount(AddressOf my3531_EvnDvrTotalLogRange), New Object() {sender, LogCount})
                 Return
             End If
-            ' If the device reports an end before the start, the end becomes 23:59:59 today, i.e.
-            ' midnight tomorrow minus one second.
+            ' If the device reports an end before the start, the end becomes 23:59:59 today (or of
+            ' the start day, if that is later), i.e. midnight of the next day minus one second.
             If LogCount.LogUtcEndTime < LogCount.LogUtcStTime Then
-                Dim tmpDate As DateTime = DateTime.Today, tmpDate1 As DateTime
+                Dim tmpDate As DateTime = If(LogCount.LogUtcStTime.Date > DateTime.Today, LogCount.LogUtcStTime.Date, DateTime.Today), tmpDate1 As DateTime
                 Dim tmpTs As TimeSpan
                 tmpDate1 = tmpDate.AddDays(1)
                 tmpTs = New TimeSpan(0, 0, 1)
