@@ -123,9 +123,10 @@ Public Class frmPhoneBook
                         Case 2
                             ' A port of 34000 or more selects the clsTxCam path, which uses the
                             ' typed port. An empty or lower port falls back to clsVsdr on fixed
-                            ' port 6716, and the typed port is dropped. AndAlso keeps CInt from
-                            ' running on an empty port, for example with "host:".
-                            If mySplit(1) <> "" AndAlso CInt(mySplit(1)) >= 34000 Then
+                            ' port 6716, and the typed port is dropped. An empty or non-numeric
+                            ' port, for example with "host:", also takes the clsVsdr path.
+                            Dim myPort As Integer
+                            If Integer.TryParse(mySplit(1), myPort) AndAlso myPort >= 34000 Then
                                 my3531 = New clsTxCam(clsBkInfo.enumTypeID.NoDefine)
                                 AddHiSiDvrHandler()
                                 my3531.Connect(mySplit(0), mySplit(1))

@@ -149,6 +149,10 @@ Public Class ViewerTests
         Dial(uc, "127.0.0.2")
         Assert.True(WaitFor(Function() uc.lblErrInfo.Text.Contains("Network error, [ No connection could be made to 127.0.0.2:6716 ]")))
         Assert.False(basPublic.myVsdr.Connected)
+
+        ' A port that is not a number is dropped as a low one is: the VSDR path on port 6716.
+        Dial(uc, "127.0.0.3:port")
+        Assert.True(WaitFor(Function() uc.lblErrInfo.Text.Contains("Network error, [ No connection could be made to 127.0.0.3:6716 ]")))
         uc.Dispose()
     End Sub
 
