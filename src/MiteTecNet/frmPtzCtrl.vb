@@ -149,9 +149,11 @@ Public Class frmPtzCtrl
 
     Private Sub frmPtzCtrl_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling keeps the form and its chosen channel alive so it can be shown again. Closing
-        ' never disposes it.
-        e.Cancel = True
-        Me.Hide()
+        ' by the user never disposes it.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Public Sub New()
