@@ -39,7 +39,7 @@ Partial Class frmPwd
         'txtPwd
         '
         Me.txtPwd.Location = New System.Drawing.Point(17, 35)
-        Me.txtPwd.MaxLength = 10
+        Me.txtPwd.MaxLength = 20
         Me.txtPwd.Name = "txtPwd"
         Me.txtPwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.txtPwd.Size = New System.Drawing.Size(112, 26)
