@@ -18,6 +18,7 @@ Public Class frmPwdSet
     ''' </summary>
     Public Overloads Function ShowDialog(ByVal Usr As enumUser) As DialogResult
         _Usr = Usr
+        _Result = Windows.Forms.DialogResult.Cancel
         Call ShowDialog()
         Return _Result
     End Function
