@@ -11,6 +11,10 @@ Partial Public Class frmSetup
             Return
         End If
 
+        If lstCam.SelectedIndex <= -1 Then
+            Return
+        End If
+
         Dim Device As stCAMSETTING = myVsdr.myCAMPAGE.Setting(lstCam.SelectedIndex)
         Dim btn As Button = CType(sender, Button)
         Select Case btn.Name
@@ -98,6 +102,9 @@ Partial Public Class frmSetup
         Dim i As Integer
         Dim j As Integer
         lstCam.Items.Clear()
+        If IsNothing(myVsdr) = True OrElse myVsdr.Connected = False Then
+            Return
+        End If
         With myVsdr.myCAMPAGE
             txtSrvName.Text = myVsdr.VsdrName
             ' Rate -1 means each camera has its own speed and 0 means fastest. Any other value is
@@ -217,6 +224,7 @@ Partial Public Class frmSetup
                     ' shows 71 fps. Reselecting raises this handler again, but 71 fps yields the
                     ' same k and index, so it stays put.
                     k = 1000 \ j
+                    If 1000 \ k > 240 Then k += 1
                     j = 1000 \ k
                     myVsdr.myCAMPAGE.Header.Info.Rate = k
                     i = cboAllRecSpeed.Items.IndexOf(j.ToString & " fps")
@@ -439,7 +447,7 @@ Partial Public Class frmSetup
             ShowCamPage()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         
     End Sub
@@ -529,7 +537,7 @@ Partial Public Class frmSetup
     End Sub
     Private Sub frmSetup_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         SendUserAction(clsCopyDataInfo.enumUserActionType.CloseAdminSetup)
-        If IsNothing(myVsdr) = True OrElse myVsdr.Connected = False Then
+        If IsNothing(myVsdr) = True Then
            
         Else
             ' Mirrors the AddHandler calls in Load.

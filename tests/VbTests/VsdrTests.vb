@@ -322,6 +322,9 @@ Public Class VsdrTests
                                                 f.txtCamName.Text = "Gate"
                                                 f.txtRecWeek.Text = "1,3"
                                                 Invoke(f, "txtRecWeek_Validated", f.txtRecWeek, EventArgs.Empty)
+                                                ' 220 fps is 4 ms a frame, which gives back 250 fps, beyond the list.
+                                                f.cboAllRecSpeed.SelectedItem = "220 fps"
+                                                Assert.Equal("200 fps", f.cboAllRecSpeed.SelectedItem)
                                                 OnMsgBox(msgs)
                                                 f.btnOK.PerformClick()
                                             End Sub)
@@ -329,6 +332,7 @@ Public Class VsdrTests
         st = State()
         Assert.Equal("Gate", st.CamPage.Setting(0).Info.txtCamName)
         Assert.Equal(10, st.CamPage.Setting(0).Schedule.Weekday)
+        Assert.Equal(5, st.CamPage.Header.Info.Rate)
         uc.Dispose()
     End Sub
 
