@@ -202,19 +202,21 @@ Partial Public Class frmSetup3531
             ' The firmware version is shown only when the device is connected.
             Me.lblFwVer.Text = String.Format("fw: {0}", my3531.GetFwVer)
         End If
-        If my3531.Dvr3531Type = enumDvr3531Type.IPCAM Then
-            ' IP cameras keep the color page and drop the day/night page. Other types keep
-            ' day/night and drop color.
-            tabCamInfo.TabPages.Remove(pgDayNightColor)
-        Else
-            tabCamInfo.TabPages.Remove(pgCamColor)
-        End If
-        If my3531.Dvr3531Type = enumDvr3531Type.PCIECAP Then
-            cboChType.Enabled = False
-            ' PCIECAP devices are locked to the first channel type.
-            cboChType.SelectedIndex = 0
-        Else
-            cboChType.Enabled = True
+        If Not IsNothing(my3531) Then
+            If my3531.Dvr3531Type = enumDvr3531Type.IPCAM Then
+                ' IP cameras keep the color page and drop the day/night page. Other types keep
+                ' day/night and drop color.
+                tabCamInfo.TabPages.Remove(pgDayNightColor)
+            Else
+                tabCamInfo.TabPages.Remove(pgCamColor)
+            End If
+            If my3531.Dvr3531Type = enumDvr3531Type.PCIECAP Then
+                cboChType.Enabled = False
+                ' PCIECAP devices are locked to the first channel type.
+                cboChType.SelectedIndex = 0
+            Else
+                cboChType.Enabled = True
+            End If
         End If
     End Sub
 
