@@ -32,6 +32,9 @@ Partial Public Class ucVsdrNet
 
         End With
         MultiLang.ExportLangFile(thisFrms)
+        For i As Integer = 1 To thisFrms.Count - 1
+            thisFrms(i).Dispose()
+        Next
 
         MsgBox("OK")
     End Sub
@@ -127,6 +130,8 @@ Partial Public Class ucVsdrNet
             _LogoType = Value
 
             Select Case _LogoType
+                Case enumLogoType.NoLogo
+                    SysLogo = Nothing
                 Case enumLogoType.TxLogo
                     SysLogo = My.Resources.txLogo.Clone
                 Case enumLogoType.VsLogo
@@ -260,6 +265,7 @@ Partial Public Class ucVsdrNet
                     If myfrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         my3531.GetDvrUserAccount(lunLib.clsTxCam.enumDvrPageInfo.Vdo, myfrm.txtPwd.Text)
                     End If
+                    myfrm.Dispose()
                 End If
 
 
@@ -274,6 +280,7 @@ Partial Public Class ucVsdrNet
                     If myfrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         my3531.GetDvrUserAccount(lunLib.clsTxCam.enumDvrPageInfo.Collect, myfrm.txtPwd.Text)
                     End If
+                    myfrm.Dispose()
                 End If
 
             Case btnNcrLog.Name
@@ -287,6 +294,7 @@ Partial Public Class ucVsdrNet
                     If myfrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         my3531.GetDvrUserAccount(lunLib.clsTxCam.enumDvrPageInfo.EventInfo, myfrm.txtPwd.Text)
                     End If
+                    myfrm.Dispose()
                 End If
 
             Case btnSetup.Name
@@ -300,6 +308,7 @@ Partial Public Class ucVsdrNet
                     If myfrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                         my3531.GetDvrUserAccount(lunLib.clsTxCam.enumDvrPageInfo.Setup, myfrm.txtPwd.Text)
                     End If
+                    myfrm.Dispose()
                 End If
 
             Case btnExit.Name
@@ -341,6 +350,7 @@ Partial Public Class ucVsdrNet
             If Not frmSetup.IsShow Then
                 Dim myfrm As New frmSetup
                 myfrm.ShowDialog(Me)
+                myfrm.Dispose()
                 ShowSetupWindowFlag = False
 
 
@@ -352,6 +362,7 @@ Partial Public Class ucVsdrNet
             If Not frmNcrLog.IsShow Then
                 Dim myfrm As New frmNcrLog
                 myfrm.ShowDialog(Me)
+                myfrm.Dispose()
                 ShowLogWindowFlag = False
 
 
