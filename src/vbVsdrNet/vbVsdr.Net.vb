@@ -68,8 +68,8 @@ Public Class frmMain
     ''' </summary>
     Private Sub ReadViewCmd()
         Dim FullPath As String
-        ' Removes the doubled backslash when StartupPath already ends in one, as at a drive root.
-        FullPath = ((Application.StartupPath + "\ViewCmd.TXT")).Replace("\\", "\")
+        ' Path.Combine adds no second backslash when StartupPath already ends in one, as at a drive root.
+        FullPath = System.IO.Path.Combine(Application.StartupPath, "ViewCmd.TXT")
         If My.Computer.FileSystem.FileExists(FullPath) = True Then
             Dim fileCMD As String
             fileCMD = My.Computer.FileSystem.ReadAllText(FullPath)
@@ -139,7 +139,7 @@ Public Class frmMain
                 End If
             Next
             If Me.myUcVsdrNet.IPAddres <> "" AndAlso Me.myUcVsdrNet.IPPort <> 0 Then
-                Me._WinFullMode = False
+                Me._WinFullMode = True
             End If
 
         End If
