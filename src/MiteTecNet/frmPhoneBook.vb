@@ -171,12 +171,14 @@ Public Class frmPhoneBook
         Next
     End Sub
     ''' <summary>
-    ''' The window is reused for the whole run. Closing only hides it, so the connection and its
-    ''' handlers stay alive.
+    ''' The window is reused for the whole run. Closing by the user only hides it, so the
+    ''' connection and its handlers stay alive.
     ''' </summary>
     Private Sub frmPhoneBook_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.Hide()
-        e.Cancel = True
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Hide()
+            e.Cancel = True
+        End If
     End Sub
 
     ''' <summary>

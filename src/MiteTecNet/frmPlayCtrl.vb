@@ -104,12 +104,14 @@ Public Class frmPlayCtrl
     End Sub
 
     ''' <summary>
-    ''' Closing only hides the window, so the same instance and its state are reused the next time
-    ''' it is shown.
+    ''' Closing by the user only hides the window, so the same instance and its state are reused
+    ''' the next time it is shown.
     ''' </summary>
     Private Sub frmPlayCtrl_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
     Private Function GetDvr3531MaxFPS() As Integer
         ' Returns -1 when there is no recorder, no DvrInfo or no channels. Otherwise it returns
