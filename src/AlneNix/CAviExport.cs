@@ -384,13 +384,13 @@ namespace AlneNix
                     string text = "[" + str_time + " " + name + "]";
                     // Encoding.Default is the system ANSI code page, so the byte count depends on
                     // the machine's settings.
-                    byte[] ff = Encoding.Default.GetBytes(text);
+                    byte[] captionBytes = Encoding.Default.GetBytes(text);
                     // Each text sample is a fixed 129 bytes. Shorter captions are zero-padded,
                     // which ends the string. Longer ones are cut at 129 bytes.
-                    Array.Resize(ref ff, 129);
+                    Array.Resize(ref captionBytes, 129);
 
                     IntPtr ptr2 = IntPtr.Zero;
-                    GCHandle handle2 = GCHandle.Alloc(ff, GCHandleType.Pinned);
+                    GCHandle handle2 = GCHandle.Alloc(captionBytes, GCHandleType.Pinned);
                     if (IntPtr.Size == 8) // 64 bit
                     {
                         ptr2 = new IntPtr(handle2.AddrOfPinnedObject().ToInt64());
@@ -403,7 +403,7 @@ namespace AlneNix
                     // always lines up with frame N. The frame index only advances when the text
                     // write succeeds.
                     rt = CAvi.AVIStreamWrite(_pTextStream, _FrameIndex, 1, ptr2,
-                                                        ff.Length, CAvi.SampleFlags.AVIIF_KEYFRAME,
+                                                        captionBytes.Length, CAvi.SampleFlags.AVIIF_KEYFRAME,
                                                         0, 0);
                     handle2.Free();
                     if (rt == CAvi.AVIErrCodes.AVIERR_OK)
@@ -575,10 +575,10 @@ namespace AlneNix
             psi.dwFormatChangeCount = 0;
             // szName has 64 slots, so mac must be at most 64 characters.
             psi.szName = new UInt16[64];
-            char[] saryName = mac.ToCharArray();
-            for (int i = 0; i < saryName.Length; i++)
+            char[] nameChars = mac.ToCharArray();
+            for (int i = 0; i < nameChars.Length; i++)
             {
-                psi.szName[i] = Convert.ToUInt16(saryName[i]);
+                psi.szName[i] = Convert.ToUInt16(nameChars[i]);
             }
             return CAvi.AVIFileCreateStream(pAviFile, ref pVideoStream, ref psi);
         }

@@ -34,10 +34,10 @@ namespace AlneNix
                 return _ThreadWrite;
             }
         }
-        private static bool _WriteTheardFlag = true;
+        private static bool _WriteThreadFlag = true;
         public static bool WriteTheardFlag
         {
-            get { return _WriteTheardFlag; }
+            get { return _WriteThreadFlag; }
         }
         /// <summary>
         /// 1024 is only the initial capacity; the queue grows as needed.
@@ -77,7 +77,7 @@ namespace AlneNix
         }
         public static void Init()
         {
-            _WriteTheardFlag = true;
+            _WriteThreadFlag = true;
             _ThreadWrite = new Thread(new ThreadStart(WriteProc));
             _ThreadWrite.Name = "AVIFile Write Thread";
             // A foreground thread keeps the process alive until Release stops the loop.
@@ -87,7 +87,7 @@ namespace AlneNix
         }
         public static void Release()
         {
-            _WriteTheardFlag = false;
+            _WriteThreadFlag = false;
             _WriteEvent.Set();
         }
         public static void SetEvent()
@@ -133,7 +133,7 @@ namespace AlneNix
         {
             try
             {
-                while (_WriteTheardFlag)
+                while (_WriteThreadFlag)
                 {
                     while (_WriteQueue.Count > 0)
                     {
@@ -219,7 +219,7 @@ namespace AlneNix
                     // Reset runs only while the thread is still meant to run, so the Set from
                     // Release is not cleared; the one-second wait also picks up an Add whose Set
                     // arrived just before Reset.
-                    if (_WriteTheardFlag)
+                    if (_WriteThreadFlag)
                     {
                         _WriteEvent.Reset();
                     }
@@ -233,7 +233,7 @@ namespace AlneNix
             }
             // Whether the loop ended or an exception escaped, the thread stops for good and every
             // pending package is dropped.
-            _WriteTheardFlag = false;
+            _WriteThreadFlag = false;
             lock (_WriteQueueLock)
             {
                 _WriteQueue.Clear();
@@ -544,11 +544,11 @@ namespace AlneNix
             FileStream fs_avi = new FileStream(strFileName, FileMode.Open, FileAccess.Read);
             BinaryReader br_avi = new BinaryReader(fs_avi);
             br_avi.ReadInt32();
-            int flenth = br_avi.ReadInt32();
+            int riffSize = br_avi.ReadInt32();
             br_avi.Close();
             fs_avi.Close();
 
-            return flenth;
+            return riffSize;
 
         }
 

@@ -215,12 +215,12 @@ namespace AlneNix
                 {
                     return;
                 }
-                FPSInfo.MasterIn = _in[0] / sec;
-                FPSInfo.SlaveIn = _in[1] / sec;
-                FPSInfo.RecIn = _in[2] / sec;
-                FPSInfo.MasterOut = _out[0] / sec;
-                FPSInfo.SlaveOut = _out[1] / sec;
-                FPSInfo.RecOut = _out[2] / sec;
+                FPSInfo.MasterIn = _in[(int)enumFrameType.MasterStrm] / sec;
+                FPSInfo.SlaveIn = _in[(int)enumFrameType.SlaveStrm] / sec;
+                FPSInfo.RecIn = _in[(int)enumFrameType.RecordStrm] / sec;
+                FPSInfo.MasterOut = _out[(int)enumFrameType.MasterStrm] / sec;
+                FPSInfo.SlaveOut = _out[(int)enumFrameType.SlaveStrm] / sec;
+                FPSInfo.RecOut = _out[(int)enumFrameType.RecordStrm] / sec;
                 FPSInfo.AvgBytes = (long)(_outBytes / sec);
                 _in = new int[4];
                 _out = new int[4];

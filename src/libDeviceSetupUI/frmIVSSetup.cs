@@ -654,7 +654,7 @@ namespace libDeviceSetupUI
         private Button btnCancel;
         private Button btnOK;
 
-		private System.Collections.Generic.Dictionary<IVSTypes, CIVSInfo> _IVSInfo;
+		private Dictionary<IVSTypes, CIVSInfo> _IVSInfo;
         private CIVSInfo _LPR_IVS_Info;
 		private CIVSCurrentDetections _curDetections;
 		private bool _curDetectionsChanged;

@@ -688,10 +688,10 @@ namespace libIVSDataStruct
         /// </summary>
         public object Clone()
         {
-            Dictionary<IVSTypes, CIVSDefinations> ivs_definitations = new Dictionary<IVSTypes, CIVSDefinations>();
-            ivs_definitations.Add(ivsType, this.defination);
+            Dictionary<IVSTypes, CIVSDefinations> definitions = new Dictionary<IVSTypes, CIVSDefinations>();
+            definitions.Add(ivsType, this.defination);
             var all_data = this.ToDescriptorData();
-            return new CIVSSettings(ivs_definitations, all_data, 0, all_data.Length);
+            return new CIVSSettings(definitions, all_data, 0, all_data.Length);
         }
     }
 }
