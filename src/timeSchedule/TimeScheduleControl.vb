@@ -54,10 +54,10 @@ Public Class TimeScheduleControl
     ''' Partial overlaps are left alone.
     ''' </summary>
     Sub delSchedule(ByVal StartTime As String, ByVal EndTime As String)
-        Dim sdt As Point = GetInfoFromTime(StartTime, EndTime)
+        Dim slot As Point = GetInfoFromTime(StartTime, EndTime)
         For i As Integer = 0 To ScBtn.Length - 1
             If Not IsNothing(ScBtn(i)) Then
-                If ScBtn(i).Left = sdt.X AndAlso ScBtn(i).Width = sdt.Y Then
+                If ScBtn(i).Left = slot.X AndAlso ScBtn(i).Width = slot.Y Then
                     removeScBtn(ScBtn(i))
                     Exit Sub
                 End If
@@ -71,7 +71,7 @@ Public Class TimeScheduleControl
     Sub AddSchedule(ByVal StartTime As String, ByVal EndTime As String)
         For i As Integer = 0 To ScBtn.Length - 1 '先把整個scBtn掃描過一遍新增一個元件
             If IsNothing(ScBtn(i)) Then
-                Dim sdt As Point = GetInfoFromTime(StartTime, EndTime)
+                Dim slot As Point = GetInfoFromTime(StartTime, EndTime)
                 ScBtn(i) = New Button
                 ScBtn(i).Name = "MyBtn" & Trim(i)
                 ScBtn(i).BackColor = Color.Green
@@ -79,8 +79,8 @@ Public Class TimeScheduleControl
                 ScBtn(i).BackgroundImage = My.Resources.BlueLine
                 ScBtn(i).FlatStyle = FlatStyle.Flat
                 ScBtn(i).BackgroundImageLayout = ImageLayout.Stretch
-                ScBtn(i).Location = New Point(sdt.X, pnlDrawTime.Height)
-                ScBtn(i).Size = New Size(sdt.Y, Me.Height / 3)
+                ScBtn(i).Location = New Point(slot.X, pnlDrawTime.Height)
+                ScBtn(i).Size = New Size(slot.Y, Me.Height / 3)
                 Me.Controls.Add(ScBtn(i))
                 ScBtn(i).BringToFront()
                 ScBtnEvent(ScBtn(i), True)
@@ -112,8 +112,6 @@ Public Class TimeScheduleControl
             ScBtnEvent(ScBtn(index), False)
             Dim StartTime As String = Me.LeftToTimeTx(ScBtn(index))
             Dim EndTime As String = Me.WidthToTimeTx(ScBtn(index))
-            Dim mLeft As Integer = ScBtn(index).Left
-            Dim mWidth As Integer = ScBtn(index).Width
             Me.Controls.Remove(ScBtn(index))
             ScBtn(index) = Nothing
             ScCount -= 1
@@ -153,8 +151,8 @@ Public Class TimeScheduleControl
                 Case True
                     ' This turns the pointer position into control coordinates of the right edge:
                     ' the old right edge plus the drag distance since mouse down.
-                    Dim etDefPos As Integer = buttonMe.Left + lastScBtWidth + (e.X - lastScMouseDown)
-                    ChgScBtnWidth(etDefPos)
+                    Dim rightEdgeX As Integer = buttonMe.Left + lastScBtWidth + (e.X - lastScMouseDown)
+                    ChgScBtnWidth(rightEdgeX)
             End Select
 
         End If
@@ -166,8 +164,6 @@ Public Class TimeScheduleControl
         If buttonMe.Cursor = Cursors.SizeWE Then
             Dim StartTime As String = Me.LeftToTimeTx(buttonMe)
             Dim EndTime As String = Me.WidthToTimeTx(buttonMe)
-            Dim mLeft As Integer = buttonMe.Left
-            Dim mWidth As Integer = buttonMe.Width
             ' The current span is reported as cancelled before the edge moves. The resized or
             ' merged span is reported again through SureSchedule on mouse up.
             RaiseEvent CancelSchedule(Me, StartTime, EndTime)
@@ -467,9 +463,9 @@ Public Class TimeScheduleControl
         If Me.Width < 336 Then
             Me.Width = 336
         Else
-            Dim Mwidth As Integer = Me.Width Mod 48
-            If Me.Width > 336 AndAlso Mwidth <> 0 Then
-                Me.Width -= Mwidth
+            Dim excessWidth As Integer = Me.Width Mod 48
+            If Me.Width > 336 AndAlso excessWidth <> 0 Then
+                Me.Width -= excessWidth
             End If
         End If
 
