@@ -175,22 +175,22 @@ Public Class MotionManager
 
     ''' <summary>
     ''' A border hit returns at once. An interior hit is kept only if nothing was found yet, so a
-    ''' later zone's border wins over an earlier zone's interior. ifo is left unchanged when nothing
+    ''' later zone's border wins over an earlier zone's interior. info is left unchanged when nothing
     ''' is hit.
     ''' </summary>
-    Private Sub HitTestLabel(ByVal pt As Point, ByRef lbl As MotionLabel, ByRef ifo As MotionLabel.AdjustInfo)
+    Private Sub HitTestLabel(ByVal pt As Point, ByRef lbl As MotionLabel, ByRef info As MotionLabel.AdjustInfo)
         lbl = Nothing
         For Each ml As MotionLabel In _Motions
             Dim testInfo As MotionLabel.AdjustInfo = ml.GetAdjustInfo(pt)
             If testInfo.Move Then
                 If IsNothing(lbl) Then
                     lbl = ml
-                    ifo = testInfo
+                    info = testInfo
                 End If
             Else
                 If testInfo.Left OrElse testInfo.Top OrElse testInfo.Right OrElse testInfo.Bottom Then
                     lbl = ml
-                    ifo = testInfo
+                    info = testInfo
                     Exit Sub
                 End If
             End If

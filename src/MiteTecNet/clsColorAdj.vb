@@ -38,7 +38,6 @@ Public Class clsColorAdj
         gp.DrawImage(img, r, 0, 0, w, h, GraphicsUnit.Pixel, im)
         gp.Dispose()
         im.Dispose()
-        bmd = New BitmapData
         bmd = bm.LockBits(r, ImageLockMode.ReadOnly, PixelFormat.Format32bppRgb)
         allR = 0
         allX = 0

@@ -93,25 +93,25 @@ Public Class frmIrSchedule
         If my3531.IsConnected = False Then Exit Sub
         If _LastCamChNo = -1 Then Exit Sub
 
-        Dim tpI As lunLib.clsTxCam.clsDvrChInfo
-        tpI = my3531.DvrInfo._ChInfo(_LastCamChNo)
+        Dim chInfo As lunLib.clsTxCam.clsDvrChInfo
+        chInfo = my3531.DvrInfo._ChInfo(_LastCamChNo)
 
         ' Each value must lie within its control's Minimum..Maximum, or the assignment throws.
-        num_ir_cut_on.Value = tpI.ir_cut_on
-        num_ir_cut_off.Value = tpI.ir_cut_off
-        num_ir_cut_duty_cycle.Value = tpI.ir_cut_duty_cycle
-        num_ir_cut_delay.Value = tpI.ir_cut_delay
+        num_ir_cut_on.Value = chInfo.ir_cut_on
+        num_ir_cut_off.Value = chInfo.ir_cut_off
+        num_ir_cut_duty_cycle.Value = chInfo.ir_cut_duty_cycle
+        num_ir_cut_delay.Value = chInfo.ir_cut_delay
         ' Times are held as seconds after midnight, e.g. 3600 shows as 01:00.
-        dtp_ir_schedule_start_time.Value = Today.AddSeconds(tpI.ir_schedule_start_time)
-        dtp_ir_schedule_end_time.Value = Today.AddSeconds(tpI.ir_schedule_end_time)
+        dtp_ir_schedule_start_time.Value = Today.AddSeconds(chInfo.ir_schedule_start_time)
+        dtp_ir_schedule_end_time.Value = Today.AddSeconds(chInfo.ir_schedule_end_time)
 
-        If tpI.irsc_mode = 255 Then
+        If chInfo.irsc_mode = 255 Then
             cboIrScMode.Enabled = False
         Else
             cboIrScMode.Enabled = True
             ' The item is selected by its text. Items display their enum_IrSc_SupportedMode name,
             ' so this only works while the enum_irsc_mode names are the same.
-            cboIrScMode.Text = tpI.irsc_mode.ToString
+            cboIrScMode.Text = chInfo.irsc_mode.ToString
         End If
     End Sub
 

@@ -19,11 +19,8 @@ Partial Public Class frmLog3531
             ' If the device reports an end before the start, the end becomes 23:59:59 today (or of
             ' the start day, if that is later), i.e. midnight of the next day minus one second.
             If LogCount.LogUtcEndTime < LogCount.LogUtcStTime Then
-                Dim tmpDate As DateTime = If(LogCount.LogUtcStTime.Date > DateTime.Today, LogCount.LogUtcStTime.Date, DateTime.Today), tmpDate1 As DateTime
-                Dim tmpTs As TimeSpan
-                tmpDate1 = tmpDate.AddDays(1)
-                tmpTs = New TimeSpan(0, 0, 1)
-                LogCount.LogUtcEndTime = tmpDate1.Subtract(tmpTs)
+                Dim lastDay As DateTime = If(LogCount.LogUtcStTime.Date > DateTime.Today, LogCount.LogUtcStTime.Date, DateTime.Today)
+                LogCount.LogUtcEndTime = lastDay.AddDays(1).AddSeconds(-1)
             End If
             ' Only the pickers of the tab shown when the event arrives are set; the other tabs
             ' keep their old ranges.

@@ -217,7 +217,7 @@ Public Class frmPhoneBook
 
     Private Sub txtIP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIP.KeyPress
         ' Enter in the address box acts like Connect.
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ControlChars.Cr Then
             btnConnect.PerformClick()
         End If
     End Sub
@@ -370,11 +370,11 @@ Public Class frmPhoneBook
         End Try
     End Sub
 
-    Private Delegate Sub ivk_myVsdr_RecRange(ByVal sender As clsVsdr, ByVal Ch As Byte, ByVal ScanRate As Double, ByVal RecStUtc As Date, ByVal RecEndUtc As Date, ByVal HddPresent As Single)
-    Private Sub myVsdr_RecRange(ByVal sender As clsVsdr, ByVal Ch As Byte, ByVal ScanRate As Double, ByVal RecStUtc As Date, ByVal RecEndUtc As Date, ByVal HddPresent As Single)
+    Private Delegate Sub ivk_myVsdr_RecRange(ByVal sender As clsVsdr, ByVal Ch As Byte, ByVal ScanRate As Double, ByVal RecStUtc As Date, ByVal RecEndUtc As Date, ByVal HddPercent As Single)
+    Private Sub myVsdr_RecRange(ByVal sender As clsVsdr, ByVal Ch As Byte, ByVal ScanRate As Double, ByVal RecStUtc As Date, ByVal RecEndUtc As Date, ByVal HddPercent As Single)
         Try
             If Me.InvokeRequired Then
-                Dim myparameters() As Object = {sender, Ch, ScanRate, RecStUtc, RecEndUtc, HddPresent}
+                Dim myparameters() As Object = {sender, Ch, ScanRate, RecStUtc, RecEndUtc, HddPercent}
                 Dim myDelegate As New ivk_myVsdr_RecRange(AddressOf myVsdr_RecRange)
                 Me.Invoke(myDelegate, myparameters)
             Else
@@ -390,12 +390,12 @@ Public Class frmPhoneBook
                     LastLightBtn.BackColor = Color.Lime
 
                     txtRecTime = RecStUtc.ToString("MM/dd/yyyy HH:mm:ss") & " - " & RecEndUtc.ToString("MM/dd/yyyy HH:mm:ss")
-                    Dim myValue As String = HddPresent.ToString("0.00") & "%"
+                    Dim myValue As String = HddPercent.ToString("0.00") & "%"
                     If _ucMain.lblRecRange.Text <> myValue Then _ucMain.lblRecRange.Text = myValue
-                    ' The bar shows 100 minus HddPresent, and the label shows HddPresent itself.
+                    ' The bar shows 100 minus HddPercent, and the label shows HddPercent itself.
                     ' For 37.5 the label reads "37.50%" and the bar gets 62.5, which the Integer
                     ' Value rounds to 62.
-                    If _ucMain.pgbRecRange.Value <> 100 - HddPresent Then _ucMain.pgbRecRange.Value = 100 - HddPresent
+                    If _ucMain.pgbRecRange.Value <> 100 - HddPercent Then _ucMain.pgbRecRange.Value = 100 - HddPercent
                 End If
             End If
         Catch ex As Exception

@@ -133,8 +133,7 @@ Public Class frmPlayCtrl
         cboSpeed.Items.Clear()
         ' There are 31 items: indexes 0 to 29 are speeds 1 to 30 with the lblMsg0 suffix, and
         ' index 30 is the lblMsg1 text.
-        Dim xStartSpeed = 1
-        For i = xStartSpeed To 30
+        For i = 1 To 30
             cboSpeed.Items.Add(i & lblMsg0.Text)
         Next
         cboSpeed.Items.Add(lblMsg1.Text)
@@ -161,8 +160,8 @@ Public Class frmPlayCtrl
             If cboSpeed.SelectedIndex = cboSpeed.Items.Count - 1 Then
                 my3531.SetDvrPlayAction(_CurPlayAction, 255)
             Else
-                Dim xCmdArgu As Byte = cboSpeed.SelectedIndex + 1
-                my3531.SetDvrPlayAction(_CurPlayAction, xCmdArgu)
+                Dim speed As Byte = cboSpeed.SelectedIndex + 1
+                my3531.SetDvrPlayAction(_CurPlayAction, speed)
             End If
         End If
     End Sub

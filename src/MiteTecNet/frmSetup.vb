@@ -299,32 +299,32 @@ Partial Public Class frmSetup
             ' Entries without exactly one dash are skipped. For example, "08:00-17:30" becomes one
             ' block of 8, 0, 17, 30.
             If StrTime.Length = 2 Then
-                Dim shh, sm, ehh, em As Byte
+                Dim startHour, startMinute, endHour, endMinute As Byte
                 Dim t() As String = StrTime(0).Split(":")
                 ' Hours wrap into 0 to 24 and minutes into 0 to 59, and hour 24 forces minute 0.
                 ' So "25:10" becomes 00:10 and "24:30" becomes 24:00. Text that Val cannot read
                 ' counts as 0.
-                shh = Val(t(0)) Mod 25
-                sm = 0
+                startHour = Val(t(0)) Mod 25
+                startMinute = 0
                 If t.Length = 2 Then
-                    sm = Val(t(1)) Mod 60
-                    If shh = 24 Then sm = 0
+                    startMinute = Val(t(1)) Mod 60
+                    If startHour = 24 Then startMinute = 0
                 End If
                 t = StrTime(1).Split(":")
-                ehh = Val(t(0)) Mod 25
-                em = 0
+                endHour = Val(t(0)) Mod 25
+                endMinute = 0
                 If t.Length = 2 Then
-                    em = Val(t(1)) Mod 60
-                    If ehh = 24 Then em = 0
+                    endMinute = Val(t(1)) Mod 60
+                    If endHour = 24 Then endMinute = 0
                 End If
-                Console.WriteLine("-------> SC({0}) = {1}:{2}-{3}:{4}", Device.Schedule.Header.NumOfBlocks, shh, sm, ehh, em)
+                Console.WriteLine("-------> SC({0}) = {1}:{2}-{3}:{4}", Device.Schedule.Header.NumOfBlocks, startHour, startMinute, endHour, endMinute)
                 If Device.Schedule.Header.NumOfBlocks < Device.Schedule.Block.Length Then
                     With Device.Schedule
                         With .Block(Device.Schedule.Header.NumOfBlocks)
-                            .StartHour = shh
-                            .StartMinute = sm
-                            .EndHour = ehh
-                            .EndMinute = em
+                            .StartHour = startHour
+                            .StartMinute = startMinute
+                            .EndHour = endHour
+                            .EndMinute = endMinute
                         End With
                         .Header.NumOfBlocks += 1
                     End With

@@ -39,7 +39,7 @@ Partial Public Class frmSetup3531
         ' One handler serves both buttons. Save sends each group only if it differs from the saved
         ' copy. Cancel copies the saved values back into the model and the controls.
         If sender.Equals(btnCamInfoSave) Then
-            SetDvrVinLIst(_LastCamChNo)
+            SetDvrVinList(_LastCamChNo)
             SetDvrMotion(_LastCamChNo)
             SetDvrCamName(_LastCamChNo)
             SetDvrVideoSource(_LastCamChNo)
@@ -48,7 +48,7 @@ Partial Public Class frmSetup3531
             SetDvrColorSet(_LastCamChNo)
             SetDvrMirrorFlip(_LastCamChNo)
         Else
-            CancelDvrVinLIst(_LastCamChNo)
+            CancelDvrVinList(_LastCamChNo)
             CancelDvrMotion(_LastCamChNo)
             CancelDvrCamName(_LastCamChNo)
             CancelDvrVideoSource(_LastCamChNo)
@@ -59,7 +59,7 @@ Partial Public Class frmSetup3531
         End If
     End Sub
 
-    Private Function chkDvrVinListDiff(ByVal chNo As Byte) As Boolean
+    Private Function ChkDvrVinListDiff(ByVal chNo As Byte) As Boolean
         ' A Boolean function left through Exit Function returns False. With no connected device
         ' this reports "no change", so every Set* and Cancel* that checks it does nothing.
         If IsNothing(my3531) Then Exit Function
@@ -170,7 +170,7 @@ Partial Public Class frmSetup3531
         ' motion, checked last, is only reached when every other group matches.
         If _LastCamChNo = -1 Then Exit Function
 
-        If chkDvrVinListDiff(chNo) Then Return True
+        If ChkDvrVinListDiff(chNo) Then Return True
         If ChkDvrCamNameDiff(chNo) Then Return True
         If ChkDvrVideoSourceDiff(chNo) Then Return True
         If ChkDvrBitrateDiff(chNo) Then Return True
@@ -253,10 +253,10 @@ Partial Public Class frmSetup3531
     End Sub
 
 
-    Private Sub SetDvrVinLIst(ByVal chNo As Byte)
+    Private Sub SetDvrVinList(ByVal chNo As Byte)
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
-        If Not chkDvrVinListDiff(chNo) Then Exit Sub
+        If Not ChkDvrVinListDiff(chNo) Then Exit Sub
 
         With my3531.DvrInfo._ChInfo(chNo)
             ' The saved copy is updated before the device call. After Save, the matching Chk*Diff
@@ -281,7 +281,7 @@ Partial Public Class frmSetup3531
 
     End Sub
 
-    Private Sub CancelDvrVinLIst(ByVal chNo As Byte)
+    Private Sub CancelDvrVinList(ByVal chNo As Byte)
         If IsNothing(my3531) Then Exit Sub
         If Not my3531.IsConnected Then Exit Sub
 

@@ -463,26 +463,26 @@ Partial Public Class frmSetup3531
         If _LastCamChNo = -1 Then Exit Sub
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
             Dim SH As Byte = 0, SM As Byte = 0, EH As Byte = 24, EM As Byte = 0
-            Dim tmpInt As Integer
-            Dim tmpScControl As timeSchedule.TimeScheduleControl
-            Dim tmpBs As Integer
+            Dim day As Integer
+            Dim daySchedule As timeSchedule.TimeScheduleControl
+            Dim dayBit As Integer
             ' The list is cleared first, so all day replaces the channel's schedule instead of
             ' adding to it.
             ._lstRecSC.Clear()
             ' EH = 24 with EM = 0 marks the end of the day, matching the "24:00" end placed on the
             ' control.
             SH = 0 : SM = 0 : EH = 24 : EM = 0
-            For tmpInt = 0 To 6
+            For day = 0 To 6
                 ' pgRecSc must hold controls named Sc0 to Sc6 of type TimeScheduleControl, one per weekday,
                 ' matching the bit used below.
-                tmpScControl = CType(pgRecSc.Controls("Sc" & tmpInt.ToString.Trim), timeSchedule.TimeScheduleControl)
-                tmpScControl.Clear()
-                tmpScControl.AddSchedule("00:00", "24:00")
+                daySchedule = CType(pgRecSc.Controls("Sc" & day.ToString.Trim), timeSchedule.TimeScheduleControl)
+                daySchedule.Clear()
+                daySchedule.AddSchedule("00:00", "24:00")
                 ' Each weekday gets its own bit: day 0 → 1, day 3 → 8, day 6 → 64. Every value
                 ' fits in a Byte, and each AddSchedule call covers exactly one day.
-                tmpBs = CInt(System.Math.Pow(2, tmpInt))
+                dayBit = CInt(System.Math.Pow(2, day))
                 With my3531.DvrInfo
-                    .AddSchedule(enumScType.DvrRec, CType(_LastCamChNo, Byte), CType(tmpBs, Byte) _
+                    .AddSchedule(enumScType.DvrRec, CType(_LastCamChNo, Byte), CType(dayBit, Byte) _
                     , SH, SM, EH, EM)
                 End With
 
@@ -495,21 +495,21 @@ Partial Public Class frmSetup3531
         If _LastCamChNo = -1 Then Exit Sub
         With my3531.DvrInfo._ChInfo(_LastCamChNo)
             Dim SH As Byte = 0, SM As Byte = 0, EH As Byte = 24, EM As Byte = 0
-            Dim tmpInt As Integer
-            Dim tmpScControl As timeSchedule.TimeScheduleControl
-            Dim tmpBs As Integer
+            Dim day As Integer
+            Dim daySchedule As timeSchedule.TimeScheduleControl
+            Dim dayBit As Integer
             ._lstAlarmSC.Clear()
             SH = 0 : SM = 0 : EH = 24 : EM = 0
-            For tmpInt = 0 To 6
+            For day = 0 To 6
                 ' pgAlarmSc must hold controls named ScAlm0 to ScAlm6, one per weekday. The bit
                 ' for each day follows the same 2^n pattern as the recording schedule, e.g. day 2
                 ' → 4.
-                tmpScControl = CType(pgAlarmSc.Controls("ScAlm" & tmpInt.ToString.Trim), timeSchedule.TimeScheduleControl)
-                tmpScControl.Clear()
-                tmpScControl.AddSchedule("00:00", "24:00")
-                tmpBs = CInt(System.Math.Pow(2, tmpInt))
+                daySchedule = CType(pgAlarmSc.Controls("ScAlm" & day.ToString.Trim), timeSchedule.TimeScheduleControl)
+                daySchedule.Clear()
+                daySchedule.AddSchedule("00:00", "24:00")
+                dayBit = CInt(System.Math.Pow(2, day))
                 With my3531.DvrInfo
-                    .AddSchedule(enumScType.DvrAlarm, CType(_LastCamChNo, Byte), CType(tmpBs, Byte) _
+                    .AddSchedule(enumScType.DvrAlarm, CType(_LastCamChNo, Byte), CType(dayBit, Byte) _
                     , SH, SM, EH, EM)
                 End With
             Next

@@ -88,7 +88,7 @@ Partial Public Class frmSetup3531
         End Select
     End Sub
     Private Sub numSat_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numSat.ValueChanged, numBri.ValueChanged, numCon.ValueChanged, numHue.ValueChanged
-        '== 連動 Tracke bar
+        '== 連動 TrackBar
         Dim numItem As NumericUpDown = DirectCast(sender, NumericUpDown)
         Select Case numItem.Name
             Case numSat.Name
@@ -305,7 +305,7 @@ Partial Public Class frmSetup3531
     Private Sub numDayNight_ValueChanged(sender As System.Object, e As System.EventArgs) Handles numDaySha.ValueChanged, numDayGam.ValueChanged, numDaySat.ValueChanged, _
         numDayBri.ValueChanged, numDayCon.ValueChanged, numDayHue.ValueChanged, numNightSha.ValueChanged, numNightGam.ValueChanged, numNightSat.ValueChanged, _
         numNightBri.ValueChanged, numNightCon.ValueChanged, numNightHue.ValueChanged
-        '== 連動 Tracke bar
+        '== 連動 TrackBar
         Dim numItem As NumericUpDown = DirectCast(sender, NumericUpDown)
         Select Case numItem.Name
             Case numDaySat.Name
@@ -393,50 +393,50 @@ Partial Public Class frmSetup3531
         '- 顯示畫面
 
         For i = 0 To lstRecSC.Count - 1
-            Dim x = lstRecSC(i)
+            Dim period = lstRecSC(i)
             ' Hour and minute are not zero-padded, so 9 and 5 become "9:5".
-            Dim t As String = x._StHour.ToString & ":" & x._StMinute.ToString
-            Dim t1 As String = x._EndHour.ToString & ":" & x._EndMinute.ToString
-            Console.WriteLine(" SC week({0}) = {1}-{2}", x._RecWeek, t, t1)
+            Dim stTime As String = period._StHour.ToString & ":" & period._StMinute.ToString
+            Dim endTime As String = period._EndHour.ToString & ":" & period._EndMinute.ToString
+            Console.WriteLine(" SC week({0}) = {1}-{2}", period._RecWeek, stTime, endTime)
 
             Select Case ScType
                 Case clsTxCam.enumScType.BaseSc
                     ' Each entry is matched only when its day value is a single bit: 1 goes to Sc0
                     ' and 64 to Sc6. A value such as 3, with two bits set, matches no case and is
                     ' not drawn.
-                    Select Case x._RecWeek
+                    Select Case period._RecWeek
                         Case 1
-                            Sc0.AddSchedule(t, t1)
+                            Sc0.AddSchedule(stTime, endTime)
                         Case 2
-                            Sc1.AddSchedule(t, t1)
+                            Sc1.AddSchedule(stTime, endTime)
                         Case 4
-                            Sc2.AddSchedule(t, t1)
+                            Sc2.AddSchedule(stTime, endTime)
                         Case 8
-                            Sc3.AddSchedule(t, t1)
+                            Sc3.AddSchedule(stTime, endTime)
                         Case 16
-                            Sc4.AddSchedule(t, t1)
+                            Sc4.AddSchedule(stTime, endTime)
                         Case 32
-                            Sc5.AddSchedule(t, t1)
+                            Sc5.AddSchedule(stTime, endTime)
                         Case 64
-                            Sc6.AddSchedule(t, t1)
+                            Sc6.AddSchedule(stTime, endTime)
                     End Select
 
                 Case clsTxCam.enumScType.AlarmSc
-                    Select Case x._RecWeek
+                    Select Case period._RecWeek
                         Case 1
-                            ScAlm0.AddSchedule(t, t1)
+                            ScAlm0.AddSchedule(stTime, endTime)
                         Case 2
-                            ScAlm1.AddSchedule(t, t1)
+                            ScAlm1.AddSchedule(stTime, endTime)
                         Case 4
-                            ScAlm2.AddSchedule(t, t1)
+                            ScAlm2.AddSchedule(stTime, endTime)
                         Case 8
-                            ScAlm3.AddSchedule(t, t1)
+                            ScAlm3.AddSchedule(stTime, endTime)
                         Case 16
-                            ScAlm4.AddSchedule(t, t1)
+                            ScAlm4.AddSchedule(stTime, endTime)
                         Case 32
-                            ScAlm5.AddSchedule(t, t1)
+                            ScAlm5.AddSchedule(stTime, endTime)
                         Case 64
-                            ScAlm6.AddSchedule(t, t1)
+                            ScAlm6.AddSchedule(stTime, endTime)
                     End Select
             End Select
         Next

@@ -126,7 +126,7 @@ Public Class frmShow
     Private Sub frmShow_FormClosing(ByVal sender As Object, _
                                     ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        Dim StartS As DateTime = Now
+        Dim waitStart As DateTime = Now
         If IsNothing(myVsdr) = False Then
             If myVsdr.PlayMode = enumPlayMode.RE_VIDEO Then
                 SendUserAction(enumUserActionType.PlayBackClose)
@@ -142,7 +142,7 @@ Public Class frmShow
             Do     ' waiting until transfer finished.
                 If myVsdr.IsCloseVideo = True Then Exit Do
                 Application.DoEvents()
-                If Now.Subtract(StartS).TotalSeconds > 15 Then Exit Do
+                If Now.Subtract(waitStart).TotalSeconds > 15 Then Exit Do
             Loop
 
             ' Labels are released only after the wait, as the existing rule has pictures released

@@ -7,8 +7,6 @@ Partial Public Class ucVsdrNet
     Public Sub GetInterfaceSafetyOptions(ByRef riid As Guid, _
                     ByRef pdwSupportedOptions As Integer, ByRef pdwEnabledOptions As Integer) _
             Implements IObjectSafety.GetInterfaceSafetyOptions
-        Const INTERFACESAFE_FOR_UNTRUSTED_CALLER As Integer = &H1
-        Const INTERFACESAFE_FOR_UNTRUSTED_DATA As Integer = &H2
         pdwSupportedOptions = INTERFACESAFE_FOR_UNTRUSTED_CALLER Or INTERFACESAFE_FOR_UNTRUSTED_DATA
         pdwEnabledOptions = INTERFACESAFE_FOR_UNTRUSTED_CALLER Or INTERFACESAFE_FOR_UNTRUSTED_DATA
     End Sub
