@@ -13,13 +13,13 @@ using Mono.Data.Sqlite;
 
 class Program
 {
-    static readonly byte[] SPS = { 0, 0, 0, 1, 0x67, 0x42, 0xC0, 0x28, 0xDA, 0x01, 0xE0, 0x08, 0x9F, 0x95, 0, 0, 0, 1, 0x68, 0xCE, 0x3C, 0x80 };
+    static readonly byte[] SpsPps = { 0, 0, 0, 1, 0x67, 0x42, 0xC0, 0x28, 0xDA, 0x01, 0xE0, 0x08, 0x9F, 0x95, 0, 0, 0, 1, 0x68, 0xCE, 0x3C, 0x80 };
 
     static byte[] Frame(bool key)
     {
         byte[] slice = key ? new byte[] { 0, 0, 0, 1, 0x65, 0x88, 0x84, 0x21 } : new byte[] { 0, 0, 0, 1, 0x41, 0x9A, 0x02, 0x13 };
-        byte[] b = new byte[(key ? SPS.Length : 0) + slice.Length];
-        if (key) SPS.CopyTo(b, 0);
+        byte[] b = new byte[(key ? SpsPps.Length : 0) + slice.Length];
+        if (key) SpsPps.CopyTo(b, 0);
         slice.CopyTo(b, b.Length - slice.Length);
         return b;
     }
@@ -181,7 +181,7 @@ class Program
                 if (c.Connected) Console.WriteLine("{0}s camera {1} {2} ({3}): recording {4}, frames/s in {5} out {6}", s, c.RecNo, c.CameraName, c.ip, c.Recording, c.FPS_MasterIn, c.FPS_MasterOut);
             if (s == 4 || s == 5)
             {
-                foreach (CIVSAlarmStatus i in chan1.ivsAlarm.Values) Console.WriteLine("{0}s camera 1 IVS {1}: alarm {2}", s, i.ivsType, i.isAlarm);
+                foreach (CIVSAlarmStatus ivs in chan1.ivsAlarm.Values) Console.WriteLine("{0}s camera 1 IVS {1}: alarm {2}", s, ivs.ivsType, ivs.isAlarm);
                 foreach (CMotionEnhancedAlarmStatus m in chan1.motionEnhancedAlarm.Values)
                     Console.WriteLine("{0}s camera 1 motion-enhanced: alarm {1}, objects {2}", s, m.isAlarm, m.isAlarm ? string.Join(" ", m.GetAlarmObjectRectangles()) : "none");
             }

@@ -4,7 +4,7 @@ Public Class clsSndSnd
     Implements IDisposable
 
     Private _WavFile As String
-    Private _Playing As String = Nothing
+    Private _PlayingFile As String = Nothing
 
     Public Sub New(ByVal WavFile As String)
         _WavFile = WavFile
@@ -12,11 +12,11 @@ Public Class clsSndSnd
 
     ''' <summary>Plays WavFile, or the file given at New when it is "".</summary>
     Public Sub SndSnd(ByVal WavFile As String)
-        _Playing = If(WavFile = "", _WavFile, WavFile)
+        _PlayingFile = If(WavFile = "", _WavFile, WavFile)
     End Sub
 
     Public Sub SndStop()
-        _Playing = Nothing
+        _PlayingFile = Nothing
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -22,7 +22,7 @@ typedef struct {
     int32_t daylightBias;
 } TIME_ZONE_INFORMATION;
 
-static void name(uint16_t *dst, const char *src)
+static void copy_name(uint16_t *dst, const char *src)
 {
     memset(dst, 0, 32 * sizeof(uint16_t));
     for (int i = 0; i < 31 && src && src[i]; i++) dst[i] = (uint8_t)src[i];
@@ -67,8 +67,8 @@ int GetTimeZoneInformation(TIME_ZONE_INFORMATION *tzi)
     tzset();
     memset(tzi, 0, sizeof *tzi);
     tzi->bias = (int32_t)(timezone / 60);
-    name(tzi->standardName, tzname[0]);
-    name(tzi->daylightName, tzname[1]);
+    copy_name(tzi->standardName, tzname[0]);
+    copy_name(tzi->daylightName, tzname[1]);
     if (!daylight) return 0; /* TIME_ZONE_ID_UNKNOWN */
     tzi->daylightBias = -60;
     transition(0, &tzi->standardDate);

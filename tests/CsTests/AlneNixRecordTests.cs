@@ -103,7 +103,7 @@ namespace CsTests
             {
                 Start(Cam(1, "127.0.0.1", Today(0, 86399)));
                 _rec.Connect();
-                Until(() => Rows("select FileName from T_file where Status=1 and EndTime>=StartTime+2").Count > 0);
+                Until(() => Rows("select FileName from T_file where Status=" + (int)TxEnum.FileStatus.Used + " and EndTime>=StartTime+2").Count > 0);
             }
             finally
             {
@@ -119,7 +119,7 @@ namespace CsTests
             Assert.True(CAvi.AVIStreamLength(pStream) >= 25);
             CAvi.AVIStreamRelease(pStream);
             CAvi.AVIFileRelease(pFile);
-            string[] links = Directory.GetFiles(Path.Combine(_dir, CNVRRecord.SYMLINK_DIR_NAME), "340Cam001*.avi");
+            string[] links = Directory.GetFiles(Path.Combine(_dir, CNVRRecord.SYMLINK_DIR_NAME), CNVRRecord.SYMLINK_AREA_ID + "Cam001*.avi");
             Assert.Equal(avi, SymbolicLink.GetTarget(Assert.Single(links)));
         }
 

@@ -13,15 +13,15 @@ namespace CsTests
 {
     public class AlneNixTests
     {
-        static readonly byte[] SPS = { 0, 0, 0, 1, 0x67, 0x42, 0xC0, 0x28, 0xDA, 0x01, 0xE0, 0x08, 0x9F, 0x95, 0, 0, 0, 1, 0x68, 0xCE, 0x3C, 0x80 };
+        static readonly byte[] SpsPps = { 0, 0, 0, 1, 0x67, 0x42, 0xC0, 0x28, 0xDA, 0x01, 0xE0, 0x08, 0x9F, 0x95, 0, 0, 0, 1, 0x68, 0xCE, 0x3C, 0x80 };
         static readonly byte[] IDR = { 0, 0, 0, 1, 0x65, 0x88, 0x84, 0x21 };
         static readonly string ConfigXml = AppDomain.CurrentDomain.BaseDirectory + "config.xml";
 
         static byte[] KeyFrame()
         {
-            byte[] b = new byte[SPS.Length + IDR.Length];
-            SPS.CopyTo(b, 0);
-            IDR.CopyTo(b, SPS.Length);
+            byte[] b = new byte[SpsPps.Length + IDR.Length];
+            SpsPps.CopyTo(b, 0);
+            IDR.CopyTo(b, SpsPps.Length);
             return b;
         }
 
@@ -42,7 +42,7 @@ namespace CsTests
         }
 
         /// <summary>
-        /// The samples of the first stream of type fccType, read through avifil32 (audio: all of
+        /// The samples of the first stream of the given type, read through avifil32 (audio: all of
         /// it as one).
         /// </summary>
         static List<byte[]> ReadStream(string file, CAvi.StreamTypes type)

@@ -27,7 +27,7 @@ namespace CsTests
             settings.calibrate_rect = Rectangle.FromLTRB(10, 20, 300, 400);
             byte[] data = settings.ToDescriptorData();
             // channel, type, enabled, 2 regions, region 0 with 1 vertex (1, 258) as Int32s
-            Assert.Equal(new byte[] { 3, 5, 1, 2, 0, 1, 0, 0, 0, 1, 0, 0, 1, 2 }, data.Take(14));
+            Assert.Equal(new byte[] { 3, (byte)IVSTypes.LPR, 1, 2, 0, 1, 0, 0, 0, 1, 0, 0, 1, 2 }, data.Take(14));
 
             CIVSSettings back = new CIVSSettings(defs, data, 0, data.Length);
             Assert.True(back.isValid);

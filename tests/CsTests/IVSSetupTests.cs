@@ -111,9 +111,9 @@ namespace CsTests
         public void MotionAlarmStopsOnlyOnce()
         {
             CMotionEnhancedAlarmStatus status = new CMotionEnhancedAlarmStatus(IVSTypes.Motion);
-            CMotionEnhancedAlarm clear = new CMotionEnhancedAlarm(new byte[] { 0, 255, 0 }, 0);
+            CMotionEnhancedAlarm clear = new CMotionEnhancedAlarm(new byte[] { 0, (byte)IVSTypes.Motion, 0 }, 0);
             Assert.Equal(AlarmCheckingResults.Normal, status.Update(clear));
-            Assert.Equal(AlarmCheckingResults.AlarmTrigger, status.Update(new CMotionEnhancedAlarm(new byte[] { 0, 255, 1, 0, 0, 0, 0, 0, 0, 10, 0, 10, 0 }, 0)));
+            Assert.Equal(AlarmCheckingResults.AlarmTrigger, status.Update(new CMotionEnhancedAlarm(new byte[] { 0, (byte)IVSTypes.Motion, 1, 0, 0, 0, 0, 0, 0, 10, 0, 10, 0 }, 0)));
             Assert.Equal(AlarmCheckingResults.AlarmStop, status.Update(clear));
             Assert.Equal(AlarmCheckingResults.Normal, status.Update(clear));
         }

@@ -310,7 +310,7 @@ Public Class Setup3531Tests
             Assert.Equal(7, ._lstAlarmSC.Count)
             Assert.Equal(3, ._PreSec)
             Assert.Equal(30, ._PostSec)
-            Assert.Equal(15, CInt(._RecAlarmType))
+            Assert.Equal(clsTxCam.enumDvrRecAlarmType.Sensor Or clsTxCam.enumDvrRecAlarmType.Motion Or clsTxCam.enumDvrRecAlarmType.VLoss Or clsTxCam.enumDvrRecAlarmType.CardInst, ._RecAlarmType)
         End With
 
         frm.cboPreSec.SelectedIndex = 0
