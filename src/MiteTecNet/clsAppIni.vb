@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The viewer's own settings, kept in vsdrNet.ini beside the program: the last address dialled,
-''' the phone book slots and the last live-view layout.
+''' the login password, the phone book slots and the last live-view layout.
 ''' </summary>
 Public Class clsAppIni
     ''' <summary>Full path of the ini file.</summary>
@@ -34,6 +34,13 @@ Public Class clsAppIni
         Set(ByVal value As vsdrShow.enumSplitMode)
             WriteValue(SecVsdr, "LastSplit", CInt(value).ToString)
         End Set
+    End Property
+
+    ''' <summary>The password the phone book logs in to either recorder with.</summary>
+    Public Shared ReadOnly Property VsdrLoginPwd() As String
+        Get
+            Return ReadValue(SecVsdr, "LoginPwd", "99999999")
+        End Get
     End Property
 
     ''' <summary>Slot Index (from 0) of the phone book, as label_address.</summary>

@@ -119,7 +119,7 @@ Public Class frmPhoneBook
                             ' Handlers are attached before Connect is called, so events raised
                             ' from the start of the attempt reach this form.
                             AddVsdrHandler()
-                            myVsdr.Connect(mySplit(0), 6716, "99999999")
+                            myVsdr.Connect(mySplit(0), 6716, clsAppIni.VsdrLoginPwd)
                         Case 2
                             ' A port of 34000 or more selects the clsTxCam path, which uses the
                             ' typed port. An empty or lower port falls back to clsVsdr on fixed
@@ -133,7 +133,7 @@ Public Class frmPhoneBook
                             Else
                                 myVsdr = New clsVsdr
                                 AddVsdrHandler()
-                                myVsdr.Connect(mySplit(0), 6716, "99999999")
+                                myVsdr.Connect(mySplit(0), 6716, clsAppIni.VsdrLoginPwd)
                             End If
                     End Select
                 End If
@@ -730,7 +730,7 @@ Public Class frmPhoneBook
     ''' </summary>
     Private Sub my3531_SOCK_CONNECT(ByRef sender As clsTxCam, ByVal Mac As String)
         my3531.LoginDevice("admin",
-                            "99999999",
+                            clsAppIni.VsdrLoginPwd,
                             clsTxCam.enumIsRemote.Remote,
                             clsTxCam.enum_LoginAudioVideo.Video,
                             clsTxCam.enumLoginPriority.Administrator)

@@ -71,7 +71,10 @@ Public Class ViewerTests
         Dim st As clsTxCamState = clsTxCamState.Load(clsTxCam.StateFile)
         st.Alarms.Add(New clsTxCam.stNotifyAlarmState With {.ChNo = 2, .AlarmType = clsTxCam.enumAlarmType.Sensor, .IsAlarm = True})
         st.DvrInfo._ChInfo(1)._Enable = False
+        ' The login password is the viewer's setting, here other than its default.
+        st.LoginPwd = "12345678"
         st.Save(clsTxCam.StateFile)
+        IO.File.WriteAllLines(clsAppIni.FileName, {"[VSDR]", "LoginPwd=12345678"})
         Dim uc As ucVsdrNet = NewMain()
 
         Dim pb As frmPhoneBook = Dial(uc, "127.0.0.1:34000")
