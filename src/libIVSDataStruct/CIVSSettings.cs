@@ -255,7 +255,7 @@ namespace libIVSDataStruct
             }
 
             // The algorithm block is present only after filter; the flag makes the writer include
-            // filter and these five bytes, and the name only after them.
+            // these five bytes, and the name only after them.
             region.hasAlgorithmParameters = true;
 
             region.complex = (byte)ms_roi_para.ReadByte();
@@ -365,15 +365,12 @@ namespace libIVSDataStruct
         {
             ms_roi_para.WriteByte(region.sensitivity);
             ms_roi_para.WriteBoolean(region.enabled);
+            ms_roi_para.WriteByte(region.filter);
 
-            // Filter is written only with the algorithm block, so a region read with a filter but
-            // no algorithm bytes writes back without its filter.
             if (region.hasAlgorithmParameters == false)
             {
                 return;
             }
-
-            ms_roi_para.WriteByte(region.filter);
 
             ms_roi_para.WriteByte(region.complex);
             ms_roi_para.WriteByte(region.car_front);

@@ -39,6 +39,18 @@ namespace CsTests
         }
 
         [Fact]
+        public void OccupiedFilterIsWrittenBackWithoutTheAlgorithmBlock()
+        {
+            Dictionary<IVSTypes, CIVSDefinations> defs = Definitions(IVSTypes.Occupied);
+            CIVSSettings settings = new CIVSSettings(IVSTypes.Occupied, defs[IVSTypes.Occupied]);
+            settings.Regions[0].filter = 3;
+            byte[] data = settings.ToDescriptorData();
+            CIVSSettings back = new CIVSSettings(defs, data, 0, data.Length);
+            Assert.Equal(3, back.Regions[0].filter);
+            Assert.False(back.Regions[0].hasAlgorithmParameters);
+        }
+
+        [Fact]
         public void FightingSettingsReadSixteenBitFields()
         {
             byte[] data = { 0, (byte)IVSTypes.Fighting, 1, 0, 7, 0x01, 0x2C, 0x00, 0x50 };
