@@ -287,6 +287,12 @@ namespace libPolygon
                 // had before removal.
                 RectRemoved(this, new RectChangedEventArgs(rect, rect.Index));
             }
+            // Removing another rectangle keeps the selection, at its index after the removal.
+            if (oldSelectedIndex < 0 && SelectedItem != null)
+            {
+                SelectedIndex = _rects.IndexOf(SelectedItem);
+                return true;
+            }
             // Picks the nearest remaining rectangle before the removed selected one, or the first
             // remaining one when none lies before it; with nothing left the selection becomes -1.
             // Example: slots 0 and 2 filled, 1 removed while selected, selects 0.

@@ -71,6 +71,15 @@ namespace CsTests
 
                 canvas.Drag(new Point(200, 200), new Point(201, 201));
                 Assert.Equal(1, mgr.Count);
+
+                // Removing a rectangle that is not the selected one keeps the selection.
+                canvas.Drag(new Point(130, 30), new Point(180, 90));
+                canvas.Drag(new Point(200, 30), new Point(250, 90));
+                CRect third = mgr.GetRectByIndex(2);
+                Assert.Same(third, mgr.SelectedItem);
+                mgr.Remove(1);
+                Assert.Same(third, mgr.SelectedItem);
+                Assert.Equal(1, mgr.SelectedIndex);
             }
         }
 
