@@ -1925,11 +1925,12 @@ namespace AlneNix
 										{
 											CLog.WriteLine(CLog.LogType.Execption, "- Port {0} --> {1}", wms.Port, info.port);
 										}
+										// The client is found under the address it was connected at.
+										AddWaitRemoveCamera(wms.ip);
 										wms.TypeID = info.TypeID;
 										wms.ip = info.ip;
 										wms.Port = info.port;
 										_dicWorkMacList[recNo] = wms;
-										AddWaitRemoveCamera(wms.ip);
 									}
 								}
 							}

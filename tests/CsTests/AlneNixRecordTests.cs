@@ -211,6 +211,21 @@ namespace CsTests
         }
 
         [Fact]
+        public void DynamicCameraReportingANewAddressDropsItsOldConnection()
+        {
+            CConfig.WorkMacSettings cam = Cam(1, "");
+            cam.Static = false;
+            Start(cam);
+            CTxUDPParser.ResponseInfo info = new CTxUDPParser.ResponseInfo { mac = cam.mac, ip = "127.0.0.1", port = cam.Port, TypeID = cam.TypeID };
+            _rec.CameraConnectDynamic(info);
+            _rec.Connect();
+            Until(() => Status(1).Connected);
+            info.ip = "127.0.0.2";
+            _rec.CameraConnectDynamic(info);
+            Until(() => { _rec.Remove(); return _rec.GetConnectedCameras().Count == 0; });
+        }
+
+        [Fact]
         public void SymLinksToSameNamedFilesInTwoFoldersKeepOne()
         {
             foreach (string sub in new[] { "a", "b" })
